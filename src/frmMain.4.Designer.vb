@@ -1,0 +1,4 @@
+Partial Class frmMain
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+End Class
