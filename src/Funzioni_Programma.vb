@@ -313,9 +313,16 @@ Module Funzioni_Programma
     End Sub
 
     ''' <summary>
+    ''' Loads an icon through File, which reads the program's backslash paths also under Mono (with
+    ''' MONO_IOMAP), where Image.FromFile hands the path to GDI+ unchanged.
+    ''' </summary>
+    Private Function CaricaIcona(ByVal Percorso As String) As Image
+        Return Image.FromStream(New MemoryStream(File.ReadAllBytes(Percorso)))
+    End Function
+
+    ''' <summary>
     ''' DimIcone 0 selects the 32-pixel set and any other value the 16-pixel set. Each file is
-    ''' loaded from WorkDirectory with Image.FromFile, which keeps the file locked while the image
-    ''' is in use.
+    ''' loaded from WorkDirectory with CaricaIcona.
     ''' </summary>
     Public Sub AggiornaIcone(ByVal DimIcone As Integer)
 
@@ -335,47 +342,47 @@ Module Funzioni_Programma
 
                 ' A missing file raises here and stops the update, leaving earlier items with new
                 ' icons and later ones with old ones.
-                .tsmFile.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\File.png")
-                .tsmEditorSimbolico.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\EditSimb.png")
-                .tsmImpostaSimboliciFissi.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\SimFissi.png")
-                .tsmImpostaDataOra.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\DataOra.png")
-                .tsmModeEth.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\ModeEth.png")
-                .tsmShowConfEth.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\ShowConfEth.png")
-                .tsmSetDefault.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\SetDef.png")
-                .tsmSalvaElencoVarDebug.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\SaveVarDebug.png")
-                .tsmCaricaElencoVarDebug.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\LoadVarDebug.png")
-                .tsmEsci.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Esci.png")
-                .tsmDebug.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Debug.png")
-                .tsmHEX.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\HEX.png")
-                .tsmDEC.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\DEC.png")
-                .tsmDebugger.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Espandi.png")
-                .tsmAccendiSpegniDebug.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Debug.png")
-                .tsmDebugGPRS.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\ConfigModem.png")
-                .tsmMemoria.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Memory.png")
-                .tsmLeggiMemoria.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\LeggiMem.png")
-                .tsmScriviMemoria.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\ScriviMem.png")
-                .tsmOpzioni.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Opzioni.png")
-                .tsmTema.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Temi.png")
-                .tsmTemaOffice2010Blue.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Blue.png")
-                .tsmTemaOffice2010Silver.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Silver.png")
-                .tsmTemaOffice2010Black.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Black.png")
-                .tsmTemaSparkleOrange.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\DarkOran.png")
-                .tsmTemaSparklePurple.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\DarkPurp.png")
-                .tsmTemaSparkleBlue.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\DarkBlue.png")
-                .tsmTemaProfessionalSystem.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\System.png")
-                .tsmTemaProfessionalOffice2003.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Profes.png")
-                .tsmLinguaPC.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\LinguaPC.png")
-                .tsmItaliano.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Italiano.png")
-                .tsmInglese.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Inglese.png")
-                .tsmPolacco.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Polacco.png")
-                .tsmTedesco.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Tedesco.png")
-                .tsmPortaComPc.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\PortaCOM.png")
-                .tsmBaudRate.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\BaudOnl.png")
-                .tsmIcone.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Icone.png")
-                .tsmOpzioniProgetto.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\OptPrj.png")
-                .tsmQuestion.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Help.png")
-                .tsmHelp.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Help.png")
-                .tsmInfo.Image = Image.FromFile(WorkDirectory & TmpDirIcone & "\Info.png")
+                .tsmFile.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\File.png")
+                .tsmEditorSimbolico.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\EditSimb.png")
+                .tsmImpostaSimboliciFissi.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\SimFissi.png")
+                .tsmImpostaDataOra.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\DataOra.png")
+                .tsmModeEth.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\ModeEth.png")
+                .tsmShowConfEth.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\ShowConfEth.png")
+                .tsmSetDefault.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\SetDef.png")
+                .tsmSalvaElencoVarDebug.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\SaveVarDebug.png")
+                .tsmCaricaElencoVarDebug.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\LoadVarDebug.png")
+                .tsmEsci.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Esci.png")
+                .tsmDebug.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Debug.png")
+                .tsmHEX.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\HEX.png")
+                .tsmDEC.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\DEC.png")
+                .tsmDebugger.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Espandi.png")
+                .tsmAccendiSpegniDebug.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Debug.png")
+                .tsmDebugGPRS.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\ConfigModem.png")
+                .tsmMemoria.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Memory.png")
+                .tsmLeggiMemoria.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\LeggiMem.png")
+                .tsmScriviMemoria.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\ScriviMem.png")
+                .tsmOpzioni.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Opzioni.png")
+                .tsmTema.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Temi.png")
+                .tsmTemaOffice2010Blue.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Blue.png")
+                .tsmTemaOffice2010Silver.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Silver.png")
+                .tsmTemaOffice2010Black.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Black.png")
+                .tsmTemaSparkleOrange.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\DarkOran.png")
+                .tsmTemaSparklePurple.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\DarkPurp.png")
+                .tsmTemaSparkleBlue.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\DarkBlue.png")
+                .tsmTemaProfessionalSystem.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\System.png")
+                .tsmTemaProfessionalOffice2003.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Profes.png")
+                .tsmLinguaPC.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\LinguaPC.png")
+                .tsmItaliano.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Italiano.png")
+                .tsmInglese.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Inglese.png")
+                .tsmPolacco.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Polacco.png")
+                .tsmTedesco.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Tedesco.png")
+                .tsmPortaComPc.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\PortaCOM.png")
+                .tsmBaudRate.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\BaudOnl.png")
+                .tsmIcone.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Icone.png")
+                .tsmOpzioniProgetto.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\OptPrj.png")
+                .tsmQuestion.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Help.png")
+                .tsmHelp.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Help.png")
+                .tsmInfo.Image = CaricaIcona(WorkDirectory & TmpDirIcone & "\Info.png")
 
             End With
 
@@ -717,7 +724,7 @@ Module Funzioni_Programma
                 End If
 
                 If FlgDebug_ON Then
-                    frmMain.AccendiDebugger()
+                    frmDebug.AccendiDebugger()
                 End If
 
             End Try

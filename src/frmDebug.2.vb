@@ -128,7 +128,7 @@ Partial Public Class frmDebug
         ' An emptied box becomes "1", so the stored speed is never empty.
         If txtVelocitaScrittura.Text.Length = 0 Then txtVelocitaScrittura.Text = "1"
 
-        If CInt(My.Settings.VelocitaScrittura) > 10 Then txtVelocitaScrittura.Text = "10"
+        If CInt(My.Settings.VelocitaScrittura) < 10 Then txtVelocitaScrittura.Text = "10"
 
         My.Settings.VelocitaScrittura = txtVelocitaScrittura.Text
         My.Settings.Save()

@@ -320,7 +320,7 @@ Partial Public Class frmDebug
                 frmWait.Close()
                 If flgDebugAttivo Then
                     If FlgfrmMain = True Then
-                        frmMain.AccendiDebugger()
+                        AccendiDebugger()
                     Else
                         AccendiDebugger()
                     End If

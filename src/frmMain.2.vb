@@ -70,7 +70,7 @@ Partial Public Class frmMain
         FlgOnLoad = False
         ' Both statements are under the If. The old transmit thread is joined before a new one is
         ' started.
-        If WasStarted Then ThreadTx.Join() : AccendiDebugger()
+        If WasStarted Then ThreadTx.Join() : frmDebug.AccendiDebugger()
     End Sub
     Public Sub SalvaDGV()
         If CheckSetDebug.CheckedButton.Tag.ToString = "DATA" Then
@@ -131,7 +131,7 @@ Partial Public Class frmMain
         AggiornaIndirizziEEpromFlash()
         AggiornaElencoDebug(dgvDebugger, 0)
         FlgOnLoad = False
-        If WasStarted Then ThreadTx.Join() : AccendiDebugger()
+        If WasStarted Then ThreadTx.Join() : frmDebug.AccendiDebugger()
     End Sub
     Private Sub Cambio_Memoria()
         If Not Me.Visible Then Exit Sub
@@ -211,7 +211,7 @@ Partial Public Class frmMain
         AggiornaIndirizziEEpromFlash()
         AggiornaElencoDebug(dgvDebugger, 0)
         FlgOnLoad = False
-        If WasStarted Then ThreadTx.Join() : AccendiDebugger()
+        If WasStarted Then ThreadTx.Join() : frmDebug.AccendiDebugger()
     End Sub
     Private Sub Dimensione_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
             Handles rbWord.CheckedChanged, rbLong.CheckedChanged, rbFloatingPoint.CheckedChanged
@@ -268,7 +268,7 @@ Partial Public Class frmMain
         End If
         AggiornaElencoDebug(dgvDebugger, 0)
         FlgOnLoad = False
-        If WasStarted Then ThreadTx.Join() : AccendiDebugger()
+        If WasStarted Then ThreadTx.Join() : frmDebug.AccendiDebugger()
     End Sub
     Private Sub tsmEditorSimbolico_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
             Handles tsmEditorSimbolico.Click
@@ -305,14 +305,14 @@ Partial Public Class frmMain
         ' Polling is paused for the dialog and restarted only if it was running before.
         If FlgStartDebug Then SpegniDebugger() : Thread.Sleep(500)
         frmModeEth.ShowDialog()
-        If WasStarted Then AccendiDebugger()
+        If WasStarted Then frmDebug.AccendiDebugger()
     End Sub
     Private Sub tsmShowConfEth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
             Handles tsmShowConfEth.Click
         Dim WasStarted As Boolean = FlgStartDebug
         If FlgStartDebug Then SpegniDebugger() : Thread.Sleep(500)
         frmShowConfEth.ShowDialog()
-        If WasStarted Then AccendiDebugger()
+        If WasStarted Then frmDebug.AccendiDebugger()
     End Sub
     Private Sub SetDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSetDefault.Click
         ' Two confirmations are required before restoring factory defaults.
@@ -379,7 +379,7 @@ Partial Public Class frmMain
             ' Runs on success and failure alike, so the wait form closes and polling resumes when
             ' it was running before.
             Termina() : frmWait.Close()
-            If WasStarted Then AccendiDebugger()
+            If WasStarted Then frmDebug.AccendiDebugger()
         End Try
         ' Success requires all 16 blocks (0 to 15) to be acknowledged.
         If RisDefault < 16 Then

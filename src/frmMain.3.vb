@@ -41,7 +41,7 @@ Partial Public Class frmMain
         frmMemory.ShowDialog()
 
         If flg = True Then
-            AccendiDebugger()
+            frmDebug.AccendiDebugger()
         End If
 
     End Sub
@@ -59,7 +59,7 @@ Partial Public Class frmMain
         frmMemory.ShowDialog()
 
         If flg = True Then
-            AccendiDebugger()
+            frmDebug.AccendiDebugger()
         End If
     End Sub
 
@@ -85,7 +85,7 @@ Partial Public Class frmMain
                 ' Joins the previous transmit thread before restarting, so two transmit threads
                 ' never run at the same time.
                 ThreadTx.Join()
-                AccendiDebugger()
+                frmDebug.AccendiDebugger()
             End If
 
         End If
@@ -108,7 +108,7 @@ Partial Public Class frmMain
 
             If flg = True Then
                 ThreadTx.Join()
-                AccendiDebugger()
+                frmDebug.AccendiDebugger()
             End If
 
         End If
@@ -120,7 +120,7 @@ Partial Public Class frmMain
 
     Private Sub tsmAccendiSpegniDebug_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmAccendiSpegniDebug.Click
         If tsmAccendiSpegniDebug.Checked = True Then
-            AccendiDebugger()
+            frmDebug.AccendiDebugger()
         Else
             SpegniDebugger()
         End If

@@ -17,7 +17,7 @@ Partial Public Class frmMain
                     SpegniDebugger()
                 Else
                     rbDebugON.Checked = True
-                    AccendiDebugger()
+                    frmDebug.AccendiDebugger()
                 End If
             End If
         End If
@@ -330,7 +330,7 @@ Partial Public Class frmMain
 
         SpegniDebugger()
         frmDebug.CancellaVarDebug(dgvDebugger)
-        If TmpFgStartDegug Then AccendiDebugger()
+        If TmpFgStartDegug Then frmDebug.AccendiDebugger()
     End Sub
 
     Private Sub btnExpand_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExpand.Click
@@ -447,7 +447,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub rbDebugON_Click(sender As Object, e As EventArgs) Handles rbDebugON.Click
-        AccendiDebugger()
+        frmDebug.AccendiDebugger()
 
     End Sub
 

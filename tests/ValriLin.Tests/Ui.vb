@@ -1,0 +1,132 @@
+Imports System.Reflection
+Imports ValriLin.My
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program on one UI thread for all tests, as the application framework would: the
+''' splash is shown, it shows frmMain, and frmMain_Load closes it. Message boxes and dialogs that
+''' the program opens are answered by handlers queued with OnDialog.
+''' </summary>
+Public NotInheritable Class Ui
+
+    Private Shared Host As Control
+    Private Shared ReadOnly Handlers As New List(Of Func(Of Form, Boolean))
+    Public Shared ReadOnly Messages As New List(Of String)
+
+    ''' <summary>Starts the program once; every test calls it first.</summary>
+    Public Shared Sub Start()
+        If Host IsNot Nothing Then Exit Sub
+        Dim Ready As New ManualResetEvent(False)
+        Dim UiThread As New Thread(
+            Sub()
+                Host = New Control()
+                Host.CreateControl()
+                Dim Poll As New Windows.Forms.Timer With {.Interval = 100}
+                AddHandler Poll.Tick, AddressOf AnswerDialogs
+                Poll.Start()
+                Ready.Set()
+                System.Windows.Forms.Application.Run()
+            End Sub)
+        UiThread.SetApartmentState(ApartmentState.STA)
+        UiThread.IsBackground = True
+        UiThread.Start()
+        Ready.WaitOne()
+        Run(Sub()
+                MyProject.Forms.frmSplashScreen.Show()
+            End Sub)
+        WaitFor(Function() MyProject.Forms.frmMain.Visible AndAlso Not Variabili_Costanti.FlgOnLoad)
+    End Sub
+
+    Friend Shared ReadOnly Property Forms As MyProject.MyForms
+        Get
+            Return MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>Runs an action on the UI thread and rethrows what it threw.</summary>
+    Public Shared Sub Run(ByVal Action As Action)
+        Dim Failure As Exception = Nothing
+        Host.Invoke(Sub()
+                        Try
+                            Action()
+                        Catch ex As Exception
+                            Failure = ex
+                        End Try
+                    End Sub)
+        If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
+    End Sub
+
+    Public Shared Function Run(Of T)(ByVal Func As Func(Of T)) As T
+        Dim Result As T
+        Run(Sub() Result = Func())
+        Return Result
+    End Function
+
+    ''' <summary>Waits, letting the UI thread work, until the condition holds (read on the UI thread).</summary>
+    Public Shared Sub WaitFor(ByVal Condition As Func(Of Boolean), Optional ByVal Seconds As Integer = 20)
+        Dim Limit As Date = Now.AddSeconds(Seconds)
+        Do Until Run(Condition)
+            If Now > Limit Then Throw New TimeoutException("condition not met in " & Seconds & " s")
+            Thread.Sleep(100)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' Queues a handler for the next dialog or message box the program opens: it gets the open form
+    ''' and returns True once it has dealt with it.
+    ''' </summary>
+    Public Shared Sub OnDialog(ByVal Handler As Func(Of Form, Boolean))
+        SyncLock Handlers
+            Handlers.Add(Handler)
+        End SyncLock
+    End Sub
+
+    ''' <summary>Answers the next message box with the given result.</summary>
+    Public Shared Sub AnswerMessage(ByVal Answer As DialogResult)
+        OnDialog(Function(f)
+                     If Not IsMessageBox(f) Then Return False
+                     f.DialogResult = Answer
+                     Return True
+                 End Function)
+    End Sub
+
+    Public Shared Function IsMessageBox(ByVal f As Form) As Boolean
+        Return f.GetType().Name = "MessageBoxForm"
+    End Function
+
+    ''' <summary>Caption and text of a message box, as "caption: text".</summary>
+    Public Shared Function MessageText(ByVal f As Form) As String
+        Dim Field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Return f.Text & ": " & If(Field Is Nothing, String.Empty, CStr(Field.GetValue(f)))
+    End Function
+
+    Private Shared Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Visible Then Continue For
+            If IsMessageBox(f) AndAlso Not Messages.Contains(MessageText(f) & "#" & f.GetHashCode()) Then
+                Messages.Add(MessageText(f) & "#" & f.GetHashCode())
+            End If
+            Dim Handler As Func(Of Form, Boolean) = Nothing
+            SyncLock Handlers
+                If Handlers.Count > 0 Then Handler = Handlers(0)
+            End SyncLock
+            If Handler IsNot Nothing AndAlso Handler(f) Then
+                SyncLock Handlers
+                    Handlers.RemoveAt(0)
+                End SyncLock
+                Exit For
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The messages shown since the last call, and forgets them.</summary>
+    Public Shared Function TakeMessages() As List(Of String)
+        Return Run(Function()
+                       Dim Copy As New List(Of String)(Messages)
+                       Messages.Clear()
+                       Return Copy
+                   End Function)
+    End Function
+
+End Class
