@@ -40,7 +40,7 @@ Partial Public Class frmMain
             MessageBox.Show(ex.Message, ResourcesLang(22), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
-    Private Sub chkScriviFileLog_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkScriviFileLog_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkScriviFileLog.CheckedChanged
         ' Keeps the debug form's checkbox and FlgScriviFileLog in step with this one.
         frmDebug.chkScriviFileLog.Checked = chkScriviFileLog.Checked
         FlgScriviFileLog = chkScriviFileLog.Checked

@@ -128,6 +128,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub tsmDebugGPRS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmDebugGPRS.Click
+        tsmDebugGPRS.Checked = Not tsmDebugGPRS.Checked
         AggiornatsmDebugGPRS()
     End Sub
 
