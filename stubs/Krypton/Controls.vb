@@ -127,6 +127,17 @@ Namespace ComponentFactory.Krypton.Toolkit
             End Get
         End Property
 
+        ''' <summary>A fixed panel grows with the form's font scaling, like the controls in it.</summary>
+        Protected Overrides Sub ScaleControl(factor As SizeF, specified As BoundsSpecified)
+            Dim distance As Integer = SplitterDistance
+            MyBase.ScaleControl(factor, specified)
+            If FixedPanel = FixedPanel.Panel1 Then
+                Dim scale As Single = If(Orientation = Orientation.Vertical, factor.Width, factor.Height)
+                Panel1MinSize = CInt(Panel1MinSize * scale)
+                SplitterDistance = CInt(distance * scale)
+            End If
+        End Sub
+
         ''' <summary>HighProfile draws the splitter bar in the palette's header colour.</summary>
         Public Property SeparatorStyle As SeparatorStyle
             Get

@@ -38,9 +38,10 @@ Public NotInheritable Class Ui
         WaitFor(Function() MyProject.Forms.frmMain.Visible AndAlso Not Variabili_Costanti.FlgOnLoad)
     End Sub
 
+    ''' <summary>The program's default form instances: those of the UI thread, from any thread.</summary>
     Friend Shared ReadOnly Property Forms As MyProject.MyForms
         Get
-            Return MyProject.Forms
+            Return Run(Function() MyProject.Forms)
         End Get
     End Property
 
