@@ -43,4 +43,21 @@ Public Class LanguageTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AMissingLanguageFileIsReportedAndTheTextsStay()
+        Dim Settings = ValriLin.My.MySettings.Default
+        Ui.AnswerMessage(DialogResult.OK)
+        Ui.Run(Sub()
+                   Dim Texts = ResourcesLang
+                   Settings.LinguaPC = 3
+                   Try
+                       AggiornaLingua()
+                   Finally
+                       Settings.LinguaPC = 0
+                   End Try
+                   Assert.Same(Texts, ResourcesLang)
+               End Sub)
+        Assert.Contains(Ui.TakeMessages(), Function(m) m.StartsWith("File Not Found!: The file '") AndAlso m.Contains("Tedesco.txt"))
+    End Sub
+
 End Class

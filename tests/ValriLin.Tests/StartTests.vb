@@ -20,7 +20,7 @@ Public Class StartTests
                    Assert.Equal("DATA_00", ElencoOperandi(0).Indirizzo)
                    Assert.Equal(0, IdOperandi("DATA_00"))
                    Assert.True(File.Exists(Path.Combine(WorkDirectory, "Resources", "TmpIstructionList.txt")))
-                   Assert.NotNull(Ui.Forms.frmMain.tsmFile.Image)
+                   Assert.Equal(32, Ui.Forms.frmMain.tsmFile.Image.Width)
                    Assert.Equal(32, Ui.Forms.frmMain.MenuStripMain.ImageScalingSize.Width)
                End Sub)
     End Sub
