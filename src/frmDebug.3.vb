@@ -75,8 +75,10 @@ Partial Public Class frmDebug
 
                                     Try
 
-                                        ' This parse only validates the reply as hex. A non-hex
-                                        ' reply throws and the row becomes "Read Error".
+                                        ' This parse validates the reply as hex and keeps the raw
+                                        ' value for the bit mask below, which the FLOAT view would
+                                        ' otherwise apply to the float text. A non-hex reply throws
+                                        ' and the row becomes "Read Error".
                                         TmpStr = Convert.ToInt64(ReadVal, 16).ToString
                                         If Flg_Dimension = 2 Then
                                             Val_Float = Long_To_FloatingPoint(ReadVal)
@@ -108,7 +110,7 @@ Partial Public Class frmDebug
                                             ' gives bit 3, mask 8, and the value becomes "1" or
                                             ' "0" before the Tipo formatting.
                                             Dim ExpNum As Integer = CInt(ElencoDebug(Row).Indirizzo.Substring(IdIndirizzo + 1)) Mod 16
-                                            ValueDATA(Row) = If((Convert.ToInt64(ValueDATA(Row), 16) And CLng(2 ^ ExpNum)) > 0, "1", "0")
+                                            ValueDATA(Row) = If((CLng(TmpStr) And CLng(2 ^ ExpNum)) > 0, "1", "0")
                                         End If
 
                                         Select Case ElencoDebug(Row).Tipo

@@ -13,7 +13,7 @@ Partial Public Class frmDebug
 
         Try
             If FlgStartDebug = False Then
-                FlgDebugRemoto = rbRemoto.Checked
+                FlgDebugRemoto = frmMain.rbRemoto.Checked
                 If FlgDebugRemoto = True Then
                     ConnessioneRemota(True)
                 End If
@@ -23,7 +23,9 @@ Partial Public Class frmDebug
                 frmMain.rbSeriale.Enabled = False
                 frmMain.rbRemoto.Enabled = False
 
-                TimerDebug.Enabled = True
+                ' This form's grid is refreshed only while the form is open; Load starts the
+                ' timer when it opens on a running debugger.
+                TimerDebug.Enabled = Me.Visible
 
                 ' A zero or negative setting keeps the timer's current interval.
                 If CInt(My.Settings.VelocitaScrittura) > 0 Then
