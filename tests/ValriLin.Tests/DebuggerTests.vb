@@ -1,0 +1,363 @@
+Imports System.Diagnostics
+Imports System.Reflection
+Imports ValriLin.Funzioni_Programma
+Imports ValriLin.Variabili_Costanti
+
+''' <summary>
+''' The debugger jobs as the main window joins them, against the controller stand-in over TCP
+''' (Remoto) and over the serial line (socat), and the rules they rest on.
+''' </summary>
+Public Class DebuggerTests
+
+    Private Shared ReadOnly S As ValriLin.My.MySettings = ValriLin.My.MySettings.Default
+    Private Plc As New Global.Plc.PlcServer()
+    Private Mem As Global.Plc.PlcMemory = Plc.Memory
+
+    Public Sub New()
+        Ui.Start()
+    End Sub
+
+    ' Starts the stand-in, points Remoto at it, loads the watch list through the program's loader
+    ' ("ADDRESS" or "ADDRESS TIPO DIMENSIONE") and always leaves the program as it found it.
+    Private Sub WithPlc(Vars As String(), Body As Action)
+        Plc.Start(0)
+        Dim OldPort As String = S.IP_Port
+        Dim Deb As String = Path.GetTempFileName()
+        Dim Lines As New List(Of String) From {"[Variabili Debugger]", "NUM_VAR_DEBUG=" & Vars.Length}
+        For i As Integer = 0 To Vars.Length - 1
+            Dim P As String() = (Vars(i) & " WORD WORD_WIDE").Split(" "c)
+            Lines.Add("VarDebug_" & i & "_Indirizzo=" & P(0))
+            Lines.Add("VarDebug_" & i & "_Tipo=" & P(1))
+            Lines.Add("VarDebug_" & i & "_Dimensione=" & P(2))
+        Next
+        File.WriteAllLines(Deb, Lines)
+        Try
+            Ui.TakeMessages()
+            Ui.Run(Sub()
+                       S.IP_Port = Plc.Port.ToString()
+                       CaricaElencoVarDebug(Deb)
+                   End Sub)
+            Body()
+        Finally
+            Ui.Run(Sub()
+                       MessaggioDebug = String.Empty
+                       With Ui.Forms.frmMain
+                           .rbDebugOFF.PerformClick()
+                           .rbDATA.PerformClick()
+                           .rbWord.PerformClick()
+                           .rbSeriale.PerformClick()
+                           .chkScriviFileLog.Checked = False
+                       End With
+                       S.IP_Port = OldPort
+                       S.Save()
+                       CaricaElencoDefault()
+                   End Sub)
+            Plc.Stop()
+            File.Delete(Deb)
+        End Try
+    End Sub
+
+    Private Shared Sub OnMain(Action As Action(Of ValriLin.frmMain))
+        Ui.Run(Sub() Action(Ui.Forms.frmMain))
+    End Sub
+
+    ' Waits until the value column of the main grid shows the texts given (Nothing = any).
+    Private Shared Sub Shows(ParamArray Texts As String())
+        Ui.WaitFor(Function() Enumerable.Range(0, Texts.Length).All(
+                       Function(i) Texts(i) Is Nothing OrElse CStr(Ui.Forms.frmMain.dgvDebugger(5, i).Value) = Texts(i)), 10)
+    End Sub
+
+    ' A click on a grid cell, as the grid raises it.
+    Private Shared Sub ClickCell(Grid As DataGridView, Col As Integer, Row As Integer)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Col, Row)})
+    End Sub
+
+    ' Answers frmRichiesta with a value.
+    Private Shared Function Answer(f As Form, Value As String) As Boolean
+        Dim r = TryCast(f, ValriLin.frmRichiesta)
+        If r Is Nothing Then Return False
+        r.txtRisposta.Text = Value
+        r.btnOK.PerformClick()
+        Return True
+    End Function
+
+    ' Writes a value through the write column of the main grid.
+    Private Shared Sub WriteFromGrid(Row As Integer, Value As String)
+        Ui.OnDialog(Function(f) Answer(f, Value))
+        OnMain(Sub(m) ClickCell(m.dgvDebugger, 6, Row))
+    End Sub
+
+    ' The serial line: COM<PortaComPC+1> in the working folder joined to the stand-in by socat.
+    Private Function SerialLine() As Process
+        Dim Link As String = Path.Combine(Environment.CurrentDirectory, "COM" & (S.PortaComPC + 1))
+        File.Delete(Link)
+        Dim P As Process = Process.Start(New ProcessStartInfo("socat", "PTY,link=" & Link & ",raw,echo=0 TCP:127.0.0.1:" & Plc.Port) With {.UseShellExecute = False})
+        Ui.WaitFor(Function() File.Exists(Link), 5)
+        Thread.Sleep(300)
+        Return P
+    End Function
+
+    <Fact>
+    Public Sub DebuggerSwitchesOnAndOffFromMenuF7RadiosAndKeys()
+        WithPlc({"DATA_12"},
+            Sub()
+                Dim Key = Sub(k As Keys) OnMain(Sub(m) GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, {New KeyEventArgs(k)}))
+                Dim F7 = Sub() OnMain(Sub(m) GetType(Form).GetMethod("ProcessCmdKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, {Message.Create(m.Handle, &H100, New IntPtr(Keys.F7), IntPtr.Zero), Keys.F7}))
+                Dim IsOn = Sub(State As Boolean)
+                               OnMain(Sub(m)
+                                        Assert.Equal(State, FlgStartDebug)
+                                        Assert.Equal(State, m.rbDebugON.Checked)
+                                        Assert.Equal(If(State, "DEBUG = ON", "DEBUG = OFF"), m.tsmAccendiSpegniDebug.Text)
+                                    End Sub)
+                               If State Then Ui.WaitFor(Function() Plc.Device.History().Count > 0, 5)
+                               Plc.Device.ClearHistory()
+                           End Sub
+                OnMain(Sub(m) m.rbRemoto.PerformClick())
+                OnMain(Sub(m) m.tsmAccendiSpegniDebug.PerformClick()) : IsOn(True)
+                OnMain(Sub(m) m.tsmAccendiSpegniDebug.PerformClick()) : IsOn(False)
+                F7() : IsOn(True)
+                F7() : IsOn(False)
+                OnMain(Sub(m) m.rbDebugON.PerformClick()) : IsOn(True)
+                OnMain(Sub(m) m.rbDebugOFF.PerformClick()) : IsOn(False)
+                Key(Keys.Control Or Keys.Shift Or Keys.D) : IsOn(True)
+                Key(Keys.Control Or Keys.Shift Or Keys.D) : IsOn(False)
+                Assert.Empty(Ui.TakeMessages())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WatchListFollowsTheControllerAndWritesOverSerialThenRemoto()
+        WithPlc({"DATA_12", "TIMER_05", "COUNTER_03", "FLAG_17", "FLAG_16", "INP_02", "OUT_01", "SYS_20", "RTF_33 TIMER WORD_WIDE"},
+            Sub()
+                Mem.Data(12) = 1234 : Mem.Data(TIM_ADDR + 5) = 200 : Mem.Data(CNT_ADDR + 3) = 7
+                Mem.Data(FLAG_ADDR + 1) = 2 : Mem.Data(INP_ADDR) = 4 : Mem.Data(OUT_ADDR) = &HFFFD
+                Mem.Data(SYS_ADDR + 1) = 16 : Mem.Data(4002) = 2
+                Dim Line As Process = SerialLine()
+                Try
+                    OnMain(Sub(m) m.rbDebugON.PerformClick())
+                    Shows("1234", "200", "7", "1", "0", "1", "0", "1", "00:01")
+                    Assert.Equal(1, Plc.ConnectionCount)
+                    Mem.Data(12) = 99 : Mem.Data(FLAG_ADDR + 1) = 1
+                    Shows("99", Nothing, Nothing, "0", "1")
+                    WriteFromGrid(0, "4321")
+                    Ui.WaitFor(Function() Mem.Data(12) = 4321, 5)
+                    Shows("4321")
+                    Assert.Contains(Plc.Device.History(), Function(x) x.Request = ChrW(2) & "00D000C10E1" & ChrW(4) & "52" & ChrW(3))
+                    OnMain(Sub(m) m.rbDebugOFF.PerformClick())
+                    OnMain(Sub(m)
+                             m.rbRemoto.PerformClick()
+                             m.rbDebugON.PerformClick()
+                         End Sub)
+                    Assert.Equal(2, Plc.ConnectionCount)
+                    Mem.Data(CNT_ADDR + 3) = 8
+                    Shows("4321", "200", "8")
+                    WriteFromGrid(0, "777")
+                    Ui.WaitFor(Function() Mem.Data(12) = 777, 12)
+                    Shows("777")
+                    ' FLOAT reads two words; the bits come from the raw 32-bit value.
+                    Mem.Data(12) = &H3FC0 : Mem.Data(13) = 0 : Mem.Data(FLAG_ADDR + 2) = 3
+                    OnMain(Sub(m) m.rbFloatingPoint.PerformClick())
+                    Shows("1.5", Nothing, Nothing, "1", "1")
+                    Assert.Empty(Ui.TakeMessages())
+                Finally
+                    Line.Kill()
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EepromViewInWordLongHexDecAndFloat()
+        WithPlc({"DATA_12"},
+            Sub()
+                For i As Integer = 0 To 3 : Mem.Eeprom(i) = CUShort(i + 1) : Next
+                OnMain(Sub(m)
+                         m.rbRemoto.PerformClick()
+                         m.rbEEprom.PerformClick()
+                         Assert.Equal("EEPROM_1023", ElencoDebug(1023).Indirizzo)
+                         m.rbDebugON.PerformClick()
+                     End Sub)
+                Shows("1", "2", "3", "4")
+                OnMain(Sub(m) m.rbLong.PerformClick())
+                Assert.Equal("EEPROM_02", Ui.Run(Function() ElencoDebug(1).Indirizzo))
+                Shows("65538", "196612")
+                OnMain(Sub(m) m.tsmHEX.PerformClick())
+                Shows("00010002", "00030004")
+                OnMain(Sub(m) m.tsmDEC.PerformClick())
+                Shows("65538")
+                Mem.Eeprom(0) = &H3FC0 : Mem.Eeprom(1) = 0 : Mem.Eeprom(2) = &HC049 : Mem.Eeprom(3) = &HFDB
+                OnMain(Sub(m) m.rbFloatingPoint.PerformClick())
+                Shows("1.5", "-3.141593")
+                Assert.True(Plc.Device.History().All(Function(x) x.Request(3) = "e"c))
+                Assert.Empty(Ui.TakeMessages())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LogFileHoldsThePolledValues()
+        Dim OldLog As String = S.PathFileLog
+        Dim Log As String = Path.GetTempFileName()
+        Try
+            WithPlc({"DATA_12", "FLAG_17"},
+                Sub()
+                    Mem.Data(12) = 1234 : Mem.Data(FLAG_ADDR + 1) = 2
+                    OnMain(Sub(m)
+                             S.PathFileLog = Log
+                             m.rbRemoto.PerformClick()
+                             m.chkScriviFileLog.Checked = True
+                             Assert.True(Ui.Forms.frmDebug.chkScriviFileLog.Checked)
+                             m.rbDebugON.PerformClick()
+                         End Sub)
+                    Shows("1234", "1")
+                    Thread.Sleep(500)
+                    OnMain(Sub(m) m.rbDebugOFF.PerformClick())
+                End Sub)
+            Dim Lines As String() = File.ReadAllLines(Log)
+            Assert.Contains(ResourcesLang(27), Lines(0))
+            Assert.Matches("^\d\d:\d\d:\d\d,\d0 s ; +DATA_12 ; .* ; +1234$", Lines(1))
+            Assert.Matches("^\d\d:\d\d:\d\d,\d0 s ; +FLAG_17 ; .* ; +1$", Lines(2))
+            Assert.True(Lines.Length >= 5)
+        Finally
+            S.PathFileLog = OldLog
+            S.Save()
+            File.Delete(Log)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExpandedWindowShowsTheSameValuesAndWrites()
+        WithPlc({"DATA_12", "DATA_13"},
+            Sub()
+                Mem.Data(12) = 1234 : Mem.Data(13) = 5
+                OnMain(Sub(m)
+                         m.rbRemoto.PerformClick()
+                         m.rbDebugON.PerformClick()
+                     End Sub)
+                Shows("1234", "5")
+                Dim Seen As String = Nothing
+                Ui.OnDialog(Function(f)
+                                Dim d = TryCast(f, ValriLin.frmDebug)
+                                If d Is Nothing OrElse CStr(d.dgvDebugger(5, 1).Value) <> "5" Then Return False
+                                Seen = CStr(d.dgvDebugger(5, 0).Value)
+                                Ui.OnDialog(Function(r) Answer(r, "42"))
+                                Ui.OnDialog(Function(x)
+                                                If Mem.Data(13) <> 42 OrElse CStr(d.dgvDebugger(5, 1).Value) <> "42" Then Return False
+                                                d.btnChiudi.PerformClick()
+                                                Return True
+                                            End Function)
+                                d.BeginInvoke(Sub() ClickCell(d.dgvDebugger, 6, 1))
+                                Return True
+                            End Function)
+                OnMain(Sub(m) m.btnExpand.PerformClick())
+                Assert.Equal("1234", Seen)
+                Assert.Equal(42, CInt(Mem.Data(13)))
+                Shows("1234", "42")
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HarmlessMistakesGiveTheProgramsOwnMessages()
+        WithPlc({"DATA_12"},
+            Sub()
+                ' Writing while the debugger is off.
+                Ui.AnswerMessage(DialogResult.OK)
+                OnMain(Sub(m) ClickCell(m.dgvDebugger, 6, 0))
+                Assert.Equal({ResourcesLang(82) & ": " & ResourcesLang(81)}, Ui.TakeMessages().Select(Function(x) x.Substring(0, x.LastIndexOf("#"))))
+                ' A controller that does not answer: the row reads "Read Error" in red.
+                Plc.Device.Address = 9
+                Dim Line As Process = SerialLine()
+                Try
+                    OnMain(Sub(m) m.rbDebugON.PerformClick())
+                    Shows("Read Error")
+                    OnMain(Sub(m) Assert.Equal(Drawing.Color.Red, m.dgvDebugger(5, 0).Style.BackColor))
+                    OnMain(Sub(m) m.rbDebugOFF.PerformClick())
+                Finally
+                    Line.Kill()
+                End Try
+                ' No controller at the Remoto address: the connection error is shown.
+                Plc.Stop()
+                Ui.AnswerMessage(DialogResult.OK)
+                OnMain(Sub(m)
+                         m.rbRemoto.PerformClick()
+                         m.rbDebugON.PerformClick()
+                         Assert.False(FlgStartDebug)
+                     End Sub)
+                Assert.Single(Ui.TakeMessages(), Function(x) x.StartsWith("Errore: "))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FramesCarryTheChecksumOfTheirBody()
+        Assert.Equal("F9", CalcolaCheck("01d000C01"))
+        Assert.Equal("EC", CalcolaCheck("01e000501"))
+        Assert.Equal("56", CalcolaCheck("01D000C04D2" & ChrW(4)))
+        Assert.Equal("00", CalcolaCheck("A"))
+    End Sub
+
+    <Fact>
+    Public Sub OperandsMapToTheirWordAddress()
+        Dim Map = Function(a As String) CheckIdVarFromAddress(a)
+        Assert.Equal("12", Map("DATA_12"))
+        Assert.Equal("7", Map("EEPROM_7"))
+        Assert.Equal("02000006", Map("FLASH_02000006"))
+        Assert.Equal((TIM_ADDR + 5).ToString(), Map("TIMER_05"))
+        Assert.Equal((CNT_ADDR + 3).ToString(), Map("COUNTER_03"))
+        Assert.Equal((FLAG_ADDR + 2).ToString(), Map("FLAG_37"))
+        Assert.Equal((SYS_ADDR + 1).ToString(), Map("SYS_16"))
+        Assert.Equal((INP_ADDR + 1).ToString(), Map("INP_31"))
+        Assert.Equal(OUT_ADDR.ToString(), Map("OUT_15"))
+        Assert.Equal("4002", Map("RTF_33"))
+        Assert.Equal("0", Map("KEY_03"))
+    End Sub
+
+    <Fact>
+    Public Sub FloatsAreBigEndianSingles()
+        Assert.Equal(1.5, Long_To_FloatingPoint("3FC00000"))
+        Assert.Equal(-3.141593, Long_To_FloatingPoint("C0490FDB"))
+        Assert.Equal(0.0, Long_To_FloatingPoint("0"))
+    End Sub
+
+    <Fact>
+    Public Sub RepliesAreParsedAndPlc4SwapsLongHalves()
+        Dim OldPlc As Integer = S.Plc, OldPort As String = S.IP_Port
+        Plc.Start(0)
+        Try
+            Ui.Run(Sub()
+                       S.IP_Port = Plc.Port.ToString()
+                       ConnessioneRemota(False)
+                       FlgDebugRemoto = True
+                       Mem.Data(12) = &H1234 : Mem.Data(13) = &H5678
+                       Assert.Equal("1234", Ui.Forms.frmDebug.ReadAddress("12", "WORD_WIDE"))
+                       Assert.Equal("12345678", Ui.Forms.frmDebug.ReadAddress("12", "LONG_WIDE"))
+                       ' A refusal (past the end of DATA) is a read error.
+                       Assert.Equal("Read Error", Ui.Forms.frmDebug.ReadAddress("65535", "LONG_WIDE"))
+                       Assert.True(FlgErrorDebug)
+                       S.Plc = 4
+                       Assert.Equal("56781234", Ui.Forms.frmDebug.ReadAddress("12", "LONG_WIDE"))
+                       Assert.Equal("Write OK", Ui.Forms.frmDebug.WriteAddress("DATA_20", "LONG_WIDE", &HAABBCCDDL))
+                       Assert.Equal({&HCCDD, &HAABB}, {CInt(Mem.Data(20)), CInt(Mem.Data(21))})
+                       S.Plc = OldPlc
+                       Flg_Memory = 1
+                       Assert.Equal("Write OK", Ui.Forms.frmDebug.WriteAddress("EEPROM_5", "WORD_WIDE", 300))
+                       Assert.Equal(300, CInt(Mem.Eeprom(5)))
+                       Flg_Memory = 2
+                       Mem.FlashWord(&H2000006) = &HBEEF
+                       Assert.Equal("BEEF", Ui.Forms.frmDebug.ReadAddress("02000006", "WORD_WIDE"))
+                   End Sub)
+            Dim Sent As String() = Plc.Device.History().Select(Function(x) x.Request).ToArray()
+            Assert.Equal(ChrW(2) & "00d000C01F8" & ChrW(3), Sent(0))
+            Assert.Equal(ChrW(2) & "00q0200000601BA" & ChrW(3), Sent(Sent.Length - 1))
+        Finally
+            Ui.Run(Sub()
+                       S.Plc = OldPlc
+                       Flg_Memory = 0
+                       FlgDebugRemoto = False
+                       ClientSocket.Close()
+                       ClientSocket = Nothing
+                       S.IP_Port = OldPort
+                       S.Save()
+                   End Sub)
+            Plc.Stop()
+        End Try
+    End Sub
+
+End Class
