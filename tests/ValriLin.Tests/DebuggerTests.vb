@@ -67,6 +67,11 @@ Public Class DebuggerTests
                        Function(i) Texts(i) Is Nothing OrElse CStr(Ui.Forms.frmMain.dgvDebugger(5, i).Value) = Texts(i)), 10)
     End Sub
 
+    ' A menu shortcut key pressed in the main window.
+    Private Shared Sub Shortcut(k As Keys)
+        OnMain(Sub(m) GetType(Form).GetMethod("ProcessCmdKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, {Message.Create(m.Handle, &H100, New IntPtr(k), IntPtr.Zero), k}))
+    End Sub
+
     ' A click on a grid cell, as the grid raises it.
     Private Shared Sub ClickCell(Grid As DataGridView, Col As Integer, Row As Integer)
         GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Col, Row)})
@@ -102,7 +107,6 @@ Public Class DebuggerTests
         WithPlc({"DATA_12"},
             Sub()
                 Dim Key = Sub(k As Keys) OnMain(Sub(m) GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, {New KeyEventArgs(k)}))
-                Dim F7 = Sub() OnMain(Sub(m) GetType(Form).GetMethod("ProcessCmdKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, {Message.Create(m.Handle, &H100, New IntPtr(Keys.F7), IntPtr.Zero), Keys.F7}))
                 Dim IsOn = Sub(State As Boolean)
                                OnMain(Sub(m)
                                         Assert.Equal(State, FlgStartDebug)
@@ -115,8 +119,8 @@ Public Class DebuggerTests
                 OnMain(Sub(m) m.rbRemoto.PerformClick())
                 OnMain(Sub(m) m.tsmAccendiSpegniDebug.PerformClick()) : IsOn(True)
                 OnMain(Sub(m) m.tsmAccendiSpegniDebug.PerformClick()) : IsOn(False)
-                F7() : IsOn(True)
-                F7() : IsOn(False)
+                Shortcut(Keys.F7) : IsOn(True)
+                Shortcut(Keys.F7) : IsOn(False)
                 OnMain(Sub(m) m.rbDebugON.PerformClick()) : IsOn(True)
                 OnMain(Sub(m) m.rbDebugOFF.PerformClick()) : IsOn(False)
                 Key(Keys.Control Or Keys.Shift Or Keys.D) : IsOn(True)
@@ -233,6 +237,7 @@ Public Class DebuggerTests
                          m.rbDebugON.PerformClick()
                      End Sub)
                 Shows("1234", "5")
+                ' F6 (Debug > Espandi): the same values, and a write from the expanded grid.
                 Dim Seen As String = Nothing
                 Ui.OnDialog(Function(f)
                                 Dim d = TryCast(f, ValriLin.frmDebug)
@@ -247,10 +252,19 @@ Public Class DebuggerTests
                                 d.BeginInvoke(Sub() ClickCell(d.dgvDebugger, 6, 1))
                                 Return True
                             End Function)
-                OnMain(Sub(m) m.btnExpand.PerformClick())
+                Shortcut(Keys.F6)
                 Assert.Equal("1234", Seen)
                 Assert.Equal(42, CInt(Mem.Data(13)))
-                Shows("1234", "42")
+                ' The Espandi button: the expanded grid follows a change in the controller.
+                Mem.Data(12) = 4
+                Ui.OnDialog(Function(f)
+                                Dim d = TryCast(f, ValriLin.frmDebug)
+                                If d Is Nothing OrElse CStr(d.dgvDebugger(5, 0).Value) <> "4" Then Return False
+                                d.btnChiudi.PerformClick()
+                                Return True
+                            End Function)
+                OnMain(Sub(m) m.btnExpand.PerformClick())
+                Shows("4", "42")
             End Sub)
     End Sub
 
