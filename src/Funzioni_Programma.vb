@@ -1681,7 +1681,7 @@ Module Funzioni_Programma
                 If StrVar.Indirizzo.StartsWith("DATA") Then frmMain.rbDATA.Checked = True
                 If StrVar.Dimensione.StartsWith("FLOAT") Then
                     frmMain.rbFloatingPoint.Checked = True
-                ElseIf StrVar.Dimensione.StartsWith("FLOAT") Then
+                ElseIf StrVar.Dimensione.StartsWith("LONG") Then
                     frmMain.rbLong.Checked = True
                 Else
                     frmMain.rbWord.Checked = True

@@ -162,10 +162,6 @@ Partial Public Class frmDebug
         rbEEprom.Checked = CBool(Flg_Memory = 1)
         rbQuadFlash.Checked = CBool(Flg_Memory = 2)
 
-        rbWord.Checked = CBool(Flg_Dimension = 0)
-        rbLong.Checked = CBool(Flg_Dimension = 1)
-        rbFloatingPoint.Checked = CBool(Flg_Dimension = 2)
-
         ' Ini_Addr is kept across Cambio_Memoria and restored afterwards, so reopening the window
         ' keeps the start address in use. Flg_Memory is first set outside 0..2 before the call.
         Dim tmp As Integer = Ini_Addr
@@ -173,6 +169,11 @@ Partial Public Class frmDebug
         Call Cambio_Memoria()
         Ini_Addr = tmp
         txtIniAddr.Text = Ini_Addr
+
+        ' Set after Cambio_Memoria, which ticks WORD for the EEPROM and flash views.
+        rbWord.Checked = CBool(Flg_Dimension = 0)
+        rbLong.Checked = CBool(Flg_Dimension = 1)
+        rbFloatingPoint.Checked = CBool(Flg_Dimension = 2)
 
         AggiornaElencoDebug(dgvDebugger, 0)
 

@@ -348,13 +348,13 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Sub
 
         Protected Overrides Sub OnCheckedChanged(e As EventArgs)
-            ' The check set first makes this button (or the next one) its CheckedButton and unchecks
-            ' the others; only then is CheckedChanged raised. It may also refuse the change.
+            ' The check set may refuse the change; a newly checked button raises CheckedChanged
+            ' before the set unchecks the others and makes it its CheckedButton.
             Dim raise As Boolean = True
             If CheckSetOwner IsNot Nothing Then raise = CheckSetOwner.ButtonCheckedChanging(Me)
             ApplyPalette()
             If raise Then MyBase.OnCheckedChanged(e)
-            If CheckSetOwner IsNot Nothing Then CheckSetOwner.ButtonCheckedDone()
+            If CheckSetOwner IsNot Nothing Then CheckSetOwner.ButtonCheckedDone(Me)
         End Sub
     End Class
 

@@ -175,19 +175,20 @@ Namespace ComponentFactory.Krypton.Toolkit
             End If
         End Sub
 
-        ''' <summary>Makes btn the checked button: CheckedButton first, then the others are
-        ''' unchecked, then btn is checked (each raising its CheckedChanged).</summary>
+        ''' <summary>Makes btn the checked button as the toolkit does: the others are unchecked
+        ''' first (CheckedButton is still the old one while they raise CheckedChanged), then
+        ''' CheckedButton is set, then btn is checked.</summary>
         Private Sub MoveTo(btn As KryptonCheckButton)
-            If btn IsNot _checked Then
-                _checked = btn
-                _pending = True
-            End If
             Dim wasUpdating As Boolean = _updating
             _updating = True
             Try
                 For Each b As KryptonCheckButton In New List(Of KryptonCheckButton)(CheckButtons)
                     If b IsNot btn AndAlso b.Checked Then b.Checked = False
                 Next
+                If btn IsNot _checked Then
+                    _checked = btn
+                    _pending = True
+                End If
                 If btn IsNot Nothing AndAlso Not btn.Checked Then btn.Checked = True
             Finally
                 _updating = wasUpdating
@@ -206,10 +207,9 @@ Namespace ComponentFactory.Krypton.Toolkit
         Friend Function ButtonCheckedChanging(btn As KryptonCheckButton) As Boolean
             If _reverting Then Return False
             If _updating Then Return True
-            If btn.Checked Then
-                If btn IsNot _checked Then MoveTo(btn)
-                Return True
-            End If
+            ' A newly checked button raises its own CheckedChanged first; the set follows in
+            ' ButtonCheckedDone, as the toolkit's set handler comes after the form's handlers.
+            If btn.Checked Then Return True
             If btn Is _checked Then
                 ' The checked button of the set stays checked.
                 _reverting = True
@@ -224,8 +224,10 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Function
 
         ''' <summary>Called by a button of the set after it raised CheckedChanged.</summary>
-        Friend Sub ButtonCheckedDone()
-            If Not _reverting Then RaisePending()
+        Friend Sub ButtonCheckedDone(btn As KryptonCheckButton)
+            If _reverting Then Return
+            If Not _updating AndAlso btn.Checked AndAlso btn IsNot _checked Then MoveTo(btn)
+            RaisePending()
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
