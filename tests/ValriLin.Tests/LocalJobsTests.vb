@@ -6,7 +6,6 @@ Public Class LocalJobsTests
     Implements IDisposable
     Private Shared ReadOnly NP As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
     Private Shared ReadOnly S As ValriLin.My.MySettings = ValriLin.My.MySettings.Default
-
     Private Shared ReadOnly Temp As String = Path.Combine(Path.GetTempPath(), "issue6-list.deb")
 
     Public Sub New()
@@ -34,11 +33,10 @@ Public Class LocalJobsTests
     Private Shared Sub Open(Job As Action, Dialog As Form)
         Thread.Sleep(300) ' lets the modal loop of a window just closed end first
         M.BeginInvoke(Job)
-        Try
-            Ui.WaitFor(Function() Dialog.Visible, 10)
-        Catch ex As TimeoutException
-            Throw New TimeoutException(Dialog.Name & " not shown; messages: " & Msgs(), ex)
-        End Try
+        Ui.WaitFor(Function() Dialog.Visible, 10)
+    End Sub
+    Private Shared Sub Gone(Dialog As Form)
+        Gone(Dialog)
     End Sub
 
     Private Shared Sub Raise(c As Control, Name As String, e As EventArgs)
@@ -127,7 +125,7 @@ Public Class LocalJobsTests
             Assert.Equal("", Bit.dgvEditorSimbolico(1, 2).Value)
             Bit.btnOK.PerformClick()
         End Sub)
-        Ui.WaitFor(Function() Not Bit.Visible)
+        Gone(Bit)
         ' Locked, the grid and Salva are off; unlocked, Salva stores the names.
         Ans(DialogResult.OK)
         R(Sub()
@@ -138,7 +136,7 @@ Public Class LocalJobsTests
             Ed.chkBloccoSimbolici.Checked = True
             Ed.btnOK.PerformClick()
         End Sub)
-        Ui.WaitFor(Function() Not Ed.Visible)
+        Gone(Ed)
         Assert.Contains("Operazione completata", Msgs())
         R(Sub()
             Assert.Equal({"Motore", "Motore pompa", "A1", "MOTORE"}, {Op("DATA_00").Simbolico, Op("DATA_00").Commento, Op("DATA_02").Simbolico, IdSimbolico(0)})
@@ -151,7 +149,7 @@ Public Class LocalJobsTests
             ClickCell(Ed.dgvEditorSimbolico, 3, 0)
             Ed.btnAnnulla.PerformClick()
         End Sub)
-        Ui.WaitFor(Function() Not Ed.Visible)
+        Gone(Ed)
         R(Sub()
             Assert.Equal("", Op("DATA_05").Simbolico)
             Assert.False(ElencoBIT_DATA.ContainsKey("DATA_00"))
@@ -248,7 +246,7 @@ Public Class LocalJobsTests
             Var.txtIndirizzoVar.Text = "07"
             Var.btnOK.PerformClick()
         End Sub)
-        Ui.WaitFor(Function() Not Var.Visible)
+        Gone(Var)
         R(Sub()
             Dim v = ElencoDebug(1)
             Assert.Equal({"TIMER_07", "TIMER", "LONG_WIDE"}, {v.Indirizzo, v.Tipo, v.Dimensione})
@@ -350,7 +348,7 @@ Public Class LocalJobsTests
                 Opz.rbCPU_ARM.Checked = True : Opz.chk1024DATA.Checked = True
                 Opz.btnOK.PerformClick()
             End Sub)
-            Ui.WaitFor(Function() Not Opz.Visible)
+            Gone(Opz)
             R(Sub() Assert.Equal({If(Answer = DialogResult.Yes, 4, 0), 2106}, {S.Plc, CInt(S.IP_Port)}))
         Next
         R(Sub()
@@ -390,7 +388,7 @@ Public Class LocalJobsTests
             Assert.Contains("Città", Info.TextBoxDescription.Text)
             Info.OKButton.PerformClick()
         End Sub)
-        Ui.WaitFor(Function() Not Info.Visible)
+        Gone(Info)
     End Sub
 
     <Fact>
@@ -479,7 +477,7 @@ Public Class LocalJobsTests
                 Assert.Equal(If(Tipo = "INT", "65531", "65535"), Risposta)
                 ElencoDebug(0).Tipo = "WORD"
             End Sub)
-            Ui.WaitFor(Function() Not Ri.Visible)
+            Gone(Ri)
         Next
         R(Sub() Ri.rbDEC.Checked = True)
     End Sub
