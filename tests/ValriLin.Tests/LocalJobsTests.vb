@@ -36,7 +36,7 @@ Public Class LocalJobsTests
         Ui.WaitFor(Function() Dialog.Visible, 10)
     End Sub
     Private Shared Sub Gone(Dialog As Form)
-        Gone(Dialog)
+        Ui.WaitFor(Function() Not Dialog.Visible)
     End Sub
 
     Private Shared Sub Raise(c As Control, Name As String, e As EventArgs)
