@@ -518,8 +518,9 @@ Module Funzioni_Programma
     ''' </summary>
     Public Sub SettingPort(ByVal SetBaud As Int32)
 
+        ' A port left open by the caller is closed before it is replaced, so the new one can open.
+        If ComRS232 IsNot Nothing AndAlso ComRS232.IsOpen Then ComRS232.Close()
         ComRS232 = New SerialPort
-        If ComRS232.IsOpen Then ComRS232.Close()
 
         ' PortaComPC is zero-based, so setting 0 gives COM1.
         ComRS232.PortName = "COM" & (My.Settings.PortaComPC + 1).ToString

@@ -154,6 +154,9 @@ Partial Public Class frmDebug
                 End Select
 
                 ComRS232.Open()
+                ' The descriptors are read through ReadAddress on this serial port, whatever link an
+                ' earlier job left in FlgDebugRemoto.
+                FlgDebugRemoto = False
 
                 CorrectRead = True
 
@@ -489,6 +492,8 @@ Partial Public Class frmDebug
     Private Sub Cambio_Memoria()
         Dim index As Integer
         If rbDATA.Checked = True AndAlso Flg_Memory <> 0 Then
+            ' Set first: an empty list leaves this branch early, and the area must still be DATA.
+            Flg_Memory = 0
             chkDATA.Visible = True
             chkALL.Visible = True
             btnAggiorna.Visible = False
@@ -535,7 +540,6 @@ Partial Public Class frmDebug
                     ElencoDebug(index).Indirizzo = "DATA" + Separatore + index.ToString.PadLeft(2, "0")
                 Next
             End If
-            Flg_Memory = 0
         ElseIf rbEEprom.Checked = True AndAlso Flg_Memory <> 1 Then
             chkDATA.Visible = False
             chkALL.Visible = False

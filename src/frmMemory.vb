@@ -313,7 +313,9 @@ Public Class frmMemory
                             If (rbQuadFlash.Checked = True) Then
                                 FileWriter.WriteLine("LONG " + Hex((AddrBase + (K * 4))).PadLeft(8, "0"c) + "[hex]= " + sAnswerMCU.Substring(1 + (K * 8), 8) + " h")
                             Else
-                                FileWriter.WriteLine("LONG " + (AddrBase + K).ToString.PadLeft(5, "0"c) + "[dec]= " + sAnswerMCU.Substring(1 + (K * 8), 8) + " h")
+                                ' The frame address counts words, so halving it gives the long address of
+                                ' the first of the 4 longs; for "0018" the lines are numbered 12 to 15.
+                                FileWriter.WriteLine("LONG " + (Convert.ToInt32(sTmp.Substring(4, 4), 16) \ 2 + K).ToString.PadLeft(5, "0"c) + "[dec]= " + sAnswerMCU.Substring(1 + (K * 8), 8) + " h")
                             End If
                         Next
 

@@ -240,7 +240,7 @@ Public Class frmShowConfEth
             Next
 
             If (Not FuncReturn) Then
-                MessageBox.Show(ResourcesLang(187) & vbCrLf & ResourcesLang(22), ResourcesLang(1282), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show(ResourcesLang(187) & vbCrLf & ResourcesLang(22), ResourcesLang(186), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
         Catch ex As Exception
@@ -269,10 +269,10 @@ Public Class frmShowConfEth
                 ' Cleared first because OpenSerialPort does nothing while FlgDebugRemoto is set.
                 FlgDebugRemoto = False
                 OpenSerialPort()
-                frmDebug.WriteAddress("DATA.124", "WORD_WIDE", Risp_ETH(0))
-                frmDebug.WriteAddress("DATA.125", "WORD_WIDE", Risp_ETH(1))
-                frmDebug.WriteAddress("DATA.126", "WORD_WIDE", Risp_ETH(2))
-                frmDebug.WriteAddress("DATA.127", "WORD_WIDE", Risp_ETH(3))
+                frmDebug.WriteAddress("DATA" & Separatore & "124", "WORD_WIDE", Risp_ETH(0))
+                frmDebug.WriteAddress("DATA" & Separatore & "125", "WORD_WIDE", Risp_ETH(1))
+                frmDebug.WriteAddress("DATA" & Separatore & "126", "WORD_WIDE", Risp_ETH(2))
+                frmDebug.WriteAddress("DATA" & Separatore & "127", "WORD_WIDE", Risp_ETH(3))
 
                 ' Reading back refreshes both the labels and ValConfEth after the write; if the
                 ' read fails the form closes.
@@ -305,10 +305,10 @@ Public Class frmShowConfEth
             If (Risposta <> String.Empty) Then
                 FlgDebugRemoto = False
                 OpenSerialPort()
-                frmDebug.WriteAddress("DATA.128", "WORD_WIDE", Risp_ETH(0))
-                frmDebug.WriteAddress("DATA.129", "WORD_WIDE", Risp_ETH(1))
-                frmDebug.WriteAddress("DATA.130", "WORD_WIDE", Risp_ETH(2))
-                frmDebug.WriteAddress("DATA.131", "WORD_WIDE", Risp_ETH(3))
+                frmDebug.WriteAddress("DATA" & Separatore & "128", "WORD_WIDE", Risp_ETH(0))
+                frmDebug.WriteAddress("DATA" & Separatore & "129", "WORD_WIDE", Risp_ETH(1))
+                frmDebug.WriteAddress("DATA" & Separatore & "130", "WORD_WIDE", Risp_ETH(2))
+                frmDebug.WriteAddress("DATA" & Separatore & "131", "WORD_WIDE", Risp_ETH(3))
 
                 If (Not LeggiConfigurazione()) Then
                     Me.Close()
@@ -337,10 +337,10 @@ Public Class frmShowConfEth
             If (Risposta <> String.Empty) Then
                 FlgDebugRemoto = False
                 OpenSerialPort()
-                frmDebug.WriteAddress("DATA.136", "WORD_WIDE", Risp_ETH(0))
-                frmDebug.WriteAddress("DATA.137", "WORD_WIDE", Risp_ETH(1))
-                frmDebug.WriteAddress("DATA.138", "WORD_WIDE", Risp_ETH(2))
-                frmDebug.WriteAddress("DATA.139", "WORD_WIDE", Risp_ETH(3))
+                frmDebug.WriteAddress("DATA" & Separatore & "136", "WORD_WIDE", Risp_ETH(0))
+                frmDebug.WriteAddress("DATA" & Separatore & "137", "WORD_WIDE", Risp_ETH(1))
+                frmDebug.WriteAddress("DATA" & Separatore & "138", "WORD_WIDE", Risp_ETH(2))
+                frmDebug.WriteAddress("DATA" & Separatore & "139", "WORD_WIDE", Risp_ETH(3))
 
                 If (Not LeggiConfigurazione()) Then
                     Me.Close()
@@ -369,10 +369,10 @@ Public Class frmShowConfEth
             If (Risposta <> String.Empty) Then
                 FlgDebugRemoto = False
                 OpenSerialPort()
-                frmDebug.WriteAddress("DATA.140", "WORD_WIDE", Risp_ETH(0))
-                frmDebug.WriteAddress("DATA.141", "WORD_WIDE", Risp_ETH(1))
-                frmDebug.WriteAddress("DATA.142", "WORD_WIDE", Risp_ETH(2))
-                frmDebug.WriteAddress("DATA.143", "WORD_WIDE", Risp_ETH(3))
+                frmDebug.WriteAddress("DATA" & Separatore & "140", "WORD_WIDE", Risp_ETH(0))
+                frmDebug.WriteAddress("DATA" & Separatore & "141", "WORD_WIDE", Risp_ETH(1))
+                frmDebug.WriteAddress("DATA" & Separatore & "142", "WORD_WIDE", Risp_ETH(2))
+                frmDebug.WriteAddress("DATA" & Separatore & "143", "WORD_WIDE", Risp_ETH(3))
 
                 If (Not LeggiConfigurazione()) Then
                     Me.Close()
@@ -404,7 +404,7 @@ Public Class frmShowConfEth
             If (Risposta <> String.Empty) Then
                 FlgDebugRemoto = False
                 OpenSerialPort()
-                frmDebug.WriteAddress("DATA.144", "WORD_WIDE", CLng(Risposta))
+                frmDebug.WriteAddress("DATA" & Separatore & "144", "WORD_WIDE", CLng(Risposta))
 
                 If (Not LeggiConfigurazione()) Then
                     Me.Close()
@@ -435,7 +435,7 @@ Public Class frmShowConfEth
             If (Risposta <> String.Empty) Then
                 FlgDebugRemoto = False
                 OpenSerialPort()
-                frmDebug.WriteAddress("DATA.145", "WORD_WIDE", CLng(Risposta))
+                frmDebug.WriteAddress("DATA" & Separatore & "145", "WORD_WIDE", CLng(Risposta))
 
                 If (Not LeggiConfigurazione()) Then
                     Me.Close()
