@@ -141,6 +141,8 @@ Partial Public Class frmMain
         ' Flg_Memory holds 0 DATA, 1 EEPROM, 2 flash. Each branch runs only when the memory
         ' actually changes.
         If rbDATA.Checked AndAlso Variabili_Costanti.Flg_Memory <> 0 Then
+            ' Set first: an empty list leaves this branch early, and the area must still be DATA.
+            Flg_Memory = 0
             chkDATA.Visible = True : chkALL.Visible = True : btnAggiorna.Visible = False
             lblIniAddr.Visible = False : txtIniAddr.Visible = False : txtIniAddr.Text = "0"
             If CheckSetDebug.CheckedButton.Tag.ToString = "DATA" Then
@@ -168,7 +170,6 @@ Partial Public Class frmMain
                     ElencoDebug(j).Indirizzo = "DATA" & Separatore & j.ToString.PadLeft(2, CChar("0"))
                 Next
             End If
-            Flg_Memory = 0
         ElseIf rbEEprom.Checked AndAlso Variabili_Costanti.Flg_Memory <> 1 Then
             chkDATA.Visible = False : chkALL.Visible = False
             btnAggiungiDebug.Enabled = False : btnCancellaDebug.Enabled = False

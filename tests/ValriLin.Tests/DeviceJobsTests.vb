@@ -1,0 +1,384 @@
+Imports System.Diagnostics
+Imports System.Net
+Imports System.Net.Sockets
+Imports ValriLin.Variabili_Costanti
+Imports Settings = ValriLin.My.MySettings
+
+''' <summary>
+''' For one test class: the controller stand-in on a free port (the Remoto link), the serial line
+''' COM&lt;PortaComPC+1&gt; in the current folder joined to it by socat, and a controller that
+''' refuses every frame, to which the line can be joined instead.
+''' </summary>
+Public Class DeviceLine
+    Implements IDisposable
+
+    Public ReadOnly Server As New Global.Plc.PlcServer()
+    Public ReadOnly Refuser As New TcpListener(IPAddress.Loopback, 0)
+    Private Socat As Process
+    Private ReadOnly OldPort As String
+
+    Public Sub New()
+        Ui.Start()
+        Server.Start(0)
+        Refuser.Start()
+        Dim T As New Thread(AddressOf Refuse) With {.IsBackground = True}
+        T.Start()
+        OldPort = Ui.Run(Function() Settings.Default.IP_Port)
+        Ui.Run(Sub() Settings.Default.IP_Port = Server.Port.ToString())
+        LinkTo(Server.Port)
+    End Sub
+
+    ' Answers every frame with STX SI "0F" ETX.
+    Private Sub Refuse()
+        Try
+            Do
+                Using C = Refuser.AcceptTcpClient(), S = C.GetStream()
+                    Dim B As Integer = S.ReadByte()
+                    Do While B >= 0
+                        If B = 3 Then S.Write(New Byte() {2, 15, 48, 70, 3}, 0, 5)
+                        B = S.ReadByte()
+                    Loop
+                End Using
+            Loop
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Sub LinkTo(ByVal Port As Integer)
+        Kill()
+        Dim Link As String = Path.Combine(Environment.CurrentDirectory, "COM" & (Settings.Default.PortaComPC + 1).ToString())
+        File.Delete(Link)
+        Socat = Process.Start(New ProcessStartInfo("socat", "PTY,link=" & Link & ",raw,echo=0 TCP:127.0.0.1:" & Port.ToString()) With {.UseShellExecute = False})
+        Dim Limit As Date = Now.AddSeconds(10)
+        Do Until File.Exists(Link) OrElse Now > Limit
+            Thread.Sleep(50)
+        Loop
+        Thread.Sleep(300)
+    End Sub
+
+    Public Sub Refusing(ByVal Job As Action)
+        LinkTo(CType(Refuser.LocalEndpoint, IPEndPoint).Port)
+        Try
+            Job()
+        Finally
+            LinkTo(Server.Port)
+        End Try
+    End Sub
+
+    Private Sub Kill()
+        If Socat Is Nothing Then Exit Sub
+        If Not Socat.HasExited Then Socat.Kill()
+        Socat.WaitForExit()
+        Socat = Nothing
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Kill()
+        Server.Stop()
+        Refuser.Stop()
+        Ui.Run(Sub() Settings.Default.IP_Port = OldPort)
+    End Sub
+End Class
+
+''' <summary>The jobs that talk to the controller, started from their menu entries and buttons.</summary>
+Public Class DeviceJobsTests
+    Implements IClassFixture(Of DeviceLine)
+
+    Private ReadOnly Line As DeviceLine
+    Private ReadOnly Mem As Global.Plc.PlcMemory
+    Private ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "devicejobs-" & Guid.NewGuid().ToString("N"))
+
+    Public Sub New(ByVal Line As DeviceLine)
+        Ui.Start()
+        Me.Line = Line
+        Mem = Line.Server.Memory
+        Mem.Clear()
+        Line.Server.Device.ClearHistory()
+        Directory.CreateDirectory(Dir)
+    End Sub
+
+#Region "Helpers"
+    ''' <summary>Starts a job as the user does and answers its dialogs in order; returns "caption: text" of its messages.</summary>
+    Private Shared Function Job(ByVal Start As Action, ByVal ParamArray Steps As Func(Of Form, Boolean)()) As List(Of String)
+        Ui.TakeMessages()
+        For Each S In Steps
+            Ui.OnDialog(S)
+        Next
+        Dim Done As Boolean
+        Ui.Run(Sub() Ui.Forms.frmMain.BeginInvoke(Sub()
+                                                       Try
+                                                           Start()
+                                                       Finally
+                                                           Done = True
+                                                       End Try
+                                                   End Sub))
+        Ui.WaitFor(Function() Done, 90)
+        Return Ui.TakeMessages().Select(Function(m) m.Substring(0, m.LastIndexOf("#"c))).ToList()
+    End Function
+
+    ''' <summary>A step on the open form of type T; the action runs once the step is taken.</summary>
+    Private Shared Function Upon(Of T As Form)(ByVal Act As Action(Of T)) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If Not TypeOf f Is T Then Return False
+                   f.BeginInvoke(Sub() Act(DirectCast(f, T)))
+                   Return True
+               End Function
+    End Function
+
+    Private Shared Function Answer(ByVal Result As DialogResult) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If Not Ui.IsMessageBox(f) Then Return False
+                   f.DialogResult = Result
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>Types the name into the open or save file dialog and confirms it.</summary>
+    Private Shared Function FileName(ByVal Name As String) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If f.GetType().Name <> "DialogForm" Then Return False
+                   All(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Name
+                   f.BeginInvoke(Sub() DirectCast(f.AcceptButton, Button).PerformClick())
+                   Return True
+               End Function
+    End Function
+
+    Private Shared Function All(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(All(x)))
+    End Function
+
+    Private Shared Function L(ByVal Id As Integer) As String
+        Return ResourcesLang(Id)
+    End Function
+
+    ''' <summary>Opens Leggi or Scrivi Memoria over the chosen link, takes the steps and leaves with Esci.</summary>
+    Private Shared Function Memory(ByVal Read As Boolean, ByVal Remote As Boolean, ByVal ParamArray Steps As Func(Of Form, Boolean)()) As List(Of String)
+        Ui.Run(Sub() If Remote Then Ui.Forms.frmMain.rbRemoto.Checked = True)
+        Try
+            Return Job(Sub() Call If(Read, Ui.Forms.frmMain.tsmLeggiMemoria, Ui.Forms.frmMain.tsmScriviMemoria).PerformClick(), Steps.Concat({Upon(Of frmMemory)(Sub(m) m.btnEsci.PerformClick())}).ToArray())
+        Finally
+            Ui.Run(Sub() Ui.Forms.frmMain.rbSeriale.Checked = True)
+        End Try
+    End Function
+
+    ''' <summary>Chooses area and unit, types the range and presses Start.</summary>
+    Private Shared Function Range(ByVal Area As Func(Of frmMemory, RadioButton), ByVal Unit As Func(Of frmMemory, RadioButton), ByVal Ini As Integer, ByVal Fin As Integer) As Func(Of Form, Boolean)
+        Return Upon(Of frmMemory)(Sub(m)
+                                      Area(m).Checked = True
+                                      Unit(m).PerformClick()
+                                      m.txtAddrIniziale.Text = Ini.ToString()
+                                      m.txtAddrFinale.Text = Fin.ToString()
+                                      m.btnStart.PerformClick()
+                                  End Sub)
+    End Function
+
+    Private Function Requests() As List(Of String)
+        Return Line.Server.Device.History().Select(Function(h) h.Request.Substring(1, h.Request.Length - 4)).ToList()
+    End Function
+
+    Private Function Words(ByVal Area As UShort(), ByVal First As Integer, ByVal Count As Integer) As IEnumerable(Of UShort)
+        Return Area.Skip(First).Take(Count)
+    End Function
+#End Region
+
+    <Fact>
+    Public Sub MemoryReadDumpsTheStandInMemoryOverBothLinks()
+        For w As Integer = 0 To 40
+            Mem.Data(w) = CUShort(w * 257 + 1) : Mem.Eeprom(w) = CUShort(&HA000 + w)
+        Next
+        For b As Integer = 0 To 63
+            Mem.Flash(b) = CByte(b * 3)
+        Next
+        Dim Fw As String = Path.Combine(Dir, "dw.txt"), Fb As String = Path.Combine(Dir, "qb.txt"), Fl As String = Path.Combine(Dir, "el.txt")
+        Dim Serial = Memory(True, False,
+                            Range(Function(m) m.rbDATA, Function(m) m.rbWORD, 8, 32), FileName(Fw), Answer(DialogResult.OK),
+                            Range(Function(m) m.rbQuadFlash, Function(m) m.rbBYTE, 16, 48), FileName(Fb), Answer(DialogResult.OK),
+                            Range(Function(m) m.rbDATA, Function(m) m.rbWORD, 16, 8), Answer(DialogResult.OK))
+        Dim Remote = Memory(True, True, Range(Function(m) m.rbEEprom, Function(m) m.rbLONG, 4, 12), FileName(Fl), Answer(DialogResult.OK))
+
+        Assert.Equal({L(176) & ": " & L(87), L(176) & ": " & L(87), L(176) & ": " & L(164)}, Serial)
+        Assert.Equal({L(176) & ": " & L(87)}, Remote)
+        ' One request of 8 words per block of 16 bytes: word address = block * 8, flash byte address = 0x2000000 + block * 16.
+        Assert.Equal({"00d000808", "00d001008", "00d001808", "00q0200001008", "00q0200002008", "00e000808", "00e001008"}, Requests())
+        Dim Tail = {"", "END"}
+        Assert.Equal({"DATA - WORD", ""}.Concat(Enumerable.Range(8, 24).Select(Function(w) "WORD " & w.ToString("00000") & "[dec]= " & Mem.Data(w).ToString("X4") & " h")).Concat(Tail), File.ReadAllLines(Fw).Skip(1))
+        Assert.Equal({"QUAD_FLASH - BYTE", ""}.Concat(Enumerable.Range(16, 32).Select(Function(b) "BYTE " & (&H2000000 + b).ToString("X8") & "[hex]= " & Mem.Flash(b).ToString("X2") & " h")).Concat(Tail), File.ReadAllLines(Fb).Skip(1))
+        Assert.Equal({"EEPROM - LONG", ""}.Concat(Enumerable.Range(4, 8).Select(Function(k) "LONG " & k.ToString("00000") & "[dec]= " & Mem.Eeprom(2 * k).ToString("X4") & Mem.Eeprom(2 * k + 1).ToString("X4") & " h")).Concat(Tail), File.ReadAllLines(Fl).Skip(1))
+        Assert.StartsWith("Date: ", File.ReadAllLines(Fw)(0))
+    End Sub
+
+    <Fact>
+    Public Sub MemoryWriteStoresTheFileInTheStandInOverBothLinks()
+        Dim Fw As String = Path.Combine(Dir, "w.txt"), Fb As String = Path.Combine(Dir, "b.txt")
+        File.WriteAllLines(Fw, {"Date: x", "DATA - WORD", ""}.Concat(Enumerable.Range(16, 16).Select(Function(w) "WORD " & w.ToString("00000") & "[dec]= " & (&H1000 + w).ToString("X4") & " h")).Concat({"", "END"}))
+        File.WriteAllLines(Fb, {"Date: x", "EEPROM - BYTE", ""}.Concat(Enumerable.Range(32, 32).Select(Function(b) "BYTE " & b.ToString("00000") & "[dec]= " & (b + 1).ToString("x2") & " h")).Concat({"", "END"}))
+        Dim Serial = Memory(False, False,
+                            Range(Function(m) m.rbDATA, Function(m) m.rbWORD, 16, 32), FileName(Fw), Answer(DialogResult.OK),
+                            Range(Function(m) m.rbEEprom, Function(m) m.rbLONG, 0, 8), FileName(Fb), Answer(DialogResult.OK))
+        Dim Remote = Memory(False, True, Range(Function(m) m.rbEEprom, Function(m) m.rbBYTE, 32, 64), FileName(Fb), Answer(DialogResult.OK))
+
+        Assert.Equal({L(177) & ": " & L(87), L(177) & ": " & L(185)}, Serial)
+        Assert.Equal({L(177) & ": " & L(87)}, Remote)
+        Assert.Equal(Enumerable.Range(16, 16).Select(Function(w) CUShort(&H1000 + w)), Words(Mem.Data, 16, 16))
+        Assert.Equal(Enumerable.Range(16, 16).Select(Function(w) CUShort((2 * w + 1) * 256 + 2 * w + 2)), Words(Mem.Eeprom, 16, 16))
+        Assert.Equal(Enumerable.Repeat(CUShort(0), 16), Words(Mem.Eeprom, 0, 16))
+    End Sub
+
+    <Fact>
+    Public Sub EthernetConfigurationShowsAndWritesTheStandInSettings()
+        Mem.LoadSeedText("D 124 = 192 168 1 120 255 255 255 0" & vbLf & "D 136 = 192 168 1 1 192 168 1 10 25 80 2 0 18 52 86 120")
+        ' The port prompt reads the debugger row it would write for: the list holds one variable.
+        ElencoDebug.Add(New StrutturaVarDebug) : IdWrite = ElencoDebug.Count - 1
+        Dim Seen As New List(Of String)
+        Try
+            Dim Msgs = Job(Sub() Ui.Forms.frmMain.tsmShowConfEth.PerformClick(),
+                           Upon(Of frmShowConfEth)(Sub(f)
+                                                       Seen.AddRange({f.lblValIPAddress.Text, f.lblValSubnetMask.Text, f.lblValGateway.Text, f.lblValSTMPServer.Text, f.lblValSTMPPort.Text, f.lblValHTTPDPort.Text, f.lblValMACAddress.Text})
+                                                       f.btnModifica_IP.PerformClick()
+                                                   End Sub),
+                           Upon(Of frmIP_Address)(Sub(f)
+                                                      f.txtIPAddr0.Text = "10" : f.txtIPAddr1.Text = "0" : f.txtIPAddr2.Text = "0" : f.txtIPAddr3.Text = "7"
+                                                      f.btnOK.PerformClick()
+                                                  End Sub),
+                           Upon(Of frmShowConfEth)(Sub(f)
+                                                       Seen.Add(f.lblValIPAddress.Text)
+                                                       f.btnModifica_HTTPDPort.PerformClick()
+                                                   End Sub),
+                           Upon(Of frmRichiesta)(Sub(f)
+                                                     f.txtRisposta.Text = "8080"
+                                                     f.btnOK.PerformClick()
+                                                 End Sub),
+                           Upon(Of frmShowConfEth)(Sub(f)
+                                                       Seen.Add(f.lblValHTTPDPort.Text)
+                                                       f.btnAnnulla.PerformClick()
+                                                   End Sub))
+            Assert.Empty(Msgs)
+        Finally
+            ElencoDebug.RemoveAt(ElencoDebug.Count - 1) : IdWrite = 0
+        End Try
+        Assert.Equal({"= 192.168.  1.120", "= 255.255.255.  0", "= 192.168.  1.  1", "= 192.168.  1. 10", "= 25", "= 80", "=   2.  0. 18. 52. 86.120",
+                      "=  10.  0.  0.  7", "= 8080"}, Seen)
+        Assert.Equal(New UShort() {10, 0, 0, 7}, Words(Mem.Data, 124, 4))
+        Assert.Equal(8080, Mem.Data(145))
+        ' A refused read gives the read error under the dialog's title.
+        Line.Refusing(Sub() Assert.Equal({L(186) & ": " & L(187) & vbCrLf & L(22)}, Job(Sub() Ui.Forms.frmMain.tsmShowConfEth.PerformClick(), Answer(DialogResult.OK))))
+    End Sub
+
+    <Fact>
+    Public Sub EthernetModeShowsAndWritesTheModeThenResets()
+        Mem.Eeprom(6) = 1
+        Dim Seen As New List(Of String)
+        Dim Msgs = Job(Sub() Ui.Forms.frmMain.tsmModeEth.PerformClick(),
+                       Upon(Of frmModeEth)(Sub(f)
+                                               Seen.Add(f.Controls.Find("lblTitolo", True)(0).Text)
+                                               f.btnWebServer.PerformClick()
+                                           End Sub),
+                       Answer(DialogResult.OK),
+                       Upon(Of frmModeEth)(Sub(f)
+                                               Seen.Add(f.Controls.Find("lblTitolo", True)(0).Text)
+                                               f.btnChiudi.PerformClick()
+                                           End Sub))
+        Assert.Equal({L(152) & " " & L(154), L(152) & " " & L(155)}, Seen)
+        Assert.Equal({L(152) & " " & L(155) & ": " & L(87)}, Msgs)
+        Assert.Equal(2, Mem.Eeprom(6))
+        Assert.Equal(1, Mem.ResetCount)
+        Line.Refusing(Sub() Assert.Equal({L(148) & ": " & L(156)}, Job(Sub() Ui.Forms.frmMain.tsmModeEth.PerformClick(), Answer(DialogResult.OK))))
+    End Sub
+
+    <Fact>
+    Public Sub DateAndTimeOfThePcReachTheStandIn()
+        Dim Item As Action = Sub() Ui.Forms.frmMain.tsmImpostaDataOra.PerformClick()
+        Assert.Equal({L(96) & ": " & L(95)}, Job(Item, Answer(DialogResult.No)))
+        Assert.Empty(Requests())
+        Dim Msgs = Job(Item, Answer(DialogResult.Yes), Answer(DialogResult.OK))
+        Assert.Equal({L(96) & ": " & L(95), L(96) & ": " & L(97)}, Msgs)
+        Assert.Equal(1, Mem.ClockSetCount)
+        Assert.InRange((Now - Mem.ClockTime.Value).TotalSeconds, -1, 10)
+        ' Plc 0 numbers the weekday from Monday = 0 to Sunday = 6.
+        Assert.Equal((CInt(Now.DayOfWeek) + 6) Mod 7, Mem.ClockWeekday)
+        Line.Refusing(Sub() Assert.Equal(L(96) & ": " & L(98), Job(Item, Answer(DialogResult.Yes), Answer(DialogResult.OK)).Last()))
+    End Sub
+
+    <Fact>
+    Public Sub SetDefaultWritesTheSixteenEepromWordsAndResets()
+        For w As Integer = 0 To 16
+            Mem.Eeprom(w) = 7
+        Next
+        Dim Item As Action = Sub() Ui.Forms.frmMain.tsmSetDefault.PerformClick()
+        Dim Msgs = Job(Item, Answer(DialogResult.OK), Answer(DialogResult.Yes), Answer(DialogResult.OK))
+        Assert.Equal(L(118) & ": " & L(87), Msgs.Last())
+        Assert.Equal(Enumerable.Repeat(CUShort(&HFFFF), 16), Words(Mem.Eeprom, 0, 16))
+        Assert.Equal(7, Mem.Eeprom(16))
+        Assert.Equal(1, Mem.ResetCount)
+        Line.Refusing(Sub() Assert.Equal(L(118) & ": " & L(125), Job(Item, Answer(DialogResult.OK), Answer(DialogResult.Yes), Answer(DialogResult.OK)).Last()))
+    End Sub
+
+    <Fact>
+    Public Sub LogDownloadWritesOneCsvPerLogArea()
+        ' Descriptors at DATA 372 + 4i (first column, last column, offset, words); records from EEPROM StartLogAddr.
+        Mem.LoadSeedText("D 372 = 5 7 0 18" & vbLf & "D 376 = 0 0 0 0 10 11 0 10" & vbLf &
+                         "E 2000 = 2024 0x0C12 0x0E05 101 102 65535" & vbLf & "E 2006 = 2024 0x0C13 0x0800 7 8 9" & vbLf &
+                         "E 2012 = 2024 0x0D01 0x0800 1 2 3" & vbLf & "E 2018 = 2025 0x0301 0x173B 4 5 2025 0x0302 0 6 7")
+        Dim Csv As String = Path.Combine(Dir, "LogFile.csv")
+        Dim Msgs = Job(Sub() Ui.Forms.frmMain.btnExpand.PerformClick(),
+                       Upon(Of frmDebug)(Sub(f) f.btnDownloadLog.PerformClick()), Answer(DialogResult.Yes), FileName(Csv), Answer(DialogResult.OK),
+                       Upon(Of frmDebug)(Sub(f) f.btnChiudi.PerformClick()))
+        Assert.Equal({L(69) & " " & L(70) & ": " & L(84), L(69) & " " & L(70) & ": " & L(87)}, Msgs)
+        ' Month and day, hour and minute share a word; values are unsigned; a log ends at its word count or at the first invalid date (month 13).
+        Assert.Equal({"TIME,DATA,DATA 05,DATA 06,DATA 07", "14:05,18 / 12 / 2024,101,102,65535", "08:00,19 / 12 / 2024,7,8,9"}, File.ReadAllLines(Path.Combine(Dir, "LogFile_1.csv")))
+        Assert.Equal({"TIME,DATA,DATA 10,DATA 11", "23:59,01 / 03 / 2025,4,5", "00:00,02 / 03 / 2025,6,7"}, File.ReadAllLines(Path.Combine(Dir, "LogFile_3.csv")))
+        Assert.Equal(2, Directory.GetFiles(Dir).Length)
+        Line.Refusing(Sub() Assert.Equal(L(69) & " " & L(70) & ": " & L(88), Job(Sub() Ui.Forms.frmMain.btnExpand.PerformClick(),
+                      Upon(Of frmDebug)(Sub(f) f.btnDownloadLog.PerformClick()), Answer(DialogResult.Yes), FileName(Csv), Answer(DialogResult.OK),
+                      Upon(Of frmDebug)(Sub(f) f.btnChiudi.PerformClick())).Last()))
+    End Sub
+
+    ' Rules the jobs rest on.
+
+    <Fact>
+    Public Sub DumpWrittenBackRestoresTheSameWordsInLongAndByteUnits()
+        For w As Integer = 0 To 63
+            Mem.Data(w) = CUShort((w * 4099 + 17) And &HFFFF)
+        Next
+        Dim Fl As String = Path.Combine(Dir, "l.txt"), Fb As String = Path.Combine(Dir, "b.txt")
+        Memory(True, False, Range(Function(m) m.rbDATA, Function(m) m.rbLONG, 4, 12), FileName(Fl), Answer(DialogResult.OK),
+               Range(Function(m) m.rbDATA, Function(m) m.rbBYTE, 64, 96), FileName(Fb), Answer(DialogResult.OK))
+        Dim Msgs = Memory(False, True, Range(Function(m) m.rbEEprom, Function(m) m.rbLONG, 4, 12), FileName(Fl), Answer(DialogResult.OK),
+                          Range(Function(m) m.rbEEprom, Function(m) m.rbBYTE, 64, 96), FileName(Fb), Answer(DialogResult.OK))
+        Assert.Equal({L(177) & ": " & L(87), L(177) & ": " & L(87)}, Msgs)
+        Assert.Equal(Words(Mem.Data, 8, 16), Words(Mem.Eeprom, 8, 16))
+        Assert.Equal(Words(Mem.Data, 32, 16), Words(Mem.Eeprom, 32, 16))
+        Assert.Equal(Enumerable.Repeat(CUShort(0), 8), Words(Mem.Eeprom, 24, 8))
+    End Sub
+
+    <Fact>
+    Public Sub SettingPortClosesThePortItReplaces()
+        Ui.Run(Sub()
+                   ValriLin.Funzioni_Programma.SettingPort(19200)
+                   ComRS232.Open()
+                   Dim Old As IO.Ports.SerialPort = ComRS232
+                   ValriLin.Funzioni_Programma.SettingPort(19200)
+                   Assert.False(Old.IsOpen)
+                   ComRS232.Open()
+                   Assert.True(ComRS232.IsOpen)
+                   ValriLin.Funzioni_Programma.ChiudiCom()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClockOfOtherPlcTypesIsSevenWritesOfDayZeroMonthYearHourMinuteSecond()
+        Ui.Run(Sub() Settings.Default.Plc = 1)
+        Try
+            Dim Msgs = Job(Sub() Ui.Forms.frmMain.tsmImpostaDataOra.PerformClick(), Answer(DialogResult.Yes), Answer(DialogResult.OK))
+            Assert.Equal(L(96) & ": " & L(97), Msgs.Last())
+        Finally
+            Ui.Run(Sub() Settings.Default.Plc = 0)
+        End Try
+        Dim D = Mem.Data
+        Assert.Equal(0, D(32))
+        Assert.InRange((Now - New Date(D(34), D(33), D(31), D(35), D(36), D(37))).TotalSeconds, -1, 15)
+        ' Words 001F to 0025, one frame each, the values in lower-case hex.
+        Assert.Equal(Enumerable.Range(0, 7).Select(Function(i) "00D" & (31 + i).ToString("X4") & CInt(D(31 + i)).ToString("x4") & ChrW(4)), Requests())
+    End Sub
+
+End Class
