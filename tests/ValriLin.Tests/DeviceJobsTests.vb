@@ -3,12 +3,9 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports ValriLin.Variabili_Costanti
 Imports Settings = ValriLin.My.MySettings
+Imports FP = ValriLin.Funzioni_Programma
 
-''' <summary>
-''' For one test class: the controller stand-in on a free port (the Remoto link), the serial line
-''' COM&lt;PortaComPC+1&gt; in the current folder joined to it by socat, and a controller that
-''' refuses every frame, to which the line can be joined instead.
-''' </summary>
+''' <summary>The stand-in on a free port, the serial line joined to it by socat, and a controller refusing every frame.</summary>
 Public Class DeviceLine
     Implements IDisposable
 
@@ -21,8 +18,7 @@ Public Class DeviceLine
         Ui.Start()
         Server.Start(0)
         Refuser.Start()
-        Dim T As New Thread(AddressOf Refuse) With {.IsBackground = True}
-        T.Start()
+        Call New Thread(AddressOf Refuse) With {.IsBackground = True}.Start()
         OldPort = Ui.Run(Function() Settings.Default.IP_Port)
         Ui.Run(Sub() Settings.Default.IP_Port = Server.Port.ToString())
         LinkTo(Server.Port)
@@ -44,7 +40,7 @@ Public Class DeviceLine
         End Try
     End Sub
 
-    Public Sub LinkTo(ByVal Port As Integer)
+    Public Sub LinkTo(Port As Integer)
         Kill()
         Dim Link As String = Path.Combine(Environment.CurrentDirectory, "COM" & (Settings.Default.PortaComPC + 1).ToString())
         File.Delete(Link)
@@ -56,7 +52,7 @@ Public Class DeviceLine
         Thread.Sleep(300)
     End Sub
 
-    Public Sub Refusing(ByVal Job As Action)
+    Public Sub Refusing(Job As Action)
         LinkTo(CType(Refuser.LocalEndpoint, IPEndPoint).Port)
         Try
             Job()
@@ -88,7 +84,7 @@ Public Class DeviceJobsTests
     Private ReadOnly Mem As Global.Plc.PlcMemory
     Private ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "devicejobs-" & Guid.NewGuid().ToString("N"))
 
-    Public Sub New(ByVal Line As DeviceLine)
+    Public Sub New(Line As DeviceLine)
         Ui.Start()
         Me.Line = Line
         Mem = Line.Server.Memory
@@ -99,7 +95,7 @@ Public Class DeviceJobsTests
 
 #Region "Helpers"
     ''' <summary>Starts a job as the user does and answers its dialogs in order; returns "caption: text" of its messages.</summary>
-    Private Shared Function Job(ByVal Start As Action, ByVal ParamArray Steps As Func(Of Form, Boolean)()) As List(Of String)
+    Private Shared Function Job(Start As Action, ParamArray Steps As Func(Of Form, Boolean)()) As List(Of String)
         Ui.TakeMessages()
         For Each S In Steps
             Ui.OnDialog(S)
@@ -117,7 +113,7 @@ Public Class DeviceJobsTests
     End Function
 
     ''' <summary>A step on the open form of type T; the action runs once the step is taken.</summary>
-    Private Shared Function Upon(Of T As Form)(ByVal Act As Action(Of T)) As Func(Of Form, Boolean)
+    Private Shared Function Upon(Of T As Form)(Act As Action(Of T)) As Func(Of Form, Boolean)
         Return Function(f)
                    If Not TypeOf f Is T Then Return False
                    f.BeginInvoke(Sub() Act(DirectCast(f, T)))
@@ -125,7 +121,7 @@ Public Class DeviceJobsTests
                End Function
     End Function
 
-    Private Shared Function Answer(ByVal Result As DialogResult) As Func(Of Form, Boolean)
+    Private Shared Function Answer(Result As DialogResult) As Func(Of Form, Boolean)
         Return Function(f)
                    If Not Ui.IsMessageBox(f) Then Return False
                    f.DialogResult = Result
@@ -134,7 +130,7 @@ Public Class DeviceJobsTests
     End Function
 
     ''' <summary>Types the name into the open or save file dialog and confirms it.</summary>
-    Private Shared Function FileName(ByVal Name As String) As Func(Of Form, Boolean)
+    Private Shared Function FileName(Name As String) As Func(Of Form, Boolean)
         Return Function(f)
                    If f.GetType().Name <> "DialogForm" Then Return False
                    All(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Name
@@ -143,16 +139,22 @@ Public Class DeviceJobsTests
                End Function
     End Function
 
-    Private Shared Function All(ByVal c As Control) As IEnumerable(Of Control)
+    Private Shared Function All(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(All(x)))
     End Function
 
-    Private Shared Function L(ByVal Id As Integer) As String
+    Private Shared ReadOnly Ok As Func(Of Form, Boolean) = Answer(DialogResult.OK), Yes As Func(Of Form, Boolean) = Answer(DialogResult.Yes), No As Func(Of Form, Boolean) = Answer(DialogResult.No)
+
+    Private Shared Function L(Id As Integer) As String
         Return ResourcesLang(Id)
     End Function
 
+    Private Shared Function M(Caption As Integer, Text As Integer) As String
+        Return L(Caption) & ": " & L(Text)
+    End Function
+
     ''' <summary>Opens Leggi or Scrivi Memoria over the chosen link, takes the steps and leaves with Esci.</summary>
-    Private Shared Function Memory(ByVal Read As Boolean, ByVal Remote As Boolean, ByVal ParamArray Steps As Func(Of Form, Boolean)()) As List(Of String)
+    Private Shared Function Memory(Read As Boolean, Remote As Boolean, ParamArray Steps As Func(Of Form, Boolean)()) As List(Of String)
         Ui.Run(Sub() If Remote Then Ui.Forms.frmMain.rbRemoto.Checked = True)
         Try
             Return Job(Sub() Call If(Read, Ui.Forms.frmMain.tsmLeggiMemoria, Ui.Forms.frmMain.tsmScriviMemoria).PerformClick(), Steps.Concat({Upon(Of frmMemory)(Sub(m) m.btnEsci.PerformClick())}).ToArray())
@@ -162,10 +164,10 @@ Public Class DeviceJobsTests
     End Function
 
     ''' <summary>Chooses area and unit, types the range and presses Start.</summary>
-    Private Shared Function Range(ByVal Area As Func(Of frmMemory, RadioButton), ByVal Unit As Func(Of frmMemory, RadioButton), ByVal Ini As Integer, ByVal Fin As Integer) As Func(Of Form, Boolean)
+    Private Shared Function Range(Area As String, Unit As String, Ini As Integer, Fin As Integer) As Func(Of Form, Boolean)
         Return Upon(Of frmMemory)(Sub(m)
-                                      Area(m).Checked = True
-                                      Unit(m).PerformClick()
+                                      DirectCast(m.Controls.Find("rb" & Area, True)(0), RadioButton).Checked = True
+                                      DirectCast(m.Controls.Find("rb" & Unit, True)(0), RadioButton).PerformClick()
                                       m.txtAddrIniziale.Text = Ini.ToString()
                                       m.txtAddrFinale.Text = Fin.ToString()
                                       m.btnStart.PerformClick()
@@ -176,49 +178,57 @@ Public Class DeviceJobsTests
         Return Line.Server.Device.History().Select(Function(h) h.Request.Substring(1, h.Request.Length - 4)).ToList()
     End Function
 
-    Private Function Words(ByVal Area As UShort(), ByVal First As Integer, ByVal Count As Integer) As IEnumerable(Of UShort)
+    Private Function F(Name As String) As String
+        Return Path.Combine(Dir, Name)
+    End Function
+
+    ' A dump file after its date line.
+    Private Shared Function Dump(Head As String, Lines As IEnumerable(Of String)) As String()
+        Return {Head, ""}.Concat(Lines).Concat({"", "END"}).ToArray()
+    End Function
+
+    Private Function Words(Area As UShort(), First As Integer, Count As Integer) As IEnumerable(Of UShort)
         Return Area.Skip(First).Take(Count)
     End Function
 #End Region
 
     <Fact>
     Public Sub MemoryReadDumpsTheStandInMemoryOverBothLinks()
-        For w As Integer = 0 To 40
+        For w = 0 To 40
             Mem.Data(w) = CUShort(w * 257 + 1) : Mem.Eeprom(w) = CUShort(&HA000 + w)
         Next
-        For b As Integer = 0 To 63
+        For b = 0 To 63
             Mem.Flash(b) = CByte(b * 3)
         Next
-        Dim Fw As String = Path.Combine(Dir, "dw.txt"), Fb As String = Path.Combine(Dir, "qb.txt"), Fl As String = Path.Combine(Dir, "el.txt")
+        Dim Fw = F("dw.txt"), Fb = F("qb.txt"), Fl = F("el.txt")
         Dim Serial = Memory(True, False,
-                            Range(Function(m) m.rbDATA, Function(m) m.rbWORD, 8, 32), FileName(Fw), Answer(DialogResult.OK),
-                            Range(Function(m) m.rbQuadFlash, Function(m) m.rbBYTE, 16, 48), FileName(Fb), Answer(DialogResult.OK),
-                            Range(Function(m) m.rbDATA, Function(m) m.rbWORD, 16, 8), Answer(DialogResult.OK))
-        Dim Remote = Memory(True, True, Range(Function(m) m.rbEEprom, Function(m) m.rbLONG, 4, 12), FileName(Fl), Answer(DialogResult.OK))
+                            Range("DATA", "WORD", 8, 32), FileName(Fw), Ok,
+                            Range("QuadFlash", "BYTE", 16, 48), FileName(Fb), Ok,
+                            Range("DATA", "WORD", 16, 8), Ok)
+        Dim Remote = Memory(True, True, Range("EEprom", "LONG", 4, 12), FileName(Fl), Ok)
 
-        Assert.Equal({L(176) & ": " & L(87), L(176) & ": " & L(87), L(176) & ": " & L(164)}, Serial)
-        Assert.Equal({L(176) & ": " & L(87)}, Remote)
+        Assert.Equal({M(176, 87), M(176, 87), M(176, 164)}, Serial)
+        Assert.Equal({M(176, 87)}, Remote)
         ' One request of 8 words per block of 16 bytes: word address = block * 8, flash byte address = 0x2000000 + block * 16.
         Assert.Equal({"00d000808", "00d001008", "00d001808", "00q0200001008", "00q0200002008", "00e000808", "00e001008"}, Requests())
-        Dim Tail = {"", "END"}
-        Assert.Equal({"DATA - WORD", ""}.Concat(Enumerable.Range(8, 24).Select(Function(w) "WORD " & w.ToString("00000") & "[dec]= " & Mem.Data(w).ToString("X4") & " h")).Concat(Tail), File.ReadAllLines(Fw).Skip(1))
-        Assert.Equal({"QUAD_FLASH - BYTE", ""}.Concat(Enumerable.Range(16, 32).Select(Function(b) "BYTE " & (&H2000000 + b).ToString("X8") & "[hex]= " & Mem.Flash(b).ToString("X2") & " h")).Concat(Tail), File.ReadAllLines(Fb).Skip(1))
-        Assert.Equal({"EEPROM - LONG", ""}.Concat(Enumerable.Range(4, 8).Select(Function(k) "LONG " & k.ToString("00000") & "[dec]= " & Mem.Eeprom(2 * k).ToString("X4") & Mem.Eeprom(2 * k + 1).ToString("X4") & " h")).Concat(Tail), File.ReadAllLines(Fl).Skip(1))
+        Assert.Equal(Dump("DATA - WORD", Enumerable.Range(8, 24).Select(Function(w) "WORD " & w.ToString("00000") & "[dec]= " & Mem.Data(w).ToString("X4") & " h")), File.ReadAllLines(Fw).Skip(1))
+        Assert.Equal(Dump("QUAD_FLASH - BYTE", Enumerable.Range(16, 32).Select(Function(b) "BYTE " & (&H2000000 + b).ToString("X8") & "[hex]= " & Mem.Flash(b).ToString("X2") & " h")), File.ReadAllLines(Fb).Skip(1))
+        Assert.Equal(Dump("EEPROM - LONG", Enumerable.Range(4, 8).Select(Function(k) "LONG " & k.ToString("00000") & "[dec]= " & Mem.Eeprom(2 * k).ToString("X4") & Mem.Eeprom(2 * k + 1).ToString("X4") & " h")), File.ReadAllLines(Fl).Skip(1))
         Assert.StartsWith("Date: ", File.ReadAllLines(Fw)(0))
     End Sub
 
     <Fact>
     Public Sub MemoryWriteStoresTheFileInTheStandInOverBothLinks()
-        Dim Fw As String = Path.Combine(Dir, "w.txt"), Fb As String = Path.Combine(Dir, "b.txt")
-        File.WriteAllLines(Fw, {"Date: x", "DATA - WORD", ""}.Concat(Enumerable.Range(16, 16).Select(Function(w) "WORD " & w.ToString("00000") & "[dec]= " & (&H1000 + w).ToString("X4") & " h")).Concat({"", "END"}))
-        File.WriteAllLines(Fb, {"Date: x", "EEPROM - BYTE", ""}.Concat(Enumerable.Range(32, 32).Select(Function(b) "BYTE " & b.ToString("00000") & "[dec]= " & (b + 1).ToString("x2") & " h")).Concat({"", "END"}))
+        Dim Fw = F("w.txt"), Fb = F("b.txt")
+        File.WriteAllLines(Fw, {"Date: x"}.Concat(Dump("DATA - WORD", Enumerable.Range(16, 16).Select(Function(w) "WORD " & w.ToString("00000") & "[dec]= " & (&H1000 + w).ToString("X4") & " h"))))
+        File.WriteAllLines(Fb, {"Date: x"}.Concat(Dump("EEPROM - BYTE", Enumerable.Range(32, 32).Select(Function(b) "BYTE " & b.ToString("00000") & "[dec]= " & (b + 1).ToString("x2") & " h"))))
         Dim Serial = Memory(False, False,
-                            Range(Function(m) m.rbDATA, Function(m) m.rbWORD, 16, 32), FileName(Fw), Answer(DialogResult.OK),
-                            Range(Function(m) m.rbEEprom, Function(m) m.rbLONG, 0, 8), FileName(Fb), Answer(DialogResult.OK))
-        Dim Remote = Memory(False, True, Range(Function(m) m.rbEEprom, Function(m) m.rbBYTE, 32, 64), FileName(Fb), Answer(DialogResult.OK))
+                            Range("DATA", "WORD", 16, 32), FileName(Fw), Ok,
+                            Range("EEprom", "LONG", 0, 8), FileName(Fb), Ok)
+        Dim Remote = Memory(False, True, Range("EEprom", "BYTE", 32, 64), FileName(Fb), Ok)
 
-        Assert.Equal({L(177) & ": " & L(87), L(177) & ": " & L(185)}, Serial)
-        Assert.Equal({L(177) & ": " & L(87)}, Remote)
+        Assert.Equal({M(177, 87), M(177, 185)}, Serial)
+        Assert.Equal({M(177, 87)}, Remote)
         Assert.Equal(Enumerable.Range(16, 16).Select(Function(w) CUShort(&H1000 + w)), Words(Mem.Data, 16, 16))
         Assert.Equal(Enumerable.Range(16, 16).Select(Function(w) CUShort((2 * w + 1) * 256 + 2 * w + 2)), Words(Mem.Eeprom, 16, 16))
         Assert.Equal(Enumerable.Repeat(CUShort(0), 16), Words(Mem.Eeprom, 0, 16))
@@ -261,7 +271,7 @@ Public Class DeviceJobsTests
         Assert.Equal(New UShort() {10, 0, 0, 7}, Words(Mem.Data, 124, 4))
         Assert.Equal(8080, Mem.Data(145))
         ' A refused read gives the read error under the dialog's title.
-        Line.Refusing(Sub() Assert.Equal({L(186) & ": " & L(187) & vbCrLf & L(22)}, Job(Sub() Ui.Forms.frmMain.tsmShowConfEth.PerformClick(), Answer(DialogResult.OK))))
+        Line.Refusing(Sub() Assert.Equal({M(186, 187) & vbCrLf & L(22)}, Job(Sub() Ui.Forms.frmMain.tsmShowConfEth.PerformClick(), Ok)))
     End Sub
 
     <Fact>
@@ -273,44 +283,44 @@ Public Class DeviceJobsTests
                                                Seen.Add(f.Controls.Find("lblTitolo", True)(0).Text)
                                                f.btnWebServer.PerformClick()
                                            End Sub),
-                       Answer(DialogResult.OK),
+                       Ok,
                        Upon(Of frmModeEth)(Sub(f)
                                                Seen.Add(f.Controls.Find("lblTitolo", True)(0).Text)
                                                f.btnChiudi.PerformClick()
                                            End Sub))
         Assert.Equal({L(152) & " " & L(154), L(152) & " " & L(155)}, Seen)
-        Assert.Equal({L(152) & " " & L(155) & ": " & L(87)}, Msgs)
+        Assert.Equal({L(152) & " " & M(155, 87)}, Msgs)
         Assert.Equal(2, Mem.Eeprom(6))
         Assert.Equal(1, Mem.ResetCount)
-        Line.Refusing(Sub() Assert.Equal({L(148) & ": " & L(156)}, Job(Sub() Ui.Forms.frmMain.tsmModeEth.PerformClick(), Answer(DialogResult.OK))))
+        Line.Refusing(Sub() Assert.Equal({M(148, 156)}, Job(Sub() Ui.Forms.frmMain.tsmModeEth.PerformClick(), Ok)))
     End Sub
 
     <Fact>
     Public Sub DateAndTimeOfThePcReachTheStandIn()
         Dim Item As Action = Sub() Ui.Forms.frmMain.tsmImpostaDataOra.PerformClick()
-        Assert.Equal({L(96) & ": " & L(95)}, Job(Item, Answer(DialogResult.No)))
+        Assert.Equal({M(96, 95)}, Job(Item, No))
         Assert.Empty(Requests())
-        Dim Msgs = Job(Item, Answer(DialogResult.Yes), Answer(DialogResult.OK))
-        Assert.Equal({L(96) & ": " & L(95), L(96) & ": " & L(97)}, Msgs)
+        Dim Msgs = Job(Item, Yes, Ok)
+        Assert.Equal({M(96, 95), M(96, 97)}, Msgs)
         Assert.Equal(1, Mem.ClockSetCount)
         Assert.InRange((Now - Mem.ClockTime.Value).TotalSeconds, -1, 10)
         ' Plc 0 numbers the weekday from Monday = 0 to Sunday = 6.
         Assert.Equal((CInt(Now.DayOfWeek) + 6) Mod 7, Mem.ClockWeekday)
-        Line.Refusing(Sub() Assert.Equal(L(96) & ": " & L(98), Job(Item, Answer(DialogResult.Yes), Answer(DialogResult.OK)).Last()))
+        Line.Refusing(Sub() Assert.Equal(M(96, 98), Job(Item, Yes, Ok).Last()))
     End Sub
 
     <Fact>
     Public Sub SetDefaultWritesTheSixteenEepromWordsAndResets()
-        For w As Integer = 0 To 16
+        For w = 0 To 16
             Mem.Eeprom(w) = 7
         Next
         Dim Item As Action = Sub() Ui.Forms.frmMain.tsmSetDefault.PerformClick()
-        Dim Msgs = Job(Item, Answer(DialogResult.OK), Answer(DialogResult.Yes), Answer(DialogResult.OK))
-        Assert.Equal(L(118) & ": " & L(87), Msgs.Last())
+        Dim Msgs = Job(Item, Ok, Yes, Ok)
+        Assert.Equal(M(118, 87), Msgs.Last())
         Assert.Equal(Enumerable.Repeat(CUShort(&HFFFF), 16), Words(Mem.Eeprom, 0, 16))
         Assert.Equal(7, Mem.Eeprom(16))
         Assert.Equal(1, Mem.ResetCount)
-        Line.Refusing(Sub() Assert.Equal(L(118) & ": " & L(125), Job(Item, Answer(DialogResult.OK), Answer(DialogResult.Yes), Answer(DialogResult.OK)).Last()))
+        Line.Refusing(Sub() Assert.Equal(M(118, 125), Job(Item, Ok, Yes, Ok).Last()))
     End Sub
 
     <Fact>
@@ -319,33 +329,32 @@ Public Class DeviceJobsTests
         Mem.LoadSeedText("D 372 = 5 7 0 18" & vbLf & "D 376 = 0 0 0 0 10 11 0 10" & vbLf &
                          "E 2000 = 2024 0x0C12 0x0E05 101 102 65535" & vbLf & "E 2006 = 2024 0x0C13 0x0800 7 8 9" & vbLf &
                          "E 2012 = 2024 0x0D01 0x0800 1 2 3" & vbLf & "E 2018 = 2025 0x0301 0x173B 4 5 2025 0x0302 0 6 7")
-        Dim Csv As String = Path.Combine(Dir, "LogFile.csv")
-        Dim Msgs = Job(Sub() Ui.Forms.frmMain.btnExpand.PerformClick(),
-                       Upon(Of frmDebug)(Sub(f) f.btnDownloadLog.PerformClick()), Answer(DialogResult.Yes), FileName(Csv), Answer(DialogResult.OK),
-                       Upon(Of frmDebug)(Sub(f) f.btnChiudi.PerformClick()))
-        Assert.Equal({L(69) & " " & L(70) & ": " & L(84), L(69) & " " & L(70) & ": " & L(87)}, Msgs)
+        Dim Csv = F("LogFile.csv")
+        FlgDebugRemoto = True ' as a memory job over Remoto leaves it
+        Dim Expand As Action = Sub() Ui.Forms.frmMain.btnExpand.PerformClick()
+        Dim Steps = {Upon(Of frmDebug)(Sub(f) f.btnDownloadLog.PerformClick()), Yes, FileName(Csv), Ok, Upon(Of frmDebug)(Sub(f) f.btnChiudi.PerformClick())}
+        Dim Msgs = Job(Expand, Steps)
+        Assert.Equal({L(69) & " " & M(70, 84), L(69) & " " & M(70, 87)}, Msgs)
         ' Month and day, hour and minute share a word; values are unsigned; a log ends at its word count or at the first invalid date (month 13).
-        Assert.Equal({"TIME,DATA,DATA 05,DATA 06,DATA 07", "14:05,18 / 12 / 2024,101,102,65535", "08:00,19 / 12 / 2024,7,8,9"}, File.ReadAllLines(Path.Combine(Dir, "LogFile_1.csv")))
-        Assert.Equal({"TIME,DATA,DATA 10,DATA 11", "23:59,01 / 03 / 2025,4,5", "00:00,02 / 03 / 2025,6,7"}, File.ReadAllLines(Path.Combine(Dir, "LogFile_3.csv")))
+        Assert.Equal({"TIME,DATA,DATA 05,DATA 06,DATA 07", "14:05,18 / 12 / 2024,101,102,65535", "08:00,19 / 12 / 2024,7,8,9"}, File.ReadAllLines(F("LogFile_1.csv")))
+        Assert.Equal({"TIME,DATA,DATA 10,DATA 11", "23:59,01 / 03 / 2025,4,5", "00:00,02 / 03 / 2025,6,7"}, File.ReadAllLines(F("LogFile_3.csv")))
         Assert.Equal(2, Directory.GetFiles(Dir).Length)
-        Line.Refusing(Sub() Assert.Equal(L(69) & " " & L(70) & ": " & L(88), Job(Sub() Ui.Forms.frmMain.btnExpand.PerformClick(),
-                      Upon(Of frmDebug)(Sub(f) f.btnDownloadLog.PerformClick()), Answer(DialogResult.Yes), FileName(Csv), Answer(DialogResult.OK),
-                      Upon(Of frmDebug)(Sub(f) f.btnChiudi.PerformClick())).Last()))
+        Line.Refusing(Sub() Assert.Equal(L(69) & " " & M(70, 88), Job(Expand, Steps).Last()))
     End Sub
 
     ' Rules the jobs rest on.
 
     <Fact>
     Public Sub DumpWrittenBackRestoresTheSameWordsInLongAndByteUnits()
-        For w As Integer = 0 To 63
+        For w = 0 To 63
             Mem.Data(w) = CUShort((w * 4099 + 17) And &HFFFF)
         Next
-        Dim Fl As String = Path.Combine(Dir, "l.txt"), Fb As String = Path.Combine(Dir, "b.txt")
-        Memory(True, False, Range(Function(m) m.rbDATA, Function(m) m.rbLONG, 4, 12), FileName(Fl), Answer(DialogResult.OK),
-               Range(Function(m) m.rbDATA, Function(m) m.rbBYTE, 64, 96), FileName(Fb), Answer(DialogResult.OK))
-        Dim Msgs = Memory(False, True, Range(Function(m) m.rbEEprom, Function(m) m.rbLONG, 4, 12), FileName(Fl), Answer(DialogResult.OK),
-                          Range(Function(m) m.rbEEprom, Function(m) m.rbBYTE, 64, 96), FileName(Fb), Answer(DialogResult.OK))
-        Assert.Equal({L(177) & ": " & L(87), L(177) & ": " & L(87)}, Msgs)
+        Dim Fl = F("l.txt"), Fb = F("b.txt")
+        Memory(True, False, Range("DATA", "LONG", 4, 12), FileName(Fl), Ok,
+               Range("DATA", "BYTE", 64, 96), FileName(Fb), Ok)
+        Dim Msgs = Memory(False, True, Range("EEprom", "LONG", 4, 12), FileName(Fl), Ok,
+                          Range("EEprom", "BYTE", 64, 96), FileName(Fb), Ok)
+        Assert.Equal({M(177, 87), M(177, 87)}, Msgs)
         Assert.Equal(Words(Mem.Data, 8, 16), Words(Mem.Eeprom, 8, 16))
         Assert.Equal(Words(Mem.Data, 32, 16), Words(Mem.Eeprom, 32, 16))
         Assert.Equal(Enumerable.Repeat(CUShort(0), 8), Words(Mem.Eeprom, 24, 8))
@@ -354,14 +363,14 @@ Public Class DeviceJobsTests
     <Fact>
     Public Sub SettingPortClosesThePortItReplaces()
         Ui.Run(Sub()
-                   ValriLin.Funzioni_Programma.SettingPort(19200)
+                   FP.SettingPort(19200)
                    ComRS232.Open()
                    Dim Old As IO.Ports.SerialPort = ComRS232
-                   ValriLin.Funzioni_Programma.SettingPort(19200)
+                   FP.SettingPort(19200)
                    Assert.False(Old.IsOpen)
                    ComRS232.Open()
                    Assert.True(ComRS232.IsOpen)
-                   ValriLin.Funzioni_Programma.ChiudiCom()
+                   FP.ChiudiCom()
                End Sub)
     End Sub
 
@@ -369,8 +378,8 @@ Public Class DeviceJobsTests
     Public Sub ClockOfOtherPlcTypesIsSevenWritesOfDayZeroMonthYearHourMinuteSecond()
         Ui.Run(Sub() Settings.Default.Plc = 1)
         Try
-            Dim Msgs = Job(Sub() Ui.Forms.frmMain.tsmImpostaDataOra.PerformClick(), Answer(DialogResult.Yes), Answer(DialogResult.OK))
-            Assert.Equal(L(96) & ": " & L(97), Msgs.Last())
+            Dim Msgs = Job(Sub() Ui.Forms.frmMain.tsmImpostaDataOra.PerformClick(), Yes, Ok)
+            Assert.Equal(M(96, 97), Msgs.Last())
         Finally
             Ui.Run(Sub() Settings.Default.Plc = 0)
         End Try
