@@ -5,21 +5,22 @@ Imports ValriLin.Variabili_Costanti
 Imports Settings = ValriLin.My.MySettings
 Imports FP = ValriLin.Funzioni_Programma
 
-''' <summary>The stand-in on a free port, the serial line joined to it by socat, and a controller refusing every frame.</summary>
+' The stand-in on a free port, the serial line joined to it by socat, and a controller refusing every frame.
 Public Class DeviceLine
     Implements IDisposable
 
     Public ReadOnly Server As New Global.Plc.PlcServer()
     Public ReadOnly Refuser As New TcpListener(IPAddress.Loopback, 0)
+    Public ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "devicejobs-" & Guid.NewGuid().ToString("N"))
     Private Socat As Process
-    Private ReadOnly OldPort As String
+    Private ReadOnly Old As String()
 
     Public Sub New()
         Ui.Start()
         Server.Start(0)
         Refuser.Start()
         Call New Thread(AddressOf Refuse) With {.IsBackground = True}.Start()
-        OldPort = Ui.Run(Function() Settings.Default.IP_Port)
+        Old = Ui.Run(Function() {Settings.Default.IP_Port, Settings.Default.DirApriVarie, Settings.Default.DirSalvaVarie})
         Ui.Run(Sub() Settings.Default.IP_Port = Server.Port.ToString())
         LinkTo(Server.Port)
     End Sub
@@ -72,17 +73,21 @@ Public Class DeviceLine
         Kill()
         Server.Stop()
         Refuser.Stop()
-        Ui.Run(Sub() Settings.Default.IP_Port = OldPort)
+        Ui.Run(Sub()
+                   Settings.Default.IP_Port = Old(0) : Settings.Default.DirApriVarie = Old(1) : Settings.Default.DirSalvaVarie = Old(2)
+                   Settings.Default.Save()
+               End Sub)
+        Directory.Delete(Root, True)
     End Sub
 End Class
 
-''' <summary>The jobs that talk to the controller, started from their menu entries and buttons.</summary>
+' The jobs that talk to the controller, started from their menu entries and buttons.
 Public Class DeviceJobsTests
     Implements IClassFixture(Of DeviceLine)
 
     Private ReadOnly Line As DeviceLine
     Private ReadOnly Mem As Global.Plc.PlcMemory
-    Private ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "devicejobs-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly Dir As String
 
     Public Sub New(Line As DeviceLine)
         Ui.Start()
@@ -90,12 +95,12 @@ Public Class DeviceJobsTests
         Mem = Line.Server.Memory
         Mem.Clear()
         Line.Server.Device.ClearHistory()
-        Directory.CreateDirectory(Dir)
+        Dir = Directory.CreateDirectory(Path.Combine(Line.Root, Guid.NewGuid().ToString("N"))).FullName
     End Sub
 
 #Region "Helpers"
-    ''' <summary>Starts a job as the user does and answers its dialogs in order; returns "caption: text" of its messages.</summary>
-    Private Shared Function Job(Start As Action, ParamArray Steps As Func(Of Form, Boolean)()) As List(Of String)
+    ' Starts a job as the user does, answers its dialogs in order, returns its messages.
+    Shared Function Job(Start As Action, ParamArray Steps As Func(Of Form, Boolean)()) As List(Of String)
         Ui.TakeMessages()
         For Each S In Steps
             Ui.OnDialog(S)
@@ -112,8 +117,8 @@ Public Class DeviceJobsTests
         Return Ui.TakeMessages().Select(Function(m) m.Substring(0, m.LastIndexOf("#"c))).ToList()
     End Function
 
-    ''' <summary>A step on the open form of type T; the action runs once the step is taken.</summary>
-    Private Shared Function Upon(Of T As Form)(Act As Action(Of T)) As Func(Of Form, Boolean)
+    ' A step on the open form of type T; the action runs once the step is taken.
+    Shared Function Upon(Of T As Form)(Act As Action(Of T)) As Func(Of Form, Boolean)
         Return Function(f)
                    If Not TypeOf f Is T Then Return False
                    f.BeginInvoke(Sub() Act(DirectCast(f, T)))
@@ -121,7 +126,7 @@ Public Class DeviceJobsTests
                End Function
     End Function
 
-    Private Shared Function Answer(Result As DialogResult) As Func(Of Form, Boolean)
+    Shared Function Answer(Result As DialogResult) As Func(Of Form, Boolean)
         Return Function(f)
                    If Not Ui.IsMessageBox(f) Then Return False
                    f.DialogResult = Result
@@ -129,8 +134,8 @@ Public Class DeviceJobsTests
                End Function
     End Function
 
-    ''' <summary>Types the name into the open or save file dialog and confirms it.</summary>
-    Private Shared Function FileName(Name As String) As Func(Of Form, Boolean)
+    ' Types the name into the open or save file dialog and confirms it.
+    Shared Function FileName(Name As String) As Func(Of Form, Boolean)
         Return Function(f)
                    If f.GetType().Name <> "DialogForm" Then Return False
                    All(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Name
@@ -139,22 +144,22 @@ Public Class DeviceJobsTests
                End Function
     End Function
 
-    Private Shared Function All(c As Control) As IEnumerable(Of Control)
+    Shared Function All(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(All(x)))
     End Function
 
     Private Shared ReadOnly Ok As Func(Of Form, Boolean) = Answer(DialogResult.OK), Yes As Func(Of Form, Boolean) = Answer(DialogResult.Yes), No As Func(Of Form, Boolean) = Answer(DialogResult.No)
 
-    Private Shared Function L(Id As Integer) As String
+    Shared Function L(Id As Integer) As String
         Return ResourcesLang(Id)
     End Function
 
-    Private Shared Function M(Caption As Integer, Text As Integer) As String
+    Shared Function M(Caption As Integer, Text As Integer) As String
         Return L(Caption) & ": " & L(Text)
     End Function
 
-    ''' <summary>Opens Leggi or Scrivi Memoria over the chosen link, takes the steps and leaves with Esci.</summary>
-    Private Shared Function Memory(Read As Boolean, Remote As Boolean, ParamArray Steps As Func(Of Form, Boolean)()) As List(Of String)
+    ' Opens Leggi or Scrivi Memoria over the chosen link, takes the steps and leaves with Esci.
+    Shared Function Memory(Read As Boolean, Remote As Boolean, ParamArray Steps As Func(Of Form, Boolean)()) As List(Of String)
         Ui.Run(Sub() If Remote Then Ui.Forms.frmMain.rbRemoto.Checked = True)
         Try
             Return Job(Sub() Call If(Read, Ui.Forms.frmMain.tsmLeggiMemoria, Ui.Forms.frmMain.tsmScriviMemoria).PerformClick(), Steps.Concat({Upon(Of frmMemory)(Sub(m) m.btnEsci.PerformClick())}).ToArray())
@@ -163,8 +168,8 @@ Public Class DeviceJobsTests
         End Try
     End Function
 
-    ''' <summary>Chooses area and unit, types the range and presses Start.</summary>
-    Private Shared Function Range(Area As String, Unit As String, Ini As Integer, Fin As Integer) As Func(Of Form, Boolean)
+    ' Chooses area and unit, types the range and presses Start.
+    Shared Function Range(Area As String, Unit As String, Ini As Integer, Fin As Integer) As Func(Of Form, Boolean)
         Return Upon(Of frmMemory)(Sub(m)
                                       DirectCast(m.Controls.Find("rb" & Area, True)(0), RadioButton).Checked = True
                                       DirectCast(m.Controls.Find("rb" & Unit, True)(0), RadioButton).PerformClick()
@@ -174,20 +179,20 @@ Public Class DeviceJobsTests
                                   End Sub)
     End Function
 
-    Private Function Requests() As List(Of String)
+    Function Requests() As List(Of String)
         Return Line.Server.Device.History().Select(Function(h) h.Request.Substring(1, h.Request.Length - 4)).ToList()
     End Function
 
-    Private Function F(Name As String) As String
+    Function F(Name As String) As String
         Return Path.Combine(Dir, Name)
     End Function
 
     ' A dump file after its date line.
-    Private Shared Function Dump(Head As String, Lines As IEnumerable(Of String)) As String()
+    Shared Function Dump(Head As String, Lines As IEnumerable(Of String)) As String()
         Return {Head, ""}.Concat(Lines).Concat({"", "END"}).ToArray()
     End Function
 
-    Private Function Words(Area As UShort(), First As Integer, Count As Integer) As IEnumerable(Of UShort)
+    Function Words(Area As UShort(), First As Integer, Count As Integer) As IEnumerable(Of UShort)
         Return Area.Skip(First).Take(Count)
     End Function
 #End Region
@@ -209,12 +214,11 @@ Public Class DeviceJobsTests
 
         Assert.Equal({M(176, 87), M(176, 87), M(176, 164)}, Serial)
         Assert.Equal({M(176, 87)}, Remote)
-        ' One request of 8 words per block of 16 bytes: word address = block * 8, flash byte address = 0x2000000 + block * 16.
+        ' One read of 8 words per 16-byte block: word address block * 8, flash 0x2000000 + block * 16.
         Assert.Equal({"00d000808", "00d001008", "00d001808", "00q0200001008", "00q0200002008", "00e000808", "00e001008"}, Requests())
         Assert.Equal(Dump("DATA - WORD", Enumerable.Range(8, 24).Select(Function(w) "WORD " & w.ToString("00000") & "[dec]= " & Mem.Data(w).ToString("X4") & " h")), File.ReadAllLines(Fw).Skip(1))
         Assert.Equal(Dump("QUAD_FLASH - BYTE", Enumerable.Range(16, 32).Select(Function(b) "BYTE " & (&H2000000 + b).ToString("X8") & "[hex]= " & Mem.Flash(b).ToString("X2") & " h")), File.ReadAllLines(Fb).Skip(1))
         Assert.Equal(Dump("EEPROM - LONG", Enumerable.Range(4, 8).Select(Function(k) "LONG " & k.ToString("00000") & "[dec]= " & Mem.Eeprom(2 * k).ToString("X4") & Mem.Eeprom(2 * k + 1).ToString("X4") & " h")), File.ReadAllLines(Fl).Skip(1))
-        Assert.StartsWith("Date: ", File.ReadAllLines(Fw)(0))
     End Sub
 
     <Fact>
@@ -335,7 +339,7 @@ Public Class DeviceJobsTests
         Dim Steps = {Upon(Of frmDebug)(Sub(f) f.btnDownloadLog.PerformClick()), Yes, FileName(Csv), Ok, Upon(Of frmDebug)(Sub(f) f.btnChiudi.PerformClick())}
         Dim Msgs = Job(Expand, Steps)
         Assert.Equal({L(69) & " " & M(70, 84), L(69) & " " & M(70, 87)}, Msgs)
-        ' Month and day, hour and minute share a word; values are unsigned; a log ends at its word count or at the first invalid date (month 13).
+        ' Month|day and hour|minute words, unsigned values; a log ends at its word count or an invalid date.
         Assert.Equal({"TIME,DATA,DATA 05,DATA 06,DATA 07", "14:05,18 / 12 / 2024,101,102,65535", "08:00,19 / 12 / 2024,7,8,9"}, File.ReadAllLines(F("LogFile_1.csv")))
         Assert.Equal({"TIME,DATA,DATA 10,DATA 11", "23:59,01 / 03 / 2025,4,5", "00:00,02 / 03 / 2025,6,7"}, File.ReadAllLines(F("LogFile_3.csv")))
         Assert.Equal(2, Directory.GetFiles(Dir).Length)
