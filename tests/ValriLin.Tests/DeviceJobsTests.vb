@@ -11,7 +11,6 @@ Public Class DeviceLine
 
     Public ReadOnly Server As New Global.Plc.PlcServer()
     Public ReadOnly Refuser As New TcpListener(IPAddress.Loopback, 0)
-    Public ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "devicejobs-" & Guid.NewGuid().ToString("N"))
     Private Socat As Process
     Private ReadOnly Old As String()
 
@@ -77,7 +76,6 @@ Public Class DeviceLine
                    Settings.Default.IP_Port = Old(0) : Settings.Default.DirApriVarie = Old(1) : Settings.Default.DirSalvaVarie = Old(2)
                    Settings.Default.Save()
                End Sub)
-        Directory.Delete(Root, True)
     End Sub
 End Class
 
@@ -95,7 +93,7 @@ Public Class DeviceJobsTests
         Mem = Line.Server.Memory
         Mem.Clear()
         Line.Server.Device.ClearHistory()
-        Dir = Directory.CreateDirectory(Path.Combine(Line.Root, Guid.NewGuid().ToString("N"))).FullName
+        Dir = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "devicejobs-" & Guid.NewGuid().ToString("N"))).FullName
     End Sub
 
 #Region "Helpers"
@@ -134,13 +132,15 @@ Public Class DeviceJobsTests
                End Function
     End Function
 
-    ' Types the name into the open or save file dialog and confirms it.
+    ' Types the name into the open or save file dialog and confirms it, again until the dialog has closed.
     Shared Function FileName(Name As String) As Func(Of Form, Boolean)
+        Dim Clicked As Boolean
         Return Function(f)
-                   If f.GetType().Name <> "DialogForm" Then Return False
+                   If f.GetType().Name <> "DialogForm" Then Return Clicked AndAlso Not Application.OpenForms.Cast(Of Form).Any(Function(o) o.Visible AndAlso o.GetType().Name = "DialogForm")
                    All(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Name
-                   f.BeginInvoke(Sub() DirectCast(f.AcceptButton, Button).PerformClick())
-                   Return True
+                   DirectCast(f.AcceptButton, Button).PerformClick()
+                   Clicked = True
+                   Return False
                End Function
     End Function
 
