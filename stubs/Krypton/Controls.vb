@@ -127,6 +127,17 @@ Namespace ComponentFactory.Krypton.Toolkit
             End Get
         End Property
 
+        ''' <summary>A fixed panel grows with the form's font scaling, like the controls in it.</summary>
+        Protected Overrides Sub ScaleControl(factor As SizeF, specified As BoundsSpecified)
+            Dim distance As Integer = SplitterDistance
+            MyBase.ScaleControl(factor, specified)
+            If FixedPanel = FixedPanel.Panel1 Then
+                Dim scale As Single = If(Orientation = Orientation.Vertical, factor.Width, factor.Height)
+                Panel1MinSize = CInt(Panel1MinSize * scale)
+                SplitterDistance = CInt(distance * scale)
+            End If
+        End Sub
+
         ''' <summary>HighProfile draws the splitter bar in the palette's header colour.</summary>
         Public Property SeparatorStyle As SeparatorStyle
             Get
@@ -348,13 +359,13 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Sub
 
         Protected Overrides Sub OnCheckedChanged(e As EventArgs)
-            ' The check set first makes this button (or the next one) its CheckedButton and unchecks
-            ' the others; only then is CheckedChanged raised. It may also refuse the change.
+            ' The check set may refuse the change; a newly checked button raises CheckedChanged
+            ' before the set unchecks the others and makes it its CheckedButton.
             Dim raise As Boolean = True
             If CheckSetOwner IsNot Nothing Then raise = CheckSetOwner.ButtonCheckedChanging(Me)
             ApplyPalette()
             If raise Then MyBase.OnCheckedChanged(e)
-            If CheckSetOwner IsNot Nothing Then CheckSetOwner.ButtonCheckedDone()
+            If CheckSetOwner IsNot Nothing Then CheckSetOwner.ButtonCheckedDone(Me)
         End Sub
     End Class
 
