@@ -34,7 +34,7 @@ Module Funzioni_Programma
         ElseIf FileLine = "[Commenti]" Then
             FaseApriFile = 2
             Exit Sub
-        ElseIf FileLine = "[End Commenti]" Then
+        ElseIf FileLine = "[End Commenti]" Or FileLine = "[End Bit_Simbolici]" Then
             FaseApriFile = 0
             Exit Sub
         ElseIf FileLine = "[Bit_Simbolici]" Then
@@ -53,8 +53,8 @@ Module Funzioni_Programma
             Exit Sub
         ElseIf FileLine.Length > 0 Then
 
-            ' Other bracketed lines, such as "[Variabili Debugger]" or "[End Bit_Simbolici]", are
-            ' ignored and keep the current section.
+            ' Other bracketed lines, such as "[Variabili Debugger]", are ignored and keep the current
+            ' section.
             If FileLine.Substring(0, 1) = "[" Then Exit Sub
             PosCharUguale = FileLine.IndexOf("=")
             ' Only the first "=" splits the line, so the value after it may itself contain "=".

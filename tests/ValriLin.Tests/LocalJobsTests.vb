@@ -408,8 +408,12 @@ Public Class LocalJobsTests
             Assert.Equal("FINECORSA", Op("FLAG_12").Simbolico)
             ' The other separator is converted, long texts are cut, unknown addresses dropped.
             File.WriteAllLines(Temp, {"NUM_VAR_DEBUG=1", "VarDebug_0_Indirizzo=DATA.09", "[Simbolici]", "DATA_09=NOMELUNGHISSIMO", "DATA_99999=X",
-                "[End Simbolici]", "[Commenti]", "DATA_09=" & New String("c"c, 50), "[End Commenti]"})
-            CaricaElencoVarDebug(Temp)
+                "[End Simbolici]", "[Commenti]", "DATA_09=" & New String("c"c, 50), "[End Commenti]",
+                "[Bit_Simbolici]", "DataBitKey=DATA_09", "Indirizzo_00=0", "Simbolico_00=PRIMO", "[End Bit_Simbolici]"})
+            ' A second file is read from its first section on, after one that ended with bit symbols.
+            CaricaElencoVarDebug(Temp) : CaricaElencoVarDebug(Temp)
+            Assert.Empty(Ui.Messages)
+            Assert.Equal("PRIMO", ElencoBIT_DATA("DATA_09")(0).Simbolico)
             Assert.Equal({"DATA_09", "NOMELUNGHISS"}, {ElencoDebug(0).Indirizzo, Op("DATA_09").Simbolico})
             Assert.Equal(40, Op("DATA_09").Commento.Length)
             Assert.False(IdOperandi.ContainsKey("DATA_99999"))

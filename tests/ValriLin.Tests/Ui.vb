@@ -13,6 +13,7 @@ Public NotInheritable Class Ui
     Private Shared Host As Control
     Private Shared ReadOnly Handlers As New List(Of Func(Of Form, Boolean))
     Public Shared ReadOnly Messages As New List(Of String)
+    Private Shared ReadOnly Shown As New Dictionary(Of String, Date)
 
     ''' <summary>Starts the program once; every test calls it first.</summary>
     Public Shared Sub Start()
@@ -105,13 +106,17 @@ Public NotInheritable Class Ui
     Private Shared Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Visible Then Continue For
-            If IsMessageBox(f) AndAlso Not Messages.Contains(MessageText(f) & "#" & f.GetHashCode()) Then
-                Messages.Add(MessageText(f) & "#" & f.GetHashCode())
+            Dim Key As String = MessageText(f) & "#" & f.GetHashCode()
+            If IsMessageBox(f) AndAlso Not Messages.Contains(Key) Then
+                Messages.Add(Key)
+                If Not Shown.ContainsKey(Key) Then Shown(Key) = Now
             End If
             Dim Handler As Func(Of Form, Boolean) = Nothing
             SyncLock Handlers
                 If Handlers.Count > 0 Then Handler = Handlers(0)
             End SyncLock
+            ' A message box that nothing answers is closed after 15 s: its test fails, the run goes on.
+            If Handler Is Nothing AndAlso Shown.ContainsKey(Key) AndAlso Now > Shown(Key).AddSeconds(15) Then f.DialogResult = DialogResult.Cancel
             If Handler IsNot Nothing AndAlso Handler(f) Then
                 SyncLock Handlers
                     Handlers.RemoveAt(0)
