@@ -72,11 +72,6 @@ Public Class DebuggerTests
         OnMain(Sub(m) GetType(Form).GetMethod("ProcessCmdKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, {Message.Create(m.Handle, &H100, New IntPtr(k), IntPtr.Zero), k}))
     End Sub
 
-    ' A click on a grid cell, as the grid raises it.
-    Private Shared Sub ClickCell(Grid As DataGridView, Col As Integer, Row As Integer)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Col, Row)})
-    End Sub
-
     ' Answers frmRichiesta with a value.
     Private Shared Function Answer(f As Form, Value As String) As Boolean
         Dim r = TryCast(f, ValriLin.frmRichiesta)
@@ -89,24 +84,14 @@ Public Class DebuggerTests
     ' Writes a value through the write column of the main grid.
     Private Shared Sub WriteFromGrid(Row As Integer, Value As String)
         Ui.OnDialog(Function(f) Answer(f, Value))
-        OnMain(Sub(m) ClickCell(m.dgvDebugger, 6, Row))
+        OnMain(Sub(m) Ui.ClickCell(m.dgvDebugger, 6, Row))
     End Sub
-
-    ' The serial line: COM<PortaComPC+1> in the working folder joined to the stand-in by socat.
-    Private Function SerialLine() As Process
-        Dim Link As String = Path.Combine(Environment.CurrentDirectory, "COM" & (S.PortaComPC + 1))
-        File.Delete(Link)
-        Dim P As Process = Process.Start(New ProcessStartInfo("socat", "PTY,link=" & Link & ",raw,echo=0 TCP:127.0.0.1:" & Plc.Port) With {.UseShellExecute = False})
-        Ui.WaitFor(Function() File.Exists(Link), 5)
-        Thread.Sleep(300)
-        Return P
-    End Function
 
     <Fact>
     Public Sub DebuggerSwitchesOnAndOffFromMenuF7RadiosAndKeys()
         WithPlc({"DATA_12"},
             Sub()
-                Dim Key = Sub(k As Keys) OnMain(Sub(m) GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, {New KeyEventArgs(k)}))
+                Dim Key = Sub(k As Keys) OnMain(Sub(m) Ui.Raise(m, "OnKeyDown", New KeyEventArgs(k)))
                 Dim IsOn = Sub(State As Boolean)
                                OnMain(Sub(m)
                                         Assert.Equal(State, FlgStartDebug)
@@ -136,7 +121,7 @@ Public Class DebuggerTests
                 Mem.Data(12) = 1234 : Mem.Data(TIM_ADDR + 5) = 200 : Mem.Data(CNT_ADDR + 3) = 7
                 Mem.Data(FLAG_ADDR + 1) = 2 : Mem.Data(INP_ADDR) = 4 : Mem.Data(OUT_ADDR) = &HFFFD
                 Mem.Data(SYS_ADDR + 1) = 16 : Mem.Data(4002) = 2
-                Dim Line As Process = SerialLine()
+                Dim Line As Process = Ui.SerialLine(Plc.Port)
                 Try
                     OnMain(Sub(m) m.rbDebugON.PerformClick())
                     Shows("1234", "200", "7", "1", "0", "1", "0", "1", "00:01")
@@ -249,7 +234,7 @@ Public Class DebuggerTests
                                                 d.btnChiudi.PerformClick()
                                                 Return True
                                             End Function)
-                                d.BeginInvoke(Sub() ClickCell(d.dgvDebugger, 6, 1))
+                                d.BeginInvoke(Sub() Ui.ClickCell(d.dgvDebugger, 6, 1))
                                 Return True
                             End Function)
                 Shortcut(Keys.F6)
@@ -274,11 +259,11 @@ Public Class DebuggerTests
             Sub()
                 ' Writing while the debugger is off.
                 Ui.AnswerMessage(DialogResult.OK)
-                OnMain(Sub(m) ClickCell(m.dgvDebugger, 6, 0))
+                OnMain(Sub(m) Ui.ClickCell(m.dgvDebugger, 6, 0))
                 Assert.Equal({ResourcesLang(82) & ": " & ResourcesLang(81)}, Ui.TakeMessages().Select(Function(x) x.Substring(0, x.LastIndexOf("#"))))
                 ' A controller that does not answer: the row reads "Read Error" in red.
                 Plc.Device.Address = 9
-                Dim Line As Process = SerialLine()
+                Dim Line As Process = Ui.SerialLine(Plc.Port)
                 Try
                     OnMain(Sub(m) m.rbDebugON.PerformClick())
                     Shows("Read Error")

@@ -42,14 +42,7 @@ Public Class DeviceLine
 
     Public Sub LinkTo(Port As Integer)
         Kill()
-        Dim Link As String = Path.Combine(Environment.CurrentDirectory, "COM" & (Settings.Default.PortaComPC + 1).ToString())
-        File.Delete(Link)
-        Socat = Process.Start(New ProcessStartInfo("socat", "PTY,link=" & Link & ",raw,echo=0 TCP:127.0.0.1:" & Port.ToString()) With {.UseShellExecute = False})
-        Dim Limit As Date = Now.AddSeconds(10)
-        Do Until File.Exists(Link) OrElse Now > Limit
-            Thread.Sleep(50)
-        Loop
-        Thread.Sleep(300)
+        Socat = Ui.SerialLine(Port)
     End Sub
 
     Public Sub Refusing(Job As Action)
@@ -124,31 +117,7 @@ Public Class DeviceJobsTests
                End Function
     End Function
 
-    Shared Function Answer(Result As DialogResult) As Func(Of Form, Boolean)
-        Return Function(f)
-                   If Not Ui.IsMessageBox(f) Then Return False
-                   f.DialogResult = Result
-                   Return True
-               End Function
-    End Function
-
-    ' Types the name into the open or save file dialog and confirms it, again until the dialog has closed.
-    Shared Function FileName(Name As String) As Func(Of Form, Boolean)
-        Dim Clicked As Boolean
-        Return Function(f)
-                   If f.GetType().Name <> "DialogForm" Then Return Clicked AndAlso Not Application.OpenForms.Cast(Of Form).Any(Function(o) o.Visible AndAlso o.GetType().Name = "DialogForm")
-                   All(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Name
-                   DirectCast(f.AcceptButton, Button).PerformClick()
-                   Clicked = True
-                   Return False
-               End Function
-    End Function
-
-    Shared Function All(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(All(x)))
-    End Function
-
-    Private Shared ReadOnly Ok As Func(Of Form, Boolean) = Answer(DialogResult.OK), Yes As Func(Of Form, Boolean) = Answer(DialogResult.Yes), No As Func(Of Form, Boolean) = Answer(DialogResult.No)
+    Private Shared ReadOnly Ok As Func(Of Form, Boolean) = Ui.Answer(DialogResult.OK), Yes As Func(Of Form, Boolean) = Ui.Answer(DialogResult.Yes), No As Func(Of Form, Boolean) = Ui.Answer(DialogResult.No)
 
     Shared Function L(Id As Integer) As String
         Return ResourcesLang(Id)
@@ -207,10 +176,10 @@ Public Class DeviceJobsTests
         Next
         Dim Fw = F("dw.txt"), Fb = F("qb.txt"), Fl = F("el.txt")
         Dim Serial = Memory(True, False,
-                            Range("DATA", "WORD", 8, 32), FileName(Fw), Ok,
-                            Range("QuadFlash", "BYTE", 16, 48), FileName(Fb), Ok,
+                            Range("DATA", "WORD", 8, 32), Ui.FileName(Fw), Ok,
+                            Range("QuadFlash", "BYTE", 16, 48), Ui.FileName(Fb), Ok,
                             Range("DATA", "WORD", 16, 8), Ok)
-        Dim Remote = Memory(True, True, Range("EEprom", "LONG", 4, 12), FileName(Fl), Ok)
+        Dim Remote = Memory(True, True, Range("EEprom", "LONG", 4, 12), Ui.FileName(Fl), Ok)
 
         Assert.Equal({M(176, 87), M(176, 87), M(176, 164)}, Serial)
         Assert.Equal({M(176, 87)}, Remote)
@@ -227,9 +196,9 @@ Public Class DeviceJobsTests
         File.WriteAllLines(Fw, {"Date: x"}.Concat(Dump("DATA - WORD", Enumerable.Range(16, 16).Select(Function(w) "WORD " & w.ToString("00000") & "[dec]= " & (&H1000 + w).ToString("X4") & " h"))))
         File.WriteAllLines(Fb, {"Date: x"}.Concat(Dump("EEPROM - BYTE", Enumerable.Range(32, 32).Select(Function(b) "BYTE " & b.ToString("00000") & "[dec]= " & (b + 1).ToString("x2") & " h"))))
         Dim Serial = Memory(False, False,
-                            Range("DATA", "WORD", 16, 32), FileName(Fw), Ok,
-                            Range("EEprom", "LONG", 0, 8), FileName(Fb), Ok)
-        Dim Remote = Memory(False, True, Range("EEprom", "BYTE", 32, 64), FileName(Fb), Ok)
+                            Range("DATA", "WORD", 16, 32), Ui.FileName(Fw), Ok,
+                            Range("EEprom", "LONG", 0, 8), Ui.FileName(Fb), Ok)
+        Dim Remote = Memory(False, True, Range("EEprom", "BYTE", 32, 64), Ui.FileName(Fb), Ok)
 
         Assert.Equal({M(177, 87), M(177, 185)}, Serial)
         Assert.Equal({M(177, 87)}, Remote)
@@ -336,7 +305,7 @@ Public Class DeviceJobsTests
         Dim Csv = F("LogFile.csv")
         FlgDebugRemoto = True ' as a memory job over Remoto leaves it
         Dim Expand As Action = Sub() Ui.Forms.frmMain.btnExpand.PerformClick()
-        Dim Steps = {Upon(Of frmDebug)(Sub(f) f.btnDownloadLog.PerformClick()), Yes, FileName(Csv), Ok, Upon(Of frmDebug)(Sub(f) f.btnChiudi.PerformClick())}
+        Dim Steps = {Upon(Of frmDebug)(Sub(f) f.btnDownloadLog.PerformClick()), Yes, Ui.FileName(Csv), Ok, Upon(Of frmDebug)(Sub(f) f.btnChiudi.PerformClick())}
         Dim Msgs = Job(Expand, Steps)
         Assert.Equal({L(69) & " " & M(70, 84), L(69) & " " & M(70, 87)}, Msgs)
         ' Month|day and hour|minute words, unsigned values; a log ends at its word count or an invalid date.
@@ -354,10 +323,10 @@ Public Class DeviceJobsTests
             Mem.Data(w) = CUShort((w * 4099 + 17) And &HFFFF)
         Next
         Dim Fl = F("l.txt"), Fb = F("b.txt")
-        Memory(True, False, Range("DATA", "LONG", 4, 12), FileName(Fl), Ok,
-               Range("DATA", "BYTE", 64, 96), FileName(Fb), Ok)
-        Dim Msgs = Memory(False, True, Range("EEprom", "LONG", 4, 12), FileName(Fl), Ok,
-                          Range("EEprom", "BYTE", 64, 96), FileName(Fb), Ok)
+        Memory(True, False, Range("DATA", "LONG", 4, 12), Ui.FileName(Fl), Ok,
+               Range("DATA", "BYTE", 64, 96), Ui.FileName(Fb), Ok)
+        Dim Msgs = Memory(False, True, Range("EEprom", "LONG", 4, 12), Ui.FileName(Fl), Ok,
+                          Range("EEprom", "BYTE", 64, 96), Ui.FileName(Fb), Ok)
         Assert.Equal({M(177, 87), M(177, 87)}, Msgs)
         Assert.Equal(Words(Mem.Data, 8, 16), Words(Mem.Eeprom, 8, 16))
         Assert.Equal(Words(Mem.Data, 32, 16), Words(Mem.Eeprom, 32, 16))

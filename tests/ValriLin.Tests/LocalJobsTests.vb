@@ -1,10 +1,8 @@
-Imports System.Reflection
 Imports ValriLin.Variabili_Costanti
 
 ''' <summary>The jobs that need no controller (issue 6), and the rules they rest on.</summary>
 Public Class LocalJobsTests
     Implements IDisposable
-    Private Shared ReadOnly NP As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
     Private Shared ReadOnly S As ValriLin.My.MySettings = ValriLin.My.MySettings.Default
     Private Shared ReadOnly Temp As String = Path.Combine(Path.GetTempPath(), "issue6-list.deb")
 
@@ -39,15 +37,8 @@ Public Class LocalJobsTests
         Ui.WaitFor(Function() Not Dialog.Visible)
     End Sub
 
-    Private Shared Sub Raise(c As Control, Name As String, e As EventArgs)
-        c.GetType().GetMethod(Name, NP, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-    End Sub
-    Private Shared Sub ClickCell(g As DataGridView, c As Integer, r As Integer)
-        g.CurrentCell = g(c, r)
-        Raise(g, "OnCellClick", New DataGridViewCellEventArgs(c, r))
-    End Sub
     Private Shared Sub Key(c As Control, k As Keys)
-        Raise(c, "OnKeyDown", New KeyEventArgs(k))
+        Ui.Raise(c, "OnKeyDown", New KeyEventArgs(k))
     End Sub
 
     Private Shared Sub EditCell(g As DataGridView, c As Integer, r As Integer, Text As String)
@@ -57,16 +48,6 @@ Public Class LocalJobsTests
         g.EndEdit()
     End Sub
 
-    ' Answers the next file dialog (Mono's) with a file name.
-    Private Shared Sub AnswerFile(Name As String)
-        Ui.OnDialog(Function(fd)
-            If fd.GetType().Name <> "DialogForm" Then Return False
-            Dim d As Object = fd.GetType().GetField("owner", NP).GetValue(fd)
-            CType(GetType(FileDialog).GetField("fileNameComboBox", NP).GetValue(d), ComboBox).Text = Name
-            CType(GetType(FileDialog).GetField("openSaveButton", NP).GetValue(d), Button).PerformClick()
-            Return True
-        End Function)
-    End Sub
 
     Private Shared Sub Ans(Answer As DialogResult)
         Ui.AnswerMessage(Answer)
@@ -110,14 +91,14 @@ Public Class LocalJobsTests
             Assert.Equal("FLAG_05", g(0, g.FirstDisplayedScrollingRowIndex).Value)
             Ed.txtCerca.Text = "9999" : Ed.btnCerca.PerformClick()
             Assert.True(Ed.lblNonTrovato.Visible)
-            Raise(Ed.chkDATA, "OnClick", EventArgs.Empty)
+            Ui.Raise(Ed.chkDATA, "OnClick", EventArgs.Empty)
         End Sub)
         Assert.Contains("Simbolico già", Msgs())
         ' DATA_00 gets a bit list; two bits are named, a duplicate is refused.
         Ans(DialogResult.Yes)
-        R(Sub() ClickCell(Ed.dgvEditorSimbolico, 3, 0))
+        R(Sub() Ui.ClickCell(Ed.dgvEditorSimbolico, 3, 0))
         Dim Bit = F(Function() Ui.Forms.frmSimbolicoBIT)
-        Open(Sub() ClickCell(Ed.dgvEditorSimbolico, 4, 0), Bit)
+        Open(Sub() Ui.ClickCell(Ed.dgvEditorSimbolico, 4, 0), Bit)
         Ans(DialogResult.OK)
         R(Sub()
             Assert.Equal("15", Bit.dgvEditorSimbolico(0, 15).Value)
@@ -146,7 +127,7 @@ Public Class LocalJobsTests
         Ans(DialogResult.Yes)
         R(Sub()
             EditCell(Ed.dgvEditorSimbolico, 1, 5, "NUOVO")
-            ClickCell(Ed.dgvEditorSimbolico, 3, 0)
+            Ui.ClickCell(Ed.dgvEditorSimbolico, 3, 0)
             Ed.btnAnnulla.PerformClick()
         End Sub)
         Gone(Ed)
@@ -184,7 +165,7 @@ Public Class LocalJobsTests
             Op("DATA_05").Simbolico = "LIVELLO" : Op("TIMER_03").Commento = "ritardo"
             ElencoBIT_DATA.Add("DATA_05", Enumerable.Range(0, 16).Select(Function(b) New StrutturaOperandi With {.Indirizzo = CStr(b), .Simbolico = "B" & b}).ToList())
         End Sub)
-        AnswerFile(Temp)
+        Ui.OnDialog(Ui.FileName(Temp))
         Ans(DialogResult.OK)
         R(Sub() M.tsmSalvaElencoVarDebug.PerformClick())
         Assert.True(File.Exists(Temp))
@@ -192,7 +173,7 @@ Public Class LocalJobsTests
             ElencoDebug.Clear() : PulisciSimboliciCommenti() : ElencoBIT_DATA.Clear()
             AggiornaElencoDebug(M.dgvDebugger, 0)
         End Sub)
-        AnswerFile(Temp)
+        Ui.OnDialog(Ui.FileName(Temp))
         R(Sub() M.tsmCaricaElencoVarDebug.PerformClick())
         R(Sub()
             Assert.Equal({"DATA_05", "TIMER_03"}, ElencoDebug.Select(Function(v) v.Indirizzo))
@@ -213,7 +194,7 @@ Public Class LocalJobsTests
             Assert.Equal(2, M.dgvDebugger.RowCount)
         End Sub)
         ' Modifica: TIMER chosen with Sfoglia, a symbol written (F4), a comment saved (F5), type and width.
-        Open(Sub() ClickCell(M.dgvDebugger, 0, 1), Var)
+        Open(Sub() Ui.ClickCell(M.dgvDebugger, 0, 1), Var)
         R(Sub() Var.cmbIndirizzoVar.Text = "TIMER")
         Dim El = F(Function() Ui.Forms.frmElenco)
         Open(Sub() Var.btnSfogliaData.PerformClick(), El)

@@ -1,3 +1,4 @@
+Imports System.Diagnostics
 Imports System.Reflection
 Imports ValriLin.My
 
@@ -85,13 +86,62 @@ Public NotInheritable Class Ui
     End Sub
 
     ''' <summary>Answers the next message box with the given result.</summary>
-    Public Shared Sub AnswerMessage(ByVal Answer As DialogResult)
-        OnDialog(Function(f)
-                     If Not IsMessageBox(f) Then Return False
-                     f.DialogResult = Answer
-                     Return True
-                 End Function)
+    Public Shared Sub AnswerMessage(ByVal Result As DialogResult)
+        OnDialog(Answer(Result))
     End Sub
+
+    ''' <summary>A handler that answers a message box with the given result.</summary>
+    Public Shared Function Answer(ByVal Result As DialogResult) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If Not IsMessageBox(f) Then Return False
+                   f.DialogResult = Result
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>
+    ''' A handler that types the name into the open or save file dialog and confirms it, again until
+    ''' the dialog has closed.
+    ''' </summary>
+    Public Shared Function FileName(ByVal Name As String) As Func(Of Form, Boolean)
+        Dim Clicked As Boolean
+        Return Function(f)
+                   If f.GetType().Name <> "DialogForm" Then Return Clicked AndAlso Not System.Windows.Forms.Application.OpenForms.Cast(Of Form).Any(Function(o) o.Visible AndAlso o.GetType().Name = "DialogForm")
+                   All(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Name
+                   DirectCast(f.AcceptButton, Button).PerformClick()
+                   Clicked = True
+                   Return False
+               End Function
+    End Function
+
+    ''' <summary>A control and all the controls inside it.</summary>
+    Public Shared Function All(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(All(x)))
+    End Function
+
+    ''' <summary>Calls a control's protected On... method, as the control does for the event.</summary>
+    Public Shared Sub Raise(ByVal c As Control, ByVal Name As String, ByVal e As EventArgs)
+        c.GetType().GetMethod(Name, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    ''' <summary>A click on a grid cell, as the grid raises it.</summary>
+    Public Shared Sub ClickCell(ByVal Grid As DataGridView, ByVal Col As Integer, ByVal Row As Integer)
+        Grid.CurrentCell = Grid(Col, Row)
+        Raise(Grid, "OnCellClick", New DataGridViewCellEventArgs(Col, Row))
+    End Sub
+
+    ''' <summary>
+    ''' The serial line: COM&lt;PortaComPC+1&gt; in the working folder made a pseudo-terminal joined by
+    ''' socat to the given port of this machine.
+    ''' </summary>
+    Public Shared Function SerialLine(ByVal Port As Integer) As Process
+        Dim Link As String = Path.Combine(Environment.CurrentDirectory, "COM" & (MySettings.Default.PortaComPC + 1))
+        File.Delete(Link)
+        Dim P As Process = Process.Start(New ProcessStartInfo("socat", "PTY,link=" & Link & ",raw,echo=0 TCP:127.0.0.1:" & Port) With {.UseShellExecute = False})
+        WaitFor(Function() File.Exists(Link), 10)
+        Thread.Sleep(300)
+        Return P
+    End Function
 
     Public Shared Function IsMessageBox(ByVal f As Form) As Boolean
         Return f.GetType().Name = "MessageBoxForm"
