@@ -70,8 +70,8 @@ Partial Public Class frmDebug
 
     ''' <summary>
     ''' Reads up to eight log areas and writes each non-empty one to its own CSV, named after the
-    ''' chosen file with the suffix _1 to _8. When FlgfrmMain is True, the debugger is stopped and
-    ''' restarted through frmMain, otherwise through this form.
+    ''' chosen file with the suffix _1 to _8. When FlgfrmMain is True, the debugger is stopped
+    ''' through frmMain, otherwise through this form; either way this form restarts it.
     ''' </summary>
     Public Sub ScaricaFileLog(ByVal FlgfrmMain As Boolean)
         Dim Filename As String
@@ -323,14 +323,7 @@ Partial Public Class frmDebug
                 ComRS232.Close()
                 ComRS232 = Nothing
                 frmWait.Close()
-                If flgDebugAttivo Then
-                    If FlgfrmMain = True Then
-                        AccendiDebugger()
-                    Else
-                        AccendiDebugger()
-                    End If
-
-                End If
+                If flgDebugAttivo Then AccendiDebugger()
 
             End Try
         End If
