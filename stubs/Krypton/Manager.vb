@@ -87,31 +87,9 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Sub
 
         Protected Overrides Sub InsertItem(index As Integer, item As KryptonCheckButton)
-            If item Is Nothing Then Throw New ArgumentNullException(NameOf(item))
             If Contains(item) Then Return
             MyBase.InsertItem(index, item)
             _owner.Attach(item)
-        End Sub
-
-        Protected Overrides Sub SetItem(index As Integer, item As KryptonCheckButton)
-            Dim old As KryptonCheckButton = Me(index)
-            MyBase.SetItem(index, item)
-            _owner.Detach(old)
-            _owner.Attach(item)
-        End Sub
-
-        Protected Overrides Sub RemoveItem(index As Integer)
-            Dim old As KryptonCheckButton = Me(index)
-            MyBase.RemoveItem(index)
-            _owner.Detach(old)
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            Dim old As New List(Of KryptonCheckButton)(Me)
-            MyBase.ClearItems()
-            For Each b As KryptonCheckButton In old
-                _owner.Detach(b)
-            Next
         End Sub
     End Class
 
@@ -161,16 +139,6 @@ Namespace ComponentFactory.Krypton.Toolkit
             b.CheckSetOwner = Me
             If b.Checked AndAlso b IsNot _checked Then
                 MoveTo(b)
-                RaisePending()
-            End If
-        End Sub
-
-        Friend Sub Detach(b As KryptonCheckButton)
-            If b Is Nothing Then Return
-            If b.CheckSetOwner Is Me Then b.CheckSetOwner = Nothing
-            If b Is _checked Then
-                _checked = Nothing
-                _pending = True
                 RaisePending()
             End If
         End Sub

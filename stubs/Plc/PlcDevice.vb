@@ -44,12 +44,7 @@ Public Class PlcDevice
 
     Private ReadOnly _history As New List(Of FrameEventArgs)
 
-    Public Sub New()
-        Me.New(New PlcMemory())
-    End Sub
-
     Public Sub New(memory As PlcMemory)
-        If memory Is Nothing Then Throw New ArgumentNullException(NameOf(memory))
         Me.Memory = memory
     End Sub
 

@@ -24,12 +24,7 @@ Public Class PlcServer
         Me.New(New PlcDevice(New PlcMemory()))
     End Sub
 
-    Public Sub New(memory As PlcMemory)
-        Me.New(New PlcDevice(memory))
-    End Sub
-
     Public Sub New(device As PlcDevice)
-        If device Is Nothing Then Throw New ArgumentNullException(NameOf(device))
         Me.Device = device
     End Sub
 
