@@ -409,22 +409,19 @@ Module Funzioni_Programma
             ' With an empty list the grid stays cleared and nothing is selected.
             If ElencoDebug.Count = 0 Then Exit Sub
 
-            dgv.Rows.Add(ElencoDebug.Count)
+            ' Each row gets its values before the rows join the grid: under Mono, filling cells of
+            ' rows already in the grid takes time that grows with the square of the count.
+            Dim Righe(ElencoDebug.Count - 1) As DataGridViewRow
 
-            For Each row As DataGridViewRow In dgv.Rows
+            For Riga As Integer = 0 To ElencoDebug.Count - 1
 
-                PosSeparatore = ElencoDebug(row.Index).Indirizzo.IndexOf(Separatore)
-                dgv.Item(0, row.Index).Value = ResourcesLang(55)
-                dgv.Item(1, row.Index).Value = ElencoDebug(row.Index).Indirizzo
-                If IdOperandi.ContainsKey(ElencoDebug(row.Index).Indirizzo) Then
-                    dgv.Item(2, row.Index).Value = ElencoOperandi(IdOperandi(ElencoDebug(row.Index).Indirizzo)).Simbolico
-                Else
-                    dgv.Item(2, row.Index).Value = String.Empty
-                End If
-                dgv.Item(3, row.Index).Value = ElencoDebug(row.Index).Tipo
-                dgv.Item(4, row.Index).Value = ElencoDebug(row.Index).Dimensione
-                dgv.Item(6, row.Index).Value = ResourcesLang(82)
+                PosSeparatore = ElencoDebug(Riga).Indirizzo.IndexOf(Separatore)
+                Righe(Riga) = CType(dgv.RowTemplate.Clone(), DataGridViewRow)
+                Righe(Riga).CreateCells(dgv, ResourcesLang(55), ElencoDebug(Riga).Indirizzo,
+                    If(IdOperandi.ContainsKey(ElencoDebug(Riga).Indirizzo), ElencoOperandi(IdOperandi(ElencoDebug(Riga).Indirizzo)).Simbolico, String.Empty),
+                    ElencoDebug(Riga).Tipo, ElencoDebug(Riga).Dimensione, Nothing, ResourcesLang(82))
             Next
+            dgv.Rows.AddRange(Righe)
 
             ' Array.Resize keeps existing elements, so the array is first shrunk to zero to make
             ' every slot start from its default value.
@@ -935,7 +932,7 @@ Module Funzioni_Programma
         ClientSocket.Connect(ServerAddress, PortNumber)
         ServerStream = ClientSocket.GetStream()
 
-        frmWait.Close()
+        frmWait.Dispose()
 
     End Sub
 
@@ -1314,7 +1311,7 @@ Module Funzioni_Programma
         frmWait.Show()
         frmWait.Refresh()
 
-        frmWait.Close()
+        frmWait.Dispose()
 
         FlgChangeSimb = False
 
@@ -1345,6 +1342,7 @@ Module Funzioni_Programma
 
         If Not File.Exists(tmpPath) Then
             MessageBox.Show(ResourcesLang(113) & tmpPath & " " & ResourcesLang(114), ResourcesLang(115), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            FlgOK = False
             Exit Sub
         End If
 
@@ -1678,14 +1676,15 @@ Module Funzioni_Programma
                 ' "DATA_10" becomes "DATA.10".
                 If Not StrVar.Indirizzo.Contains(Separatore) Then StrVar.Indirizzo = StrVar.Indirizzo.Replace(If(My.Settings.Plc <> 0, "_", "."), Separatore)
                 ' The radio buttons follow each entry in turn, so the last entry decides their
-                ' final state.
+                ' final state. Flg_Dimension is set first, so the width handler keeps every
+                ' entry's own Tipo and width.
                 If StrVar.Indirizzo.StartsWith("DATA") Then frmMain.rbDATA.Checked = True
                 If StrVar.Dimensione.StartsWith("FLOAT") Then
-                    frmMain.rbFloatingPoint.Checked = True
+                    Flg_Dimension = 2 : frmMain.rbFloatingPoint.Checked = True
                 ElseIf StrVar.Dimensione.StartsWith("LONG") Then
-                    frmMain.rbLong.Checked = True
+                    Flg_Dimension = 1 : frmMain.rbLong.Checked = True
                 Else
-                    frmMain.rbWord.Checked = True
+                    Flg_Dimension = 0 : frmMain.rbWord.Checked = True
                 End If
             Next
 

@@ -165,6 +165,9 @@ Partial Public Class frmDebug
         ' Ini_Addr is kept across Cambio_Memoria and restored afterwards, so reopening the window
         ' keeps the start address in use. Flg_Memory is first set outside 0..2 before the call.
         Dim tmp As Integer = Ini_Addr
+        ' Cambio_Memoria passes its log box to the main window, so the main window's choice is
+        ' read first and put back below.
+        Dim LogMain As Boolean = frmMain.chkScriviFileLog.Checked
         Flg_Memory = 99
         Call Cambio_Memoria()
         Ini_Addr = tmp
@@ -178,7 +181,7 @@ Partial Public Class frmDebug
         AggiornaElencoDebug(dgvDebugger, 0)
 
         txtVelocitaScrittura.Text = frmMain.txtVelocitaScrittura.Text
-        chkScriviFileLog.Checked = frmMain.chkScriviFileLog.Checked
+        chkScriviFileLog.Checked = LogMain
 
         rbSeriale.Checked = frmMain.rbSeriale.Checked
         rbRemoto.Checked = frmMain.rbRemoto.Checked
@@ -193,6 +196,7 @@ Partial Public Class frmDebug
             rbDebugON.Checked = True
         Else
             SplitContainerDebugger.Panel2.StateCommon.Color1 = Color.Transparent
+            rbDebugOFF.Checked = True
         End If
 
         btnDataDefault.Visible = False

@@ -43,7 +43,7 @@ Partial Public Class frmDebug
                 If FlgDebugRemoto = False Then If ComRS232.IsOpen = False Then ComRS232.Open()
 
                 If Me.Visible Then
-                    MinValueGrid = dgvDebugger.FirstDisplayedScrollingRowIndex
+                    MinValueGrid = dgvDebugger.Rows.GetFirstRow(DataGridViewElementStates.Displayed)
                     ' Row indexes can come out as -1 when nothing is displayed, or one past the
                     ' last row. The checks below keep every index inside ElencoDebug.
                     MaxValueGrid = MinValueGrid + dgvDebugger.DisplayedRowCount(True)
@@ -594,9 +594,9 @@ Partial Public Class frmDebug
             If ElencoDebug IsNot Nothing Then
                 For i As Integer = 0 To ElencoDebug.Count - 1
                     ' The grid can hold fewer rows than ElencoDebug, so only existing rows are
-                    ' reset.
+                    ' reset. Only a cell holding text is blanked, as in frmMain.SpegniDebugger.
                     If dgvDebugger.RowCount > i Then
-                        dgvDebugger(5, i).Value = String.Empty
+                        If CStr(dgvDebugger(5, i).Value) <> String.Empty Then dgvDebugger(5, i).Value = String.Empty
                         dgvDebugger(5, i).Style.BackColor = Color.Gold
                     End If
                 Next

@@ -55,7 +55,7 @@ Partial Public Class frmDebug
 
             End If
         Catch ex As Exception
-            frmWait.Close()
+            frmWait.Dispose()
             MessageBox.Show(ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             ' On failure the form shows OFF, but flags and controls already changed before the
             ' error are not rolled back.
@@ -312,7 +312,7 @@ Partial Public Class frmDebug
                 MessageBox.Show(ResourcesLang(87), ResourcesLang(69) + " " + ResourcesLang(70), MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             Catch ex As Exception
-                frmWait.Close()
+                frmWait.Dispose()
                 MessageBox.Show(ex.Message, ResourcesLang(22), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Finally
                 If FileWriter IsNot Nothing Then
@@ -322,7 +322,7 @@ Partial Public Class frmDebug
                 FileWriter = Nothing
                 ComRS232.Close()
                 ComRS232 = Nothing
-                frmWait.Close()
+                frmWait.Dispose()
                 If flgDebugAttivo Then AccendiDebugger()
 
             End Try

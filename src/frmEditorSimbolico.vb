@@ -91,6 +91,9 @@ Public Class frmEditorSimbolico
                                 ' Uses the number after Separatore as the row index, e.g. "05"
                                 ' gives row 5. This assumes row n of the page holds address n.
                                 dgvEditorSimbolico.FirstDisplayedScrollingRowIndex = IndiceScroll
+                                ' Mono's grid keeps the index above without scrolling; a new
+                                ' current cell brings the row on screen.
+                                dgvEditorSimbolico.CurrentCell = dgvEditorSimbolico(0, IndiceScroll)
                                 dgvEditorSimbolico(0, IndiceScroll).Selected = True
                                 ' Clears the selection the reload leaves on the first row.
                                 dgvEditorSimbolico(0, 0).Selected = False
@@ -445,6 +448,9 @@ Public Class frmEditorSimbolico
             If MyClipboard = String.Empty Then Exit Sub
             ' esce se non ci sono celle evidenziate
             If dgvEditorSimbolico.SelectedCells.Count <= 0 Then Exit Sub
+            ' Mono's grid takes Ctrl+V as a key that starts an edit, which would paste the whole
+            ' text into the first cell: that edit is dropped before the paste below.
+            dgvEditorSimbolico.CancelEdit() : dgvEditorSimbolico.EndEdit()
 
             ' Tabs and line breaks all act as separators. Each non-empty piece goes one row
             ' further down the same column. E.g. "A" tab "B" CR LF "C" fills three consecutive

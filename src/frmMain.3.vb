@@ -161,6 +161,8 @@ Partial Public Class frmMain
             frmDebug.rbSeriale.Enabled = True
             frmDebug.rbRemoto.Enabled = True
         End If
+        ' Usable again whenever the debugger stops, except with Remoto chosen.
+        tsmDebugGPRS.Enabled = Not rbRemoto.Checked
 
         AggiornaStatusStripMain()
     End Sub

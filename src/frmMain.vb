@@ -355,6 +355,8 @@ Partial Public Class frmMain
         TmpIniAddr = Ini_Addr
 
 
+        ' The log choice made in the debug dialog stays: Cambio_Memoria sets the box from it.
+        If chkScriviFileLog.Enabled Then FlgSaveCheckLog = chkScriviFileLog.Checked
         Flg_Memory = 99     'Assegno Valore Fuori Range il cui compito è di non Salvare ancora Flg_Memory
         Cambio_Memoria()    'Funzione di salvataggio elenco Debug - non scrive però il Salvataggio
 
@@ -478,9 +480,10 @@ Partial Public Class frmMain
             If Not ElencoDebug Is Nothing Then
                 For i = 0 To ElencoDebug.Count - 1
                     ' ElencoDebug can hold more entries than the grid has rows, so only existing
-                    ' rows get their value cell blanked and turned gold.
+                    ' rows get their value cell blanked and turned gold. A cell is blanked only when it
+                    ' holds text: under Mono each new value costs time that grows with the row index.
                     If dgvDebugger.RowCount > i Then
-                        dgvDebugger(5, i).Value = String.Empty
+                        If CStr(dgvDebugger(5, i).Value) <> String.Empty Then dgvDebugger(5, i).Value = String.Empty
                         dgvDebugger(5, i).Style.BackColor = Color.Gold
                     End If
                 Next i
@@ -558,7 +561,7 @@ Partial Public Class frmMain
                 End If
             Next k
 
-            MainFirstDisplayedScrollingRowIndex = dgvDebugger.FirstDisplayedScrollingRowIndex
+            MainFirstDisplayedScrollingRowIndex = dgvDebugger.Rows.GetFirstRow(DataGridViewElementStates.Displayed)
 
             DisplayedRowCount = dgvDebugger.DisplayedRowCount(True)
 

@@ -790,7 +790,7 @@ Public Class frmMemory
 
         lblHelp.Text = "Max = " + EndWrite.ToString + vbCrLf + "Step = " + StepBWL.ToString
 
-        frmWait.Close()
+        frmWait.Dispose()
     End Sub
 
     Private Sub AggiornaTestiMemoria()

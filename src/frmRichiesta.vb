@@ -64,7 +64,8 @@ Public Class frmRichiesta
         rbSenzaSegno.Text = Variabili_Costanti.ResourcesLang(80)
         dudSegno.SelectedIndex = 0
 
-        If Variabili_Costanti.ImgBackRichiesta = 0 Then
+        ' IdWrite -1: a number that is no watch variable (the Ethernet ports).
+        If Variabili_Costanti.ImgBackRichiesta = 0 AndAlso Variabili_Costanti.IdWrite >= 0 Then
             ' Signedness starts from the variable's Tipo: signed when it contains "INT".
             rbConSegno.Checked = Variabili_Costanti.ElencoDebug(Variabili_Costanti.IdWrite).Tipo.Contains("INT")
             rbSenzaSegno.Checked = Not Variabili_Costanti.ElencoDebug(Variabili_Costanti.IdWrite).Tipo.Contains("INT")
@@ -95,7 +96,7 @@ Public Class frmRichiesta
         Dim MinValue, MaxValue As Int64
         MinValue = 0 : MaxValue = 0
 
-        If Variabili_Costanti.ImgBackRichiesta <> 0 Then Exit Sub
+        If Variabili_Costanti.ImgBackRichiesta <> 0 OrElse Variabili_Costanti.IdWrite < 0 Then Exit Sub
 
         If rbConSegno.Checked Then
             MinValue = If(Variabili_Costanti.FlgOK = False, -32768, -2147483648)

@@ -391,7 +391,7 @@ Public Class frmShowConfEth
 
     Private Sub btnModifica_SMTPPort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModifica_SMTPPort.Click
         Try
-            ImgBackRichiesta = 0
+            ImgBackRichiesta = 0 : IdWrite = -1
             FlgOK = False
             frmRichiesta.lblRichiesta.Text = ResourcesLang(82) & " : "
             frmRichiesta.Text = "SMTP Port"
@@ -423,7 +423,7 @@ Public Class frmShowConfEth
 
     Private Sub btnModifica_HTTPDPort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModifica_HTTPDPort.Click
         Try
-            ImgBackRichiesta = 0
+            ImgBackRichiesta = 0 : IdWrite = -1
             FlgOK = False
             frmRichiesta.lblRichiesta.Text = ResourcesLang(82) & " : "
             frmRichiesta.Text = "HTTPD Port"
@@ -480,7 +480,7 @@ Public Class frmShowConfEth
 
     Private Sub btnTcpClientPort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTcpClientPort.Click
         Try
-            ImgBackRichiesta = 0
+            ImgBackRichiesta = 0 : IdWrite = -1
             FlgOK = False
             frmRichiesta.lblRichiesta.Text = ResourcesLang(82) & " : "
             frmRichiesta.Text = "Port"

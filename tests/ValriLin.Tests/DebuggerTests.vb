@@ -254,6 +254,82 @@ Public Class DebuggerTests
     End Sub
 
     <Fact>
+    Public Sub ListFileRowsKeepTheirOwnTypeAndWidth()
+        WithPlc({"DATA_20 INT WORD_WIDE", "DATA_30 HEXA LONG_WIDE", "DATA_40 STRING FLOAT_WIDE", "TIMER_03 TIMER WORD_WIDE"},
+            Sub()
+                OnMain(Sub(m)
+                         For Each g In {m.dgvDebugger, Ui.Forms.frmDebug.dgvDebugger}
+                             Assert.Equal({"INT WORD_WIDE", "HEXA LONG_WIDE", "STRING FLOAT_WIDE", "TIMER WORD_WIDE"}, Enumerable.Range(0, 4).Select(Function(r) g(3, r).Value & " " & g(4, r).Value))
+                         Next
+                         ' The radios end on the last row's width; another width still rewrites every row.
+                         Assert.True(m.rbWord.Checked)
+                         m.rbLong.PerformClick()
+                         Assert.All(ElencoDebug, Sub(v) Assert.Equal("LONG_WIDE", v.Dimensione))
+                     End Sub)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EspandiKeepsTheLogChoiceAndTheOffStateAndGprsIsFreeAfterAStop()
+        WithPlc({"DATA_12"},
+            Sub()
+                Dim Line As Process = Ui.SerialLine(Plc.Port)
+                Try
+                    OnMain(Sub(m) m.rbDebugON.PerformClick())
+                    Shows("0")
+                    OnMain(Sub(m)
+                             m.rbDebugOFF.PerformClick()
+                             ' F8 switches GPRS on and off again once the debugger has stopped.
+                             m.tsmDebugGPRS.PerformClick()
+                             Assert.True(m.tsmDebugGPRS.Checked)
+                             m.tsmDebugGPRS.PerformClick()
+                             m.chkScriviFileLog.Checked = True
+                         End Sub)
+                    Dim Seen As Boolean() = Nothing
+                    Ui.OnDialog(Function(f)
+                                    Dim d = TryCast(f, ValriLin.frmDebug)
+                                    If d Is Nothing Then Return False
+                                    Seen = {d.rbDebugOFF.Checked, d.chkScriviFileLog.Checked, FlgScriviFileLog}
+                                    d.btnChiudi.PerformClick()
+                                    Return True
+                                End Function)
+                    OnMain(Sub(m) m.btnExpand.PerformClick())
+                    Assert.Equal({True, True, True}, Seen)
+                    OnMain(Sub(m) Assert.True(m.chkScriviFileLog.Checked))
+                Finally
+                    Line.Kill()
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LargeViewsReadTheRowsOnScreenAndSwitchInSeconds()
+        WithPlc({"DATA_12"},
+            Sub()
+                Mem.Data(2000) = 2000 : Mem.FlashWord(&H2000000) = &H1234
+                Try
+                    OnMain(Sub(m)
+                             m.rbRemoto.PerformClick()
+                             m.chkALL.Checked = True
+                             m.rbDebugON.PerformClick()
+                             ' A new current cell scrolls the grid to DATA_2000.
+                             m.dgvDebugger.CurrentCell = m.dgvDebugger(1, 2000)
+                         End Sub)
+                    Ui.WaitFor(Function() CStr(Ui.Forms.frmMain.dgvDebugger(5, 2000).Value) = "2000", 10)
+                    ' Quad Flash holds 65536 rows: it opens with the controller's words and is left again.
+                    Dim Clock As Stopwatch = Stopwatch.StartNew()
+                    OnMain(Sub(m) m.rbQuadFlash.PerformClick())
+                    Shows("4660")
+                    OnMain(Sub(m) m.rbDATA.PerformClick())
+                    Shows("0")
+                    Assert.InRange(Clock.Elapsed.TotalSeconds, 0, 20)
+                Finally
+                    OnMain(Sub(m) m.chkDATA.Checked = True)
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub HarmlessMistakesGiveTheProgramsOwnMessages()
         WithPlc({"DATA_12"},
             Sub()

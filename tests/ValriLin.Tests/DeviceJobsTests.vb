@@ -210,39 +210,42 @@ Public Class DeviceJobsTests
     <Fact>
     Public Sub EthernetConfigurationShowsAndWritesTheStandInSettings()
         Mem.LoadSeedText("D 124 = 192 168 1 120 255 255 255 0" & vbLf & "D 136 = 192 168 1 1 192 168 1 10 25 80 2 0 18 52 86 120")
-        ' The port prompt reads the debugger row it would write for: the list holds one variable.
-        ElencoDebug.Add(New StrutturaVarDebug) : IdWrite = ElencoDebug.Count - 1
+        ' The port prompts need no watch list.
+        Ui.Run(Sub() ElencoDebug.Clear())
         Dim Seen As New List(Of String)
-        Try
-            Dim Msgs = Job(Sub() Ui.Forms.frmMain.tsmShowConfEth.PerformClick(),
-                           Upon(Of frmShowConfEth)(Sub(f)
-                                                       Seen.AddRange({f.lblValIPAddress.Text, f.lblValSubnetMask.Text, f.lblValGateway.Text, f.lblValSTMPServer.Text, f.lblValSTMPPort.Text, f.lblValHTTPDPort.Text, f.lblValMACAddress.Text})
-                                                       f.btnModifica_IP.PerformClick()
-                                                   End Sub),
-                           Upon(Of frmIP_Address)(Sub(f)
-                                                      f.txtIPAddr0.Text = "10" : f.txtIPAddr1.Text = "0" : f.txtIPAddr2.Text = "0" : f.txtIPAddr3.Text = "7"
-                                                      f.btnOK.PerformClick()
-                                                  End Sub),
-                           Upon(Of frmShowConfEth)(Sub(f)
-                                                       Seen.Add(f.lblValIPAddress.Text)
-                                                       f.btnModifica_HTTPDPort.PerformClick()
-                                                   End Sub),
-                           Upon(Of frmRichiesta)(Sub(f)
-                                                     f.txtRisposta.Text = "8080"
-                                                     f.btnOK.PerformClick()
-                                                 End Sub),
-                           Upon(Of frmShowConfEth)(Sub(f)
-                                                       Seen.Add(f.lblValHTTPDPort.Text)
-                                                       f.btnAnnulla.PerformClick()
-                                                   End Sub))
-            Assert.Empty(Msgs)
-        Finally
-            ElencoDebug.RemoveAt(ElencoDebug.Count - 1) : IdWrite = 0
-        End Try
+        Dim Port = Function(Value As String) Upon(Of frmRichiesta)(Sub(f)
+                                                                        Seen.Add(f.Text & " " & f.lblRichiesta.Text)
+                                                                        f.txtRisposta.Text = Value
+                                                                        f.btnOK.PerformClick()
+                                                                    End Sub)
+        Dim Msgs = Job(Sub() Ui.Forms.frmMain.tsmShowConfEth.PerformClick(),
+                       Upon(Of frmShowConfEth)(Sub(f)
+                                                   Seen.AddRange({f.lblValIPAddress.Text, f.lblValSubnetMask.Text, f.lblValGateway.Text, f.lblValSTMPServer.Text, f.lblValSTMPPort.Text, f.lblValHTTPDPort.Text, f.lblValMACAddress.Text})
+                                                   f.btnModifica_IP.PerformClick()
+                                               End Sub),
+                       Upon(Of frmIP_Address)(Sub(f)
+                                                  f.txtIPAddr0.Text = "10" : f.txtIPAddr1.Text = "0" : f.txtIPAddr2.Text = "0" : f.txtIPAddr3.Text = "7"
+                                                  f.btnOK.PerformClick()
+                                              End Sub),
+                       Upon(Of frmShowConfEth)(Sub(f)
+                                                   Seen.Add(f.lblValIPAddress.Text)
+                                                   f.btnModifica_HTTPDPort.PerformClick()
+                                               End Sub),
+                       Port("8080"),
+                       Upon(Of frmShowConfEth)(Sub(f)
+                                                   Seen.Add(f.lblValHTTPDPort.Text)
+                                                   f.btnModifica_SMTPPort.PerformClick()
+                                               End Sub),
+                       Port("587"),
+                       Upon(Of frmShowConfEth)(Sub(f)
+                                                   Seen.Add(f.lblValSTMPPort.Text)
+                                                   f.btnAnnulla.PerformClick()
+                                               End Sub))
+        Assert.Empty(Msgs)
         Assert.Equal({"= 192.168.  1.120", "= 255.255.255.  0", "= 192.168.  1.  1", "= 192.168.  1. 10", "= 25", "= 80", "=   2.  0. 18. 52. 86.120",
-                      "=  10.  0.  0.  7", "= 8080"}, Seen)
+                      "=  10.  0.  0.  7", "HTTPD Port " & L(82) & " : ", "= 8080", "SMTP Port " & L(82) & " : ", "= 587"}, Seen)
         Assert.Equal(New UShort() {10, 0, 0, 7}, Words(Mem.Data, 124, 4))
-        Assert.Equal(8080, Mem.Data(145))
+        Assert.Equal({8080US, 587US}, {Mem.Data(145), Mem.Data(144)})
         ' A refused read gives the read error under the dialog's title.
         Line.Refusing(Sub() Assert.Equal({M(186, 187) & vbCrLf & L(22)}, Job(Sub() Ui.Forms.frmMain.tsmShowConfEth.PerformClick(), Ok)))
     End Sub

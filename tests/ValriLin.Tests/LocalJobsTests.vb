@@ -84,11 +84,18 @@ Public Class LocalJobsTests
             ' Ctrl+V pastes a column down from the selected cell.
             Clipboard.SetText("A1" & vbCrLf & "A2")
             g.CurrentCell = g(1, 2)
+            g.BeginEdit(True) ' Mono's grid starts an edit on the keystroke
             Key(g, Keys.Control Or Keys.V)
-            Assert.Equal("A2", g(1, 3).Value)
+            g.EndEdit()
+            Assert.Equal({"A1", "A2"}, {g(1, 2).Value, g(1, 3).Value})
             ' Cerca: FLAG_ 5 shows the FLAG page from FLAG_05; an unknown address shows the label.
             Ed.cmbCerca.SelectedIndex = 1 : Ed.txtCerca.Text = "5" : Ed.btnCerca.PerformClick()
             Assert.Equal("FLAG_05", g(0, g.FirstDisplayedScrollingRowIndex).Value)
+            Ed.cmbCerca.SelectedIndex = 0 : Ed.txtCerca.Text = "150" : Ed.btnCerca.PerformClick()
+        End Sub)
+        Ui.WaitFor(Function() Ed.dgvEditorSimbolico.Rows(150).Displayed, 5)
+        R(Sub()
+            Dim g = Ed.dgvEditorSimbolico
             Ed.txtCerca.Text = "9999" : Ed.btnCerca.PerformClick()
             Assert.True(Ed.lblNonTrovato.Visible)
             Ui.Raise(Ed.chkDATA, "OnClick", EventArgs.Empty)
@@ -152,6 +159,18 @@ Public Class LocalJobsTests
         R(Sub() M.tsmImpostaSimboliciFissi.PerformClick())
         Assert.Contains("Operazione completata", Msgs())
         R(Sub() Assert.Equal({"ETH_IP_1", ""}, {Op("DATA_124").Simbolico, Op("DATA_10").Commento}))
+        ' Its file missing, the job ends in the failure message.
+        Dim Fissi As String = Path.Combine(WorkDirectory, "Languages", "Simb_Fissi_ITA.txt")
+        File.Move(Fissi, Fissi & ".bak")
+        Try
+            Ans(DialogResult.Yes) : Ans(DialogResult.OK) : Ans(DialogResult.OK)
+            R(Sub() M.tsmImpostaSimboliciFissi.PerformClick())
+            Dim Shown As String = Msgs()
+            Assert.Contains(ResourcesLang(99), Shown)
+            Assert.DoesNotContain("completata", Shown)
+        Finally
+            File.Move(Fissi & ".bak", Fissi)
+        End Try
     End Sub
 
     <Fact>
