@@ -1675,10 +1675,9 @@ Module Funzioni_Programma
                 ' Lists saved with the other separator are converted: with Plc other than 0,
                 ' "DATA_10" becomes "DATA.10".
                 If Not StrVar.Indirizzo.Contains(Separatore) Then StrVar.Indirizzo = StrVar.Indirizzo.Replace(If(My.Settings.Plc <> 0, "_", "."), Separatore)
-                ' The radio buttons follow each entry in turn, so the last entry decides their
+                ' The width radios follow each entry in turn, so the last entry decides their
                 ' final state. Flg_Dimension is set first, so the width handler keeps every
                 ' entry's own Tipo and width.
-                If StrVar.Indirizzo.StartsWith("DATA") Then frmMain.rbDATA.Checked = True
                 If StrVar.Dimensione.StartsWith("FLOAT") Then
                     Flg_Dimension = 2 : frmMain.rbFloatingPoint.Checked = True
                 ElseIf StrVar.Dimensione.StartsWith("LONG") Then
@@ -1687,6 +1686,9 @@ Module Funzioni_Programma
                     Flg_Dimension = 0 : frmMain.rbWord.Checked = True
                 End If
             Next
+            ' A list with DATA entries is shown in the DATA view. The area change refills ElencoDebug
+            ' from TmpElencoDebug, so the loaded entries are stashed there first.
+            If Not frmMain.rbDATA.Checked AndAlso ElencoDebug.Exists(Function(v) v.Indirizzo.StartsWith("DATA")) Then SalvaTmpElencoDebug() : frmMain.rbDATA.Checked = True
 
             NomeElencoVarDebug = Path.GetFileName(NomeFileLoad)
             AggiornaLingua()

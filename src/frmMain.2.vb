@@ -104,13 +104,14 @@ Partial Public Class frmMain
                 ElencoDebug(j).Indirizzo = TmpElencoDebug(j).Indirizzo
                 ElencoDebug(j).Tipo = TmpElencoDebug(j).Tipo
                 ' Each entry sets the width radio button in turn, so the last entry's width is the
-                ' one left checked.
+                ' one left checked. Flg_Dimension is set first, so the width handler keeps every
+                ' entry's own Tipo and width.
                 If ElencoDebug(j).Dimensione = "WORD_WIDE" Then
-                    rbWord.Checked = True
+                    Flg_Dimension = 0 : rbWord.Checked = True
                 ElseIf ElencoDebug(j).Dimensione = "LONG_WIDE" Then
-                    rbLong.Checked = True
+                    Flg_Dimension = 1 : rbLong.Checked = True
                 Else
-                    rbFloatingPoint.Checked = True
+                    Flg_Dimension = 2 : rbFloatingPoint.Checked = True
 
                 End If
             Next

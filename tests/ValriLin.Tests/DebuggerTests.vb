@@ -261,6 +261,22 @@ Public Class DebuggerTests
                          For Each g In {m.dgvDebugger, Ui.Forms.frmDebug.dgvDebugger}
                              Assert.Equal({"INT WORD_WIDE", "HEXA LONG_WIDE", "STRING FLOAT_WIDE", "TIMER WORD_WIDE"}, Enumerable.Range(0, 4).Select(Function(r) g(3, r).Value & " " & g(4, r).Value))
                          Next
+                         ' Tutti i DATA and back, and the list saved and loaded again from the EEprom
+                         ' or Quad Flash view (which ends in DATA) after a width change, keep every
+                         ' row's own Tipo and width.
+                         Dim Rows = Function() ElencoDebug.Select(Function(v) v.Indirizzo & " " & v.Tipo & " " & v.Dimensione).ToArray()
+                         Dim Loaded = Rows()
+                         m.chkALL.Checked = True : m.chkDATA.Checked = True
+                         Assert.Equal(Loaded, Rows())
+                         Dim Saved As String = Path.GetTempFileName()
+                         SalvaElencoVarDebug(False, Saved)
+                         For Each Area In {m.rbEEprom, m.rbQuadFlash}
+                             m.rbFloatingPoint.Checked = True : Area.Checked = True
+                             CaricaElencoVarDebug(Saved)
+                             Assert.True(m.rbDATA.Checked)
+                             Assert.Equal(Loaded, Rows())
+                         Next
+                         File.Delete(Saved)
                          ' The radios end on the last row's width; another width still rewrites every row.
                          Assert.True(m.rbWord.Checked)
                          m.rbLong.PerformClick()
