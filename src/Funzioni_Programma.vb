@@ -1443,7 +1443,7 @@ Module Funzioni_Programma
             Dim PosTrattini As Integer = Index_Var.IndexOf("..")
             ' For a range "FLAG.a..b" the start index is divided by 16 and added to FLAG_ADDR. The
             ' index is read from character 5, after "FLAG" and a one-character separator.
-            Dim tmpIndex As Double = CInt(Index_Var.Substring(5, PosTrattini - 5)) / 16
+            Dim tmpIndex As Integer = CInt(Index_Var.Substring(5, PosTrattini - 5)) \ 16
             Return (FLAG_ADDR + tmpIndex).ToString
 
         ElseIf Index_Var.IndexOf(Separatore) >= 0 Then

@@ -97,7 +97,7 @@ Module Variabili_Costanti
 
 #Region "Debugger and prompts"
 
-    Public Ini_Addr As Integer
+    Public Ini_Addr As Long
     Public IdWrite As Integer
     Public WriteVal As Long
     Public Risposta As String = String.Empty

@@ -86,8 +86,9 @@ Partial Public Class frmDebug
         If e.Alt Or e.Control Then e.SuppressKeyPress = True
 
         ' 48-57 are the top-row digit keys and 96-105 the numeric keypad digits. Any other key is
-        ' suppressed unless it is a digit or one of the editing and navigation keys listed.
-        If (e.KeyCode < 48 OrElse e.KeyCode > 57) Then
+        ' suppressed unless it is a digit or one of the editing and navigation keys listed; a
+        ' top-row digit with Shift types a symbol and is suppressed too.
+        If (e.KeyCode < 48 OrElse e.KeyCode > 57 OrElse e.Shift) Then
             If (e.KeyCode < 96 OrElse e.KeyCode > 105) Then
                 If e.KeyCode <> Keys.Back AndAlso _
                    e.KeyCode <> Keys.Delete AndAlso _
@@ -108,15 +109,15 @@ Partial Public Class frmDebug
                             Handles txtIniAddr.TextChanged
         If WorkDirectory Is Nothing Then Exit Sub
 
-        ' An emptied box becomes "0", so CInt below never sees an empty string.
+        ' An emptied box becomes "0", so CLng below never sees an empty string.
         If txtIniAddr.Text = String.Empty Then txtIniAddr.Text = "0"
         ' The QuadFlash area takes a 32-bit start address. The other areas cap at 65535, so typing
         ' 70000 in DATA gives 65535. Assigning Text runs this handler again, and that second pass
         ' finds the value in range and stops.
         If rbQuadFlash.Checked Then
-            If CInt(txtIniAddr.Text) >= UInt32.MaxValue Then txtIniAddr.Text = UInt32.MaxValue.ToString
+            If CLng(txtIniAddr.Text) >= UInt32.MaxValue Then txtIniAddr.Text = UInt32.MaxValue.ToString
         Else
-            If CInt(txtIniAddr.Text) >= UInt16.MaxValue Then txtIniAddr.Text = UInt16.MaxValue.ToString
+            If CLng(txtIniAddr.Text) >= UInt16.MaxValue Then txtIniAddr.Text = UInt16.MaxValue.ToString
         End If
         Ini_Addr = txtIniAddr.Text
     End Sub
@@ -128,7 +129,7 @@ Partial Public Class frmDebug
         ' An emptied box becomes "1", so the stored speed is never empty.
         If txtVelocitaScrittura.Text.Length = 0 Then txtVelocitaScrittura.Text = "1"
 
-        If CInt(My.Settings.VelocitaScrittura) < 10 Then txtVelocitaScrittura.Text = "10"
+        If CInt(txtVelocitaScrittura.Text) < 10 Then txtVelocitaScrittura.Text = "10"
 
         My.Settings.VelocitaScrittura = txtVelocitaScrittura.Text
         My.Settings.Save()
@@ -164,7 +165,7 @@ Partial Public Class frmDebug
 
         ' Ini_Addr is kept across Cambio_Memoria and restored afterwards, so reopening the window
         ' keeps the start address in use. Flg_Memory is first set outside 0..2 before the call.
-        Dim tmp As Integer = Ini_Addr
+        Dim tmp As Long = Ini_Addr
         ' Cambio_Memoria passes its log box to the main window, so the main window's choice is
         ' read first and put back below.
         Dim LogMain As Boolean = frmMain.chkScriviFileLog.Checked

@@ -78,9 +78,11 @@ Partial Public Class frmDebug
                                         ' This parse validates the reply as hex and keeps the raw
                                         ' value for the bit mask below, which the FLOAT view would
                                         ' otherwise apply to the float text. A non-hex reply throws
-                                        ' and the row becomes "Read Error".
+                                        ' and the row becomes "Read Error". In the FLOAT view only
+                                        ' STRING rows show the float text; the other types format
+                                        ' the hex reply below.
                                         TmpStr = Convert.ToInt64(ReadVal, 16).ToString
-                                        If Flg_Dimension = 2 Then
+                                        If Flg_Dimension = 2 AndAlso ElencoDebug(Row).Tipo = "STRING" Then
                                             Val_Float = Long_To_FloatingPoint(ReadVal)
                                             ReadVal = Val_Float.ToString
                                         End If
@@ -143,11 +145,9 @@ Partial Public Class frmDebug
                                             Case "INT_0"
 
                                                 If ElencoDebug(Row).Dimensione = "WORD_WIDE" Then
-                                                    ' CLng(65535 / 2) rounds 32767.5 to 32768, so here
-                                                    ' only values above 32768 are shown as negative,
-                                                    ' while the INT case above turns negative from
-                                                    ' 32768.
-                                                    If Convert.ToInt32(ValueDATA(Row), 16) > CLng(MosMaxValHexa / 2&) Then
+                                                    ' 65535 \ 2 is 32767, so, as in the INT case above,
+                                                    ' values from 32768 are shown as negative.
+                                                    If Convert.ToInt32(ValueDATA(Row), 16) > CLng(MosMaxValHexa \ 2&) Then
                                                         ValueDATA(Row) = "-" & (MosMaxValHexa + 1& - Convert.ToInt32(ValueDATA(Row), 16)).ToString.PadLeft(x, "0"c)
                                                     Else
                                                         ValueDATA(Row) = "+" & Convert.ToInt32(ValueDATA(Row), 16).ToString.PadLeft(x, "0"c)
@@ -171,10 +171,10 @@ Partial Public Class frmDebug
                                                 ' The digits are built least significant first and
                                                 ' then reversed. Zero still yields "0" because the
                                                 ' loop body runs once. For example, 0x00A5 gives
-                                                ' "0000 0000 1010 0101".
-                                                MosFormat = StrReverse(MosFormat).PadLeft(16, "0"c)
+                                                ' "0000 0000 1010 0101"; a 32-bit row shows 32 bits.
+                                                MosFormat = StrReverse(MosFormat).PadLeft(If(ElencoDebug(Row).Dimensione = "WORD_WIDE", 16, 32), "0"c)
 
-                                                ValueDATA(Row) = MosFormat.Substring(0, 4) & " " & MosFormat.Substring(4, 4) & " " & MosFormat.Substring(8, 4) & " " & MosFormat.Substring(12, 4)
+                                                ValueDATA(Row) = String.Join(" ", Enumerable.Range(0, MosFormat.Length \ 4).Select(Function(k) MosFormat.Substring(k * 4, 4)))
 
                                             Case "TIMER"
                                                 Val_ToBin = Convert.ToInt64(ValueDATA(Row), 16)
@@ -283,14 +283,13 @@ Partial Public Class frmDebug
                 ' now we are sure the command is correct so we read the string
                 If Dimension = "WORD_WIDE" Then
 
-                    ' The length check counts the whole reply, not the characters after STX. A
-                    ' Substring that runs past the end throws ArgumentOutOfRangeException, which
-                    ' is handled below and stops debugging.
-                    If StrDebug.Length >= 8 Then StrDebug = StrDebug.Substring(CheckStart + 1, 4) Else StrDebug = "Read Error"
+                    ' The length check counts the characters from STX on, so a short reply
+                    ' after stray bytes is a read error.
+                    If StrDebug.Length - CheckStart >= 8 Then StrDebug = StrDebug.Substring(CheckStart + 1, 4) Else StrDebug = "Read Error"
 
                 Else
 
-                    If StrDebug.Length >= 12 Then StrDebug = StrDebug.Substring(CheckStart + 1, 8) Else StrDebug = "Read Error"
+                    If StrDebug.Length - CheckStart >= 12 Then StrDebug = StrDebug.Substring(CheckStart + 1, 8) Else StrDebug = "Read Error"
 
                     ' for the q memory the reverse is manual so the result is good
                     If (Flg_Memory = 0) AndAlso My.Settings.Plc = 4 Then StrDebug = StrDebug.Substring(4, 4) & StrDebug.Substring(0, 4)
@@ -357,9 +356,9 @@ Partial Public Class frmDebug
             PlcLenDim = If(Dimension = "WORD_WIDE", 4, 8)
             ' conversios of the value
             CalcStr = Hex(WRValue).PadLeft(PlcLenDim, "0"c)
-            ' The halves of a 32-bit value are swapped for Plc 4, matching the swap applied when
-            ' reading.
-            If My.Settings.Plc = 4 AndAlso PlcLenDim = 8 Then CalcStr = CalcStr.Substring(4, 4) & CalcStr.Substring(0, 4)
+            ' The halves of a 32-bit DATA value are swapped for Plc 4, matching the swap applied
+            ' when reading.
+            If My.Settings.Plc = 4 AndAlso PlcLenDim = 8 AndAlso Flg_Memory = 0 Then CalcStr = CalcStr.Substring(4, 4) & CalcStr.Substring(0, 4)
 
             WriteString = String.Empty
             ToTxt = Hex(My.Settings.AddrPLC).PadLeft(2, "0"c)
@@ -511,7 +510,7 @@ Partial Public Class frmDebug
                     chkALL.Checked = True
 
                 Case Keys.D
-                    Tutti_DEC()
+                    If Not e.Shift Then Tutti_DEC()
 
                 Case Keys.H
                     Tutti_HEX()

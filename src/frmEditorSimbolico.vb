@@ -386,7 +386,7 @@ Public Class frmEditorSimbolico
     Private Sub dgvEditorSimbolico_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvEditorSimbolico.CellClick
 
         ' evita le celle inesistenti al cambio tipo operando
-        If dgvEditorSimbolico.Rows.Count < dgvEditorSimbolico.CurrentCellAddress.Y Then Exit Sub
+        If e.RowIndex < 0 OrElse dgvEditorSimbolico.Rows.Count < dgvEditorSimbolico.CurrentCellAddress.Y Then Exit Sub
 
         ' salva l'id dell'operando di riferimento
         Dim IdOp As String = dgvEditorSimbolico(0, dgvEditorSimbolico.CurrentCellAddress.Y).Value.ToString
@@ -531,7 +531,7 @@ Public Class frmEditorSimbolico
         ' again.
         FlgOnLoad = True
 
-        If dgvEditorSimbolico(0, e.RowIndex).Value Is Nothing Then Exit Sub
+        If dgvEditorSimbolico(0, e.RowIndex).Value Is Nothing Then FlgOnLoad = False : Exit Sub
 
         ' se vuoto inserisce vuoto
         If dgvEditorSimbolico(1, e.RowIndex).Value Is Nothing Then dgvEditorSimbolico(1, e.RowIndex).Value = String.Empty

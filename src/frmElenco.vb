@@ -15,9 +15,11 @@ Public Class frmElenco
 #Region "Eventi"
 
     ''' <summary>
-    ''' Sel_Elenco keeps its previous value if the click lands on no item, yet FlgOK is still set.
+    ''' As with OK, nothing selected leaves the dialog open.
     ''' </summary>
     Private Sub lstElenco_DoubleClick(sender As Object, e As System.EventArgs) Handles lstElenco.DoubleClick
+        If lstElenco.SelectedItems.Count = 0 Then Exit Sub
+
         SceltaOperando()
 
         FlgOK = True

@@ -68,14 +68,15 @@ Public Class frmIP_Address
         Dim cTextBox As ComponentFactory.Krypton.Toolkit.KryptonTextBox = CType(sender, ComponentFactory.Krypton.Toolkit.KryptonTextBox)
 
         ' Ctrl+C and Ctrl+V return before the Ctrl suppression below. Pasted text skips this key
-        ' filter and is only clamped by TextChanged.
+        ' filter and is checked by TextChanged.
         If e.Control And (e.KeyCode = Keys.C Or e.KeyCode = Keys.V) Then Exit Sub  'Consente il Copia/Incolla
 
         If e.Alt = True Or e.Control = True Then ' Disable ALT and CTRL keys in KeyDown events.
             e.SuppressKeyPress = True
         End If
 
-        If (e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9) Then Exit Sub
+        ' Shift with a digit key types a symbol, so it goes on to be suppressed below.
+        If (e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9) And Not e.Shift Then Exit Sub
         If (e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9) Then Exit Sub
 
         If e.KeyCode <> Keys.Back AndAlso
@@ -123,10 +124,13 @@ Public Class frmIP_Address
             ' Clamping runs in Finally so it still happens after the Exit Sub above. It tests vat,
             ' the text from before "0" was put in, so an emptied box is not clamped on this pass.
             ' Writing Text raises TextChanged again; "300" becomes "255", which is in range and
-            ' ends the cycle.
-            If IsNumeric(vat) Then ' Garantisce che se la variabile è numerica la trasformi prima del controllo
+            ' ends the cycle. Pasted text that is not a whole number, such as "ab" or "1.5",
+            ' becomes "0".
+            If Long.TryParse(vat, Nothing) Then ' Garantisce che se la variabile è numerica la trasformi prima del controllo
                 If Convert.ToInt64(vat) < MinV Then cTextBox.Text = MinV.ToString.PadLeft(2, "0"c)
                 If Convert.ToInt64(vat) > MaxV Then cTextBox.Text = MaxV.ToString
+            Else
+                cTextBox.Text = "0"
             End If
 
 

@@ -15,7 +15,7 @@ Partial Public Class frmMain
         ' Assigning Text raises TextChanged again with the new value.
         If txtVelocitaScrittura.Text.Length = 0 Then txtVelocitaScrittura.Text = "1"
         Try
-            If CInt(My.Settings.VelocitaScrittura) < 10 Then txtVelocitaScrittura.Text = "10"
+            If CInt(txtVelocitaScrittura.Text) < 10 Then txtVelocitaScrittura.Text = "10"
             My.Settings.VelocitaScrittura = txtVelocitaScrittura.Text
             ' The timer interval must be positive, so zero or negative values are not applied.
             If CInt(My.Settings.VelocitaScrittura) > 0 Then TimerDebug.Interval = CInt(My.Settings.VelocitaScrittura)

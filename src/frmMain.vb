@@ -336,7 +336,7 @@ Partial Public Class frmMain
     Private Sub btnExpand_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExpand.Click
         'NON MODIFICARE LA RIGA SUCCESSIVA
         Dim TmpDimension As Byte
-        Dim TmpIniAddr As Integer
+        Dim TmpIniAddr As Long
 
         frmDebug.ShowDialog() 'Apre la Form di Debug - E' MODALE
 
@@ -589,9 +589,9 @@ Partial Public Class frmMain
         If e.Alt Or e.Control Then e.SuppressKeyPress = True  '*** Nasconde il Tasto Premuto (Blinking Command)
 
         'Accetta solo numeri
-        If (e.KeyCode < 48 OrElse e.KeyCode > 57) Then
-            ' Allowed keys are 48-57 (top-row digits), 96-105 (keypad digits), 8 (Backspace), and
-            ' the editing and arrow keys listed here. Everything else is suppressed.
+        If (e.KeyCode < 48 OrElse e.KeyCode > 57 OrElse e.Shift) Then
+            ' Allowed keys are 48-57 (top-row digits, without Shift), 96-105 (keypad digits), 8
+            ' (Backspace), and the editing and arrow keys listed here. Everything else is suppressed.
             If (e.KeyCode < 96 OrElse e.KeyCode > 105) Then 'Se premuto numero tastierino numerico
                 If (e.KeyCode <> 8 AndAlso e.KeyCode <> Keys.Delete _
                 AndAlso e.KeyCode <> Keys.Home AndAlso e.KeyCode <> Keys.End _
@@ -613,12 +613,12 @@ Partial Public Class frmMain
             If rbQuadFlash.Checked Then
                 ' Values above the area limit are clamped, for example 70000 becomes 65535 outside
                 ' QuadFlash. The new Text re-enters this handler.
-                If CInt(txtIniAddr.Text) >= UInt32.MaxValue Then txtIniAddr.Text = UInt32.MaxValue.ToString
+                If CLng(txtIniAddr.Text) >= UInt32.MaxValue Then txtIniAddr.Text = UInt32.MaxValue.ToString
             Else
-                If CInt(txtIniAddr.Text) >= UInt16.MaxValue Then txtIniAddr.Text = UInt16.MaxValue.ToString
+                If CLng(txtIniAddr.Text) >= UInt16.MaxValue Then txtIniAddr.Text = UInt16.MaxValue.ToString
             End If
 
-            Ini_Addr = CInt(txtIniAddr.Text)
+            Ini_Addr = CLng(txtIniAddr.Text)
         Catch ex As Exception
             ' If conversion fails, Ini_Addr keeps its previous value and only a message is shown.
             MessageBox.Show(ex.Message, ResourcesLang(22), MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -19,6 +19,7 @@ Public Class frmMemory
     Private MsgError As String
     Private StepBWL As Integer
     Private FlgClose As Boolean
+    Private FlgEventi As Boolean
     Private myStream As Stream
     Private ValByteTotali As Integer
     Private ValByteTX As Integer
@@ -219,7 +220,7 @@ Public Class frmMemory
 
                 btRS232Line = SelectBaudRate()
                 ValByteTX = 0
-                ValByteTotali = RealEnd
+                ValByteTotali = RealEnd - StartAddr * StepBWL
 
                 If Not FlgDebugRemoto Then
                     If (ComRS232 Is Nothing) Then
@@ -239,9 +240,8 @@ Public Class frmMemory
                 'Leggo tutta la memoria ed faccio due casi a seconda che sai memoria o word
                 For I = StartAddr To Convert.ToInt32(RealEnd / StepBWL) - 1
                     ' Blocks run from StartAddr to RealEnd / StepBWL - 1, so BYTE 32 to 96
-                    ' requests blocks 2 to 5. ValByteTX counts from zero, while ValByteTotali
-                    ' holds RealEnd; ValByteTX is set to ValByteTotali only after the loop
-                    ' completes.
+                    ' requests blocks 2 to 5. ValByteTX counts from zero, and ValByteTotali
+                    ' holds the values from the start address to RealEnd (64 here).
                     ValByteTX = ((I - StartAddr) * StepBWL)
                     If (rbDATA.Checked) Then
                         ' DATA and EEPROM requests address I * 8 as 4 hex digits, so I = 3 gives
@@ -330,6 +330,8 @@ Public Class frmMemory
                 FileWriter.WriteLine("END")
                 ValByteTX = ValByteTotali
                 MsgError = String.Empty
+            Catch ex As ArgumentOutOfRangeException
+                MsgError = ex.Message
             Catch ex As ArgumentException
                 MsgError = "NACK !"
             Catch ex As ApplicationException
@@ -852,6 +854,9 @@ Public Class frmMemory
 
 #Region "ControlloFileStream"
     Private Sub SetupEventHandlers()
+        ' Load runs again on every mode switch, so the handlers are attached on the first run only.
+        If FlgEventi Then Exit Sub
+        FlgEventi = True
 
         AggiungiEventiTextBox(txtAddrIniziale)
         AggiungiEventiTextBox(txtAddrFinale)

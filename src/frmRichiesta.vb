@@ -23,16 +23,16 @@ Public Class frmRichiesta
         Dim Risposta As String
         Select Case Variabili_Costanti.ImgBackRichiesta
             Case 0
-                If rbHEX.Checked Then
+                If rbHEX.Checked AndAlso txtRisposta.Text <> String.Empty Then
                     ' HEX input is stored as a decimal string, so Risposta is decimal in both
-                    ' bases.
+                    ' bases. An empty box leaves Risposta empty, which means no write.
                     Risposta = ToInt64(txtRisposta.Text, 16).ToString
                 Else
                     Risposta = txtRisposta.Text
                 End If
                 If rbConSegno.Checked _
                     And dudSegno.SelectedIndex = 1 _
-                    And Risposta <> "0" Then
+                    And Risposta <> "0" And Risposta <> String.Empty Then
                     If Variabili_Costanti.FlgOK = False Then
                         ' Typing 5 with the minus sign stores 65536 - 5 = 65531 (FFFB), the 16-bit
                         ' two's-complement pattern of -5. When FlgOK is True, 4294967296 is used
@@ -124,7 +124,7 @@ Public Class frmRichiesta
             If FlgConvert Then txtRisposta.Text = Hex(txtRisposta.Text)
             lblRichiesta.Text &= vbCrLf _
                                 & Variabili_Costanti.ResourcesLang(157) & " " _
-                                & (If(MinValue < 0, If(Variabili_Costanti.FlgOK = False, "-7FFF", "-7FFFFFFF"), Hex(MinValue))).ToString _
+                                & (If(MinValue < 0, If(Variabili_Costanti.FlgOK = False, "-8000", "-80000000"), Hex(MinValue))).ToString _
                                 & " " & Variabili_Costanti.ResourcesLang(158) & " " & Hex(MaxValue).ToUpper _
                                 & " : "
         End If
@@ -182,6 +182,8 @@ Public Class frmRichiesta
         If txtRisposta.Text = String.Empty Then Exit Sub
 
         Caratteri = txtRisposta.Text
+        ' Pasted text that is not a number in the box's base is cleared, as if the box were emptied.
+        If Not Long.TryParse(Caratteri, If(rbHEX.Checked And Variabili_Costanti.ImgBackRichiesta = 0, Globalization.NumberStyles.AllowHexSpecifier, Globalization.NumberStyles.None), Nothing, Nothing) Then txtRisposta.Text = String.Empty : Exit Sub
         Select Case Variabili_Costanti.ImgBackRichiesta
             Case 0
                 If rbConSegno.Checked Then

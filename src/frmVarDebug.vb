@@ -25,9 +25,9 @@ Public Class frmVarDebug
     Private Sub frmVariabile_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Windows.Forms.Keys.Escape  ' indica il tasto ESC
-                btnOK_Click(sender, e)
-            Case Windows.Forms.Keys.Enter  ' indica il tasto INVIO
                 btnAnnulla_Click(sender, e)
+            Case Windows.Forms.Keys.Enter  ' indica il tasto INVIO
+                btnOK_Click(sender, e)
             Case Is = Windows.Forms.Keys.F4
                 If btnScriviSimb.Enabled Then
                     btnScriviSimb_Click(sender, e)
@@ -341,7 +341,7 @@ Public Class frmVarDebug
     Private Sub Controls_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
         Dim MyControl As ComponentFactory.Krypton.Toolkit.KryptonTextBox = CType(sender, ComponentFactory.Krypton.Toolkit.KryptonTextBox)
         ' Ctrl+C and Ctrl+V pass before the digit filter. Pasted text is clamped by
-        ' Controls_TextChanged only when it is numeric.
+        ' Controls_TextChanged only when it is a whole number.
         If (e.Control And (e.KeyCode = Keys.C Or e.KeyCode = Keys.V)) Then
             Exit Sub
         End If
@@ -419,7 +419,7 @@ Public Class frmVarDebug
             MessageBox.Show(ex.Message, ResourcesLang(22),
                             MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-            If IsNumeric(MyText) Then
+            If Long.TryParse(MyText, Nothing) Then
                 If Convert.ToInt64(MyText) < MinValore Then
                     MyControl.Text = MinValore.ToString.PadLeft(2, "0"c)
                 End If

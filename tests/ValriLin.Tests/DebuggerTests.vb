@@ -286,6 +286,35 @@ Public Class DebuggerTests
     End Sub
 
     <Fact>
+    Public Sub EachRowKeepsItsFormatInTheFloatViewAndThroughCtrlShiftD()
+        WithPlc({"DATA_20 INT_0 WORD_WIDE", "DATA_30 BIN LONG_WIDE", "DATA_40 STRING FLOAT_WIDE"},
+            Sub()
+                Mem.Data(20) = &H8000 : Mem.Data(30) = &H1234 : Mem.Data(31) = &H5678 : Mem.Data(40) = &H4048 : Mem.Data(41) = &HF5C3
+                OnMain(Sub(m)
+                         Assert.True(m.rbFloatingPoint.Checked)
+                         m.rbRemoto.PerformClick()
+                         m.rbDebugON.PerformClick()
+                     End Sub)
+                ' The list ends on a FLOAT row, so the view is FLOAT; only the STRING row shows a float.
+                Shows("-32768", "0001 0010 0011 0100 0101 0110 0111 1000", "3.14")
+                ' Ctrl+Shift+D in the expanded window stops the debugger and leaves every row's Tipo.
+                Dim Tipi As String() = Nothing
+                Ui.OnDialog(Function(f)
+                                Dim d = TryCast(f, ValriLin.frmDebug)
+                                If d Is Nothing Then Return False
+                                Ui.Raise(d, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Shift Or Keys.D))
+                                Tipi = ElencoDebug.Select(Function(v) v.Tipo).ToArray()
+                                d.btnChiudi.PerformClick()
+                                Return True
+                            End Function)
+                Shortcut(Keys.F6)
+                Assert.Equal({"INT_0", "BIN", "STRING"}, Tipi)
+                Assert.False(Ui.Run(Function() FlgStartDebug))
+                Assert.Empty(Ui.TakeMessages())
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EspandiKeepsTheLogChoiceAndTheOffStateAndGprsIsFreeAfterAStop()
         WithPlc({"DATA_12"},
             Sub()
@@ -430,6 +459,12 @@ Public Class DebuggerTests
                        Flg_Memory = 1
                        Assert.Equal("Write OK", Ui.Forms.frmDebug.WriteAddress("EEPROM_5", "WORD_WIDE", 300))
                        Assert.Equal(300, CInt(Mem.Eeprom(5)))
+                       ' Plc 4 swaps the halves of DATA only, on write as on read.
+                       S.Plc = 4
+                       Assert.Equal("Write OK", Ui.Forms.frmDebug.WriteAddress("EEPROM_30", "LONG_WIDE", &H11223344L))
+                       Assert.Equal({&H1122, &H3344}, {CInt(Mem.Eeprom(30)), CInt(Mem.Eeprom(31))})
+                       Assert.Equal("11223344", Ui.Forms.frmDebug.ReadAddress("30", "LONG_WIDE"))
+                       S.Plc = OldPlc
                        Flg_Memory = 2
                        Mem.FlashWord(&H2000006) = &HBEEF
                        Assert.Equal("BEEF", Ui.Forms.frmDebug.ReadAddress("02000006", "WORD_WIDE"))

@@ -180,6 +180,14 @@ Public Class DeviceJobsTests
                             Range("QuadFlash", "BYTE", 16, 48), Ui.FileName(Fb), Ok,
                             Range("DATA", "WORD", 16, 8), Ok)
         Dim Remote = Memory(True, True, Range("EEprom", "LONG", 4, 12), Ui.FileName(Fl), Ok)
+        ' The progress counts from the start address: 8 longs from 4 to 12.
+        Assert.Equal(8, Ui.Run(Function() Ui.Forms.frmMemory.ProgressBar.Maximum))
+        ' After Scrivi and back to Leggi, a bad paste is reported once.
+        Dim Switched = Memory(True, False, Upon(Of frmMemory)(Sub(m)
+                                                                  m.btnCambio.PerformClick() : m.btnCambio.PerformClick()
+                                                                  m.txtAddrIniziale.Text = "x"
+                                                              End Sub), Ok)
+        Assert.Single(Switched)
 
         Assert.Equal({M(176, 87), M(176, 87), M(176, 164)}, Serial)
         Assert.Equal({M(176, 87)}, Remote)
@@ -224,6 +232,11 @@ Public Class DeviceJobsTests
                                                    f.btnModifica_IP.PerformClick()
                                                End Sub),
                        Upon(Of frmIP_Address)(Sub(f)
+                                                  ' Pasted text that is no whole number becomes 0; Shift with a digit types nothing.
+                                                  f.txtIPAddr1.Text = "ab" : f.txtIPAddr2.Text = "1.5"
+                                                  Dim Shifted As New KeyEventArgs(Keys.Shift Or Keys.D1)
+                                                  Ui.Raise(f.txtIPAddr0, "OnKeyDown", Shifted)
+                                                  Seen.Add(f.txtIPAddr1.Text & f.txtIPAddr2.Text & Shifted.SuppressKeyPress)
                                                   f.txtIPAddr0.Text = "10" : f.txtIPAddr1.Text = "0" : f.txtIPAddr2.Text = "0" : f.txtIPAddr3.Text = "7"
                                                   f.btnOK.PerformClick()
                                               End Sub),
@@ -242,7 +255,7 @@ Public Class DeviceJobsTests
                                                    f.btnAnnulla.PerformClick()
                                                End Sub))
         Assert.Empty(Msgs)
-        Assert.Equal({"= 192.168.  1.120", "= 255.255.255.  0", "= 192.168.  1.  1", "= 192.168.  1. 10", "= 25", "= 80", "=   2.  0. 18. 52. 86.120",
+        Assert.Equal({"= 192.168.  1.120", "= 255.255.255.  0", "= 192.168.  1.  1", "= 192.168.  1. 10", "= 25", "= 80", "=   2.  0. 18. 52. 86.120", "00True",
                       "=  10.  0.  0.  7", "HTTPD Port " & L(82) & " : ", "= 8080", "SMTP Port " & L(82) & " : ", "= 587"}, Seen)
         Assert.Equal(New UShort() {10, 0, 0, 7}, Words(Mem.Data, 124, 4))
         Assert.Equal({8080US, 587US}, {Mem.Data(145), Mem.Data(144)})

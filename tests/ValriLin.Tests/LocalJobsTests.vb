@@ -243,6 +243,8 @@ Public Class LocalJobsTests
         End Sub)
         Assert.Contains("Indirizzo non valido", Msgs())
         R(Sub()
+            ' A pasted decimal number is not taken as an address number.
+            Var.txtIndirizzoVar.Text = "1.5"
             Var.txtIndirizzoVar.Text = "07"
             Var.btnOK.PerformClick()
         End Sub)
@@ -379,6 +381,15 @@ Public Class LocalJobsTests
             Assert.Equal("0", S.AddrPLC)
             M.txtVelocitaScrittura.Text = "250"
             Assert.Equal(250, M.TimerDebug.Interval)
+            ' The speed is at least 10, in both windows.
+            M.txtVelocitaScrittura.Text = "5"
+            Assert.Equal({"10", "10"}, {M.txtVelocitaScrittura.Text, S.VelocitaScrittura.ToString})
+            Ui.Forms.frmDebug.txtVelocitaScrittura.Text = "5"
+            Assert.Equal("10", Ui.Forms.frmDebug.txtVelocitaScrittura.Text)
+            ' Shift with a digit key would type a symbol: it types nothing.
+            Dim Shifted As New KeyEventArgs(Keys.Shift Or Keys.D1)
+            Ui.Raise(Ui.Forms.frmDebug.txtVelocitaScrittura, "OnKeyDown", Shifted)
+            Assert.True(Shifted.SuppressKeyPress)
             M.txtVelocitaScrittura.Text = "100"
         End Sub)
         Dim Info = F(Function() Ui.Forms.frmInfo)
@@ -470,6 +481,8 @@ Public Class LocalJobsTests
                     t.Text = "40000" : Assert.Equal("32767", t.Text)
                     Ri.dudSegno.SelectedIndex = 1
                     t.Text = "40000" : Assert.Equal("32768", t.Text)
+                    ' Pasted text that is no number is cleared.
+                    t.Text = "abc" : Assert.Equal("", t.Text)
                     t.Text = "5"
                 Else
                     ' Unsigned: 32 bits for LONG, 16 bits in HEX.
@@ -480,6 +493,19 @@ Public Class LocalJobsTests
                 Ri.btnOK.PerformClick()
                 Assert.Equal(If(Tipo = "INT", "65531", "65535"), Risposta)
                 ElencoDebug(0).Tipo = "WORD"
+            End Sub)
+            Gone(Ri)
+        Next
+        ' An empty box is no value, signed with the minus sign and in HEX.
+        R(Sub() ElencoDebug(0).Tipo = "INT")
+        For Each Hexa In {False, True}
+            Open(Sub() Ri.ShowDialog(), Ri)
+            R(Sub()
+                If Hexa Then Ri.rbHEX.Checked = True
+                Ri.dudSegno.SelectedIndex = 1
+                Ri.txtRisposta.Text = ""
+                Ri.btnOK.PerformClick()
+                Assert.Equal("", Risposta)
             End Sub)
             Gone(Ri)
         Next
