@@ -1,4 +1,0 @@
-Partial Class frmMain
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
-
-End Class
