@@ -41,8 +41,8 @@ Module Variabili_Costanti
 
 #Region "Controller word addresses"
 
-    ' Base words of the bit areas, timers and counters. The code does not give them: they are
-    ' chosen above the largest DATA area (12288 words, Plc 3) and clear of the RTF block at 4000.
+    ' Base words of the bit areas, timers and counters, above the largest DATA area (12288 words,
+    ' Plc 3) and clear of the RTF block at 4000.
     Public Const INP_ADDR As Integer = 13000
     Public Const OUT_ADDR As Integer = 13010
     Public Const FLAG_ADDR As Integer = 13100
