@@ -192,10 +192,9 @@ Module Funzioni_Programma
         ' are read as UTF-8.
         Dim tmpReader As New StreamReader(TmpPath, System.Text.Encoding.Default)
         Dim tmpLine As String
-        Dim tmpI, tmpId As Integer
+        Dim tmpId As Integer
 
         Try
-            tmpI = 0
             tmpId = 0
             ' The table is rebuilt from scratch, so no entries from the previous language remain.
             ResourcesLang = New Dictionary(Of Integer, String)
@@ -400,7 +399,6 @@ Module Funzioni_Programma
 
         Try
             Dim dgv As DataGridView
-            Dim PosSeparatore As Integer
             ' Any sender that is not a DataGridView raises here and is reported through the
             ' message box.
             dgv = CType(sender, DataGridView)
@@ -415,7 +413,6 @@ Module Funzioni_Programma
 
             For Riga As Integer = 0 To ElencoDebug.Count - 1
 
-                PosSeparatore = ElencoDebug(Riga).Indirizzo.IndexOf(Separatore)
                 Righe(Riga) = CType(dgv.RowTemplate.Clone(), DataGridViewRow)
                 Righe(Riga).CreateCells(dgv, ResourcesLang(55), ElencoDebug(Riga).Indirizzo,
                     If(IdOperandi.ContainsKey(ElencoDebug(Riga).Indirizzo), ElencoOperandi(IdOperandi(ElencoDebug(Riga).Indirizzo)).Simbolico, String.Empty),
