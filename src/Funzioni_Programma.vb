@@ -120,8 +120,7 @@ Module Funzioni_Programma
                             ElencoDebug(Id).Dimensione = StrValue
                         End If
                     ElseIf PosCharUguale >= 0 Then
-                        Dim StrTmpVariabile As String = FileLine.Substring(0, PosCharUguale)
-                        If StrTmpVariabile = "NUM_VAR_DEBUG" Then
+                        If FileLine.Substring(0, PosCharUguale) = "NUM_VAR_DEBUG" Then
 
                             ' NUM_VAR_DEBUG replaces the whole watch list with that many empty
                             ' entries; a count of zero leaves it empty.
@@ -692,10 +691,8 @@ Module Funzioni_Programma
                     StrDateTime = StrDateTime & i.ToString.PadLeft(2, "0")
                     StrCommand = Convert.ToChar(2) & StrDateTime & CalcolaCheck(StrDateTime) & Convert.ToChar(3)
 
-                    Dim Risp As String = SendString(StrCommand)
-
                     ' Only a reply containing STX, ACK, "06", ETX is reported as written.
-                    If Risp.Contains(Convert.ToChar(2) & Convert.ToChar(6) & "06" & Convert.ToChar(3)) Then
+                    If SendString(StrCommand).Contains(Convert.ToChar(2) & Convert.ToChar(6) & "06" & Convert.ToChar(3)) Then
                         MessageBox.Show(ResourcesLang(97), ResourcesLang(96), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
                         MessageBox.Show(ResourcesLang(98), ResourcesLang(96), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -767,14 +764,12 @@ Module Funzioni_Programma
     Public Function CalcolaCheck(ByVal LineCheck As String) As String
 
         Dim Check As Int32 = 0
-        Dim IntValChar As Int32
         Dim StrCheck As String
 
         If LineCheck.Length > 1 Then
 
             For i As Int32 = 0 To LineCheck.Length - 1
-                IntValChar = Asc(LineCheck.Substring(i, 1))
-                Check += IntValChar
+                Check += Asc(LineCheck.Substring(i, 1))
             Next
 
             Check = (Check Mod 256)
@@ -828,7 +823,6 @@ Module Funzioni_Programma
     Public Function AttesaStringaRemoto(ByVal CheckRisp As String, ByVal FlgMessage As Boolean, ByVal TimeOutAttesa As Integer, ByVal Messagge As String) As String
 
         Dim Risp As String = String.Empty
-        Dim Ch As Integer
         Dim StartTime As Long = Now.Ticks
 
         ServerStream.ReadTimeout = 10000
@@ -849,8 +843,7 @@ Module Funzioni_Programma
                 ' Only bytes already available are read, so ReadByte never waits here and the 10 s
                 ' ReadTimeout does not extend the loop.
                 While ServerStream.DataAvailable
-                    Ch = ServerStream.ReadByte
-                    Risp = Risp & Convert.ToChar(Ch)
+                    Risp = Risp & Convert.ToChar(ServerStream.ReadByte)
                 End While
 
 
@@ -1440,8 +1433,7 @@ Module Funzioni_Programma
             Dim PosTrattini As Integer = Index_Var.IndexOf("..")
             ' For a range "FLAG.a..b" the start index is divided by 16 and added to FLAG_ADDR. The
             ' index is read from character 5, after "FLAG" and a one-character separator.
-            Dim tmpIndex As Integer = CInt(Index_Var.Substring(5, PosTrattini - 5)) \ 16
-            Return (FLAG_ADDR + tmpIndex).ToString
+            Return (FLAG_ADDR + CInt(Index_Var.Substring(5, PosTrattini - 5)) \ 16).ToString
 
         ElseIf Index_Var.IndexOf(Separatore) >= 0 Then
 
@@ -1656,15 +1648,12 @@ Module Funzioni_Programma
     Public Sub CaricaElencoVarDebug(ByVal NomeFileLoad As String)
 
         Dim tmpReader As StreamReader = Nothing
-        Dim tmpLine As String = String.Empty
 
         Try
             tmpReader = New StreamReader(NomeFileLoad, Encoding.UTF8)
 
             While Not tmpReader.EndOfStream
-                tmpLine = tmpReader.ReadLine
-
-                ApriFileVelviLin(tmpLine)
+                ApriFileVelviLin(tmpReader.ReadLine)
 
             End While
 
