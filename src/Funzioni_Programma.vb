@@ -620,7 +620,7 @@ Module Funzioni_Programma
                         ' step 0 writes register 001F and step 6 writes 0025. The value follows as
                         ' four hex digits (hour 13 gives "000D"), and the body ends with an EOT
                         ' character.
-                        StrCommand = StrAddrPLC & "D" & Hex$((31 + i).ToString).PadLeft(4, "0") & StrDayThis & Convert.ToChar(4)
+                        StrCommand = StrAddrPLC & "D" & Hex$(31 + i).PadLeft(4, "0") & StrDayThis & Convert.ToChar(4)
                         ' The checksum covers the body including the trailing EOT, and the whole
                         ' is wrapped in STX ... ETX. With AddrPLC 1, step 4 and hour 13, the body
                         ' is "01D0023000D" plus EOT.
@@ -1501,7 +1501,7 @@ Module Funzioni_Programma
             For i As Integer = 0 To 65535
 
                 ElencoDebug.Add(New StrutturaVarDebug)
-                ElencoDebug(i).Indirizzo = "FLASH" & Separatore & Hex$(33554432 + Ini_Addr + (i * 2)).ToString.PadLeft(8, "0")
+                ElencoDebug(i).Indirizzo = "FLASH" & Separatore & Hex$(33554432 + Ini_Addr + (i * 2)).PadLeft(8, "0")
 
             Next
 
