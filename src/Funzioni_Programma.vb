@@ -1665,11 +1665,11 @@ Module Funzioni_Programma
                 ' final state. Flg_Dimension is set first, so the width handler keeps every
                 ' entry's own Tipo and width.
                 If StrVar.Dimensione.StartsWith("FLOAT") Then
-                    Flg_Dimension = 2 : frmMain.rbFloatingPoint.Checked = True
+                    Flg_Dimension = WordType.FloatingPoint : frmMain.rbFloatingPoint.Checked = True
                 ElseIf StrVar.Dimensione.StartsWith("LONG") Then
-                    Flg_Dimension = 1 : frmMain.rbLong.Checked = True
+                    Flg_Dimension = WordType.Long : frmMain.rbLong.Checked = True
                 Else
-                    Flg_Dimension = 0 : frmMain.rbWord.Checked = True
+                    Flg_Dimension = WordType.Word : frmMain.rbWord.Checked = True
                 End If
             Next
             ' A list with DATA entries is shown in the DATA view. The area change refills ElencoDebug
