@@ -1338,13 +1338,13 @@ Module Funzioni_Programma
 
         Dim tmpReader As New StreamReader(tmpPath, System.Text.Encoding.UTF8)
         Dim tmpLine As String
-        Dim SearchSunZone As Boolean
+        Dim SearchSubZone As Boolean
         Dim StrSubZone As String = String.Empty
         Dim PosChar As Integer
 
         Try
 
-            SearchSunZone = False
+            SearchSubZone = False
 
             If My.Settings.Plc = 4 Then
                 StrSubZone = "[CPU_ARM]"
@@ -1360,7 +1360,7 @@ Module Funzioni_Programma
 
             While Not tmpReader.EndOfStream
                 tmpLine = tmpReader.ReadLine
-                If SearchSunZone Then
+                If SearchSubZone Then
                     If tmpLine.Length > 0 Then
                         PosChar = tmpLine.IndexOf("=")
                         ' The address must exist in IdOperandi. An unknown one raises, stops the
@@ -1377,7 +1377,7 @@ Module Funzioni_Programma
                     End If
                 End If
 
-                If tmpLine = StrSubZone Then SearchSunZone = True
+                If tmpLine = StrSubZone Then SearchSubZone = True
 
             End While
 
