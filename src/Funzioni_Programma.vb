@@ -726,11 +726,11 @@ Module Funzioni_Programma
     End Sub
 
     ''' <summary>
-    ''' Sends sTmp and returns every byte received up to and including the first ETX. The 1000 ms
+    ''' Sends StrCommand and returns every byte received up to and including the first ETX. The 1000 ms
     ''' ReadTimeout applies to each byte, so a silent controller raises TimeoutException to the
     ''' caller.
     ''' </summary>
-    Public Function SendString(ByVal sTmp As String) As String
+    Public Function SendString(ByVal StrCommand As String) As String
 
         Dim MyChar As Integer
         Dim Risp As String = String.Empty
@@ -744,7 +744,7 @@ Module Funzioni_Programma
 
         ComRS232.DiscardInBuffer()
         ComRS232.ReadTimeout = 1000
-        ComRS232.Write(sTmp)
+        ComRS232.Write(StrCommand)
 
         Do
             MyChar = ComRS232.ReadByte
