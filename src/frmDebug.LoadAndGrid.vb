@@ -159,9 +159,9 @@ Partial Public Class frmDebug
         chkDATA.Checked = Not Flg_All
         chkALL.Checked = Flg_All
 
-        rbDATA.Checked = CBool(Flg_Memory = 0)
-        rbEEprom.Checked = CBool(Flg_Memory = 1)
-        rbQuadFlash.Checked = CBool(Flg_Memory = 2)
+        rbDATA.Checked = (Flg_Memory = 0)
+        rbEEprom.Checked = (Flg_Memory = 1)
+        rbQuadFlash.Checked = (Flg_Memory = 2)
 
         ' Ini_Addr is kept across Cambio_Memoria and restored afterwards, so reopening the window
         ' keeps the start address in use. Flg_Memory is first set outside 0..2 before the call.
@@ -175,9 +175,9 @@ Partial Public Class frmDebug
         txtIniAddr.Text = Ini_Addr
 
         ' Set after Cambio_Memoria, which ticks WORD for the EEPROM and flash views.
-        rbWord.Checked = CBool(Flg_Dimension = 0)
-        rbLong.Checked = CBool(Flg_Dimension = 1)
-        rbFloatingPoint.Checked = CBool(Flg_Dimension = 2)
+        rbWord.Checked = (Flg_Dimension = WordType.Word)
+        rbLong.Checked = (Flg_Dimension = WordType.Long)
+        rbFloatingPoint.Checked = (Flg_Dimension = WordType.FloatingPoint)
 
         AggiornaElencoDebug(dgvDebugger, 0)
 

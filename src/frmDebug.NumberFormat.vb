@@ -28,7 +28,7 @@ Partial Public Class frmDebug
 
         ' Flg_Dimension holds the current size (0 word, 1 long, 2 float), so reselecting the same
         ' size does nothing.
-        If rbWord.Checked AndAlso Not Flg_Dimension = 0 Then
+        If rbWord.Checked AndAlso Not Flg_Dimension = WordType.Word Then
             For i = 0 To ElencoDebug.Count - 1
                 ' With DATA selected, addresses are kept and only type and size change.
                 If rbDATA.Checked Then
@@ -45,8 +45,8 @@ Partial Public Class frmDebug
                 ElencoDebug.Item(i).Tipo = "WORD"
                 ElencoDebug.Item(i).Dimensione = "WORD_WIDE"
             Next i
-            Flg_Dimension = 0
-        ElseIf rbLong.Checked AndAlso Not Flg_Dimension = 1 Then
+            Flg_Dimension = WordType.Word
+        ElseIf rbLong.Checked AndAlso Not Flg_Dimension = WordType.Long Then
             For i = 0 To ElencoDebug.Count - 1
                 If rbDATA.Checked Then
                 ElseIf rbEEprom.Checked Then
@@ -57,8 +57,8 @@ Partial Public Class frmDebug
                 ElencoDebug.Item(i).Tipo = "WORD"
                 ElencoDebug.Item(i).Dimensione = "LONG_WIDE"
             Next i
-            Flg_Dimension = 1
-        ElseIf rbFloatingPoint.Checked AndAlso Not Flg_Dimension = 2 Then
+            Flg_Dimension = WordType.Long
+        ElseIf rbFloatingPoint.Checked AndAlso Not Flg_Dimension = WordType.FloatingPoint Then
             For i = 0 To ElencoDebug.Count - 1
                 If rbDATA.Checked Then
                 ElseIf rbEEprom.Checked Then
@@ -70,7 +70,7 @@ Partial Public Class frmDebug
                 ElencoDebug.Item(i).Tipo = "STRING"
                 ElencoDebug.Item(i).Dimensione = "FLOAT_WIDE"
             Next i
-            Flg_Dimension = 2
+            Flg_Dimension = WordType.FloatingPoint
         End If
 
         'A2) CONFIGURAZIONE GRIGLIA

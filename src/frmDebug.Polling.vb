@@ -82,7 +82,7 @@ Partial Public Class frmDebug
                                         ' STRING rows show the float text; the other types format
                                         ' the hex reply below.
                                         TmpStr = Convert.ToInt64(ReadVal, 16).ToString
-                                        If Flg_Dimension = 2 AndAlso ElencoDebug(Row).Tipo = "STRING" Then
+                                        If Flg_Dimension = WordType.FloatingPoint AndAlso ElencoDebug(Row).Tipo = "STRING" Then
                                             Val_Float = Long_To_FloatingPoint(ReadVal)
                                             ReadVal = Val_Float.ToString
                                         End If
