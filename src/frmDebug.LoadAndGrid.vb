@@ -85,11 +85,11 @@ Partial Public Class frmDebug
 
         If e.Alt Or e.Control Then e.SuppressKeyPress = True
 
-        ' 48-57 are the top-row digit keys and 96-105 the numeric keypad digits. Any other key is
+        ' D0-D9 are the top-row digit keys and NumPad0-NumPad9 the keypad digits. Any other key is
         ' suppressed unless it is a digit or one of the editing and navigation keys listed; a
         ' top-row digit with Shift types a symbol and is suppressed too.
-        If (e.KeyCode < 48 OrElse e.KeyCode > 57 OrElse e.Shift) Then
-            If (e.KeyCode < 96 OrElse e.KeyCode > 105) Then
+        If (e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9 OrElse e.Shift) Then
+            If (e.KeyCode < Keys.NumPad0 OrElse e.KeyCode > Keys.NumPad9) Then
                 If e.KeyCode <> Keys.Back AndAlso _
                    e.KeyCode <> Keys.Delete AndAlso _
                    e.KeyCode <> Keys.Home AndAlso _
