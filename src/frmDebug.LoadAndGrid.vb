@@ -54,7 +54,6 @@ Partial Public Class frmDebug
 
     Private Sub btnSfoglia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSfoglia.Click
         Dim saveFile As New SaveFileDialog
-        Dim result As Integer
         Try
             saveFile.Title = ResourcesLang(50)
             saveFile.InitialDirectory = System.IO.Path.GetDirectoryName(My.Settings.PathFileLog)
@@ -62,9 +61,8 @@ Partial Public Class frmDebug
             saveFile.FilterIndex = 1
             saveFile.RestoreDirectory = False
             saveFile.OverwritePrompt = True
-            result = saveFile.ShowDialog()
             ' Cancelling the dialog leaves the saved log path unchanged.
-            If result <> DialogResult.OK Then Exit Sub
+            If saveFile.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             ' The chosen path is saved immediately, so it outlasts the session even if logging is
             ' never switched on.
@@ -360,8 +358,6 @@ Partial Public Class frmDebug
 
     Private Sub dgvDebugger_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) _
                                             Handles dgvDebugger.CellDoubleClick
-        Dim dgv As DataGridView = DirectCast(sender, DataGridView)
-
         If e.RowIndex < 0 Then Exit Sub
 
         If Flg_Memory <> 0 Then Exit Sub

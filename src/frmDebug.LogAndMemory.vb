@@ -86,7 +86,6 @@ Partial Public Class frmDebug
         Dim DATA As Integer
         Dim Data2 As Integer
         Dim Response As DialogResult
-        Dim rc As Integer
         Dim IndirizzoPLC As String
         Dim riga1 As String
         Dim riga2 As String
@@ -101,7 +100,6 @@ Partial Public Class frmDebug
         Response = MessageBox.Show(ResourcesLang(84), ResourcesLang(69) + " " + ResourcesLang(70), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If Response = DialogResult.Yes Then
             Dim SaveFileDialog As New SaveFileDialog
-            Dim Stream As Stream = Nothing
             FileWriter = Nothing
 
             SaveFileDialog.Title = ResourcesLang(85)
@@ -111,10 +109,9 @@ Partial Public Class frmDebug
             SaveFileDialog.RestoreDirectory = False
             SaveFileDialog.OverwritePrompt = True
             SaveFileDialog.FileName = "LogFile.csv"
-            rc = SaveFileDialog.ShowDialog
-            ' Any result other than OK (value 1) cancels before the debugger is touched or the
+            ' Any result other than OK cancels before the debugger is touched or the
             ' port is opened.
-            If rc <> 1 Then
+            If SaveFileDialog.ShowDialog <> DialogResult.OK Then
                 Exit Sub
             End If
             My.Settings.DirSalvaVarie = Path.GetDirectoryName(SaveFileDialog.FileName)
@@ -333,9 +330,8 @@ Partial Public Class frmDebug
     ''' False when the reply is not a hex number, including the literal "Read Error".
     ''' </summary>
     Public Function AnalizzaRisposta(ReadData As String) As Boolean
-        Dim valore As String
         Try
-            valore = Convert.ToInt64(ReadData, 16).ToString
+            Convert.ToInt64(ReadData, 16)
         Catch ex As Exception
             ReadData = "Read Error"
         End Try

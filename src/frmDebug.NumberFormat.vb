@@ -64,7 +64,7 @@ Partial Public Class frmDebug
                 ElseIf rbEEprom.Checked Then
                     ElencoDebug.Item(i).Indirizzo = "EEPROM" & Separatore & (Ini_Addr + i * 2).ToString.PadLeft(2, "0"c)
                 Else
-                    ElencoDebug.Item(i).Indirizzo = "FLASH" & Separatore & Hex(&H2000000 + Ini_Addr + i * 4).ToString.PadLeft(8, "0"c)
+                    ElencoDebug.Item(i).Indirizzo = "FLASH" & Separatore & Hex(&H2000000 + Ini_Addr + i * 4).PadLeft(8, "0"c)
                 End If
                 ' Float variables get Tipo "STRING", which Tutti_HEX and Tutti_DEC leave alone.
                 ElencoDebug.Item(i).Tipo = "STRING"

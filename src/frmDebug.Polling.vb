@@ -159,7 +159,7 @@ Partial Public Class frmDebug
                                             Case "HEXA"
                                                 ' The padding only affects shorter replies; a 32-bit
                                                 ' reply already has 8 characters.
-                                                ValueDATA(Row) = ValueDATA(Row).ToString.PadLeft(4, "0"c)
+                                                ValueDATA(Row) = ValueDATA(Row).PadLeft(4, "0"c)
 
                                             Case "BIN"
                                                 MosFormat = String.Empty
@@ -305,7 +305,7 @@ Partial Public Class frmDebug
             ' Anything that is not a 32-bit hex value ends up as "Read Error"; "Read Error" itself
             ' also fails this parse.
             Try
-                Dim Chk As Integer = Convert.ToInt32(StrDebug, 16)
+                Convert.ToInt32(StrDebug, 16)
 
             Catch ex As Exception
                 StrDebug = "Read Error"
