@@ -163,13 +163,13 @@ Partial Public Class frmDebug
 
         ' Ini_Addr is kept across Cambio_Memoria and restored afterwards, so reopening the window
         ' keeps the start address in use. Flg_Memory is first set outside 0..2 before the call.
-        Dim tmp As Long = Ini_Addr
+        Dim SavedIniAddr As Long = Ini_Addr
         ' Cambio_Memoria passes its log box to the main window, so the main window's choice is
         ' read first and put back below.
         Dim LogMain As Boolean = frmMain.chkScriviFileLog.Checked
         Flg_Memory = 99
         Call Cambio_Memoria()
-        Ini_Addr = tmp
+        Ini_Addr = SavedIniAddr
         txtIniAddr.Text = Ini_Addr
 
         ' Set after Cambio_Memoria, which ticks WORD for the EEPROM and flash views.
@@ -377,8 +377,8 @@ Partial Public Class frmDebug
     ''' the grid, writes the log, and stops the debugger once FlgStartDebug is cleared.
     ''' </summary>
     Private Sub TimerDebug_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerDebug.Tick
-        Dim i_x As Integer = 0
-        Dim x_str As String = String.Empty
+        Dim LastRow As Integer = 0
+        Dim LastVal As String = String.Empty
 
         Try
             'Debug Status
@@ -401,7 +401,7 @@ Partial Public Class frmDebug
                 If y < ValueDATA.Count Then
                     ' Remembers the last row and value reached, so the error message below can
                     ' name where the tick failed.
-                    i_x = y : x_str = ValueDATA(y)
+                    LastRow = y : LastVal = ValueDATA(y)
 
                     If Not ValueDATA(y) Is Nothing Then
                         If y < ValueDATA.Count Then
@@ -425,7 +425,7 @@ Partial Public Class frmDebug
             If Not FlgStartDebug Then SpegniDebugger()
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message & vbCrLf & "Id = " & i_x.ToString & " ; Last Val =" & If(x_str Is Nothing, "NOTHING", x_str),
+            MessageBox.Show(ex.Message & vbCrLf & "Id = " & LastRow.ToString & " ; Last Val =" & If(LastVal Is Nothing, "NOTHING", LastVal),
                             ResourcesLang(22) & " [3]", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub

@@ -57,16 +57,16 @@ Partial Public Class frmDebug
                 End If
 
                 If FlgWrite = False Then
-                    Dim x As Integer
+                    Dim MaxDigits As Integer
 
                     For Row = MinValueGrid To MaxValueGrid
 
                         If Row >= 0 Then
                             If Row < ElencoDebug.Count Then
-                                ' The width in x is the most decimal digits the size can need:
+                                ' MaxDigits is the most decimal digits the size can need:
                                 ' 65535 has 5 and 4294967295 has 10.
                                 MosMaxValHexa = If(ElencoDebug(Row).Dimensione = "WORD_WIDE", &HFFFFUL, &HFFFFFFFFUL)
-                                x = If(ElencoDebug(Row).Dimensione = "WORD_WIDE", 5, 10)
+                                MaxDigits = If(ElencoDebug(Row).Dimensione = "WORD_WIDE", 5, 10)
                                 AddressName = CheckIdVarFromAddress(ElencoDebug(Row).Indirizzo)
                                 ' call the function to read the value
                                 ReadVal = ReadAddress(AddressName, ElencoDebug(Row).Dimensione)
@@ -121,7 +121,7 @@ Partial Public Class frmDebug
                                                 ValueDATA(Row) = Convert.ToInt64(ValueDATA(Row), 16).ToString
 
                                             Case "WORD_0"
-                                                ValueDATA(Row) = Convert.ToInt64(ValueDATA(Row), 16).ToString.PadLeft(x, "0"c)
+                                                ValueDATA(Row) = Convert.ToInt64(ValueDATA(Row), 16).ToString.PadLeft(MaxDigits, "0"c)
 
                                             Case "INT"
 
@@ -148,12 +148,12 @@ Partial Public Class frmDebug
                                                     ' 65535 \ 2 is 32767, so, as in the INT case above,
                                                     ' values from 32768 are shown as negative.
                                                     If Convert.ToInt32(ValueDATA(Row), 16) > CLng(MosMaxValHexa \ 2&) Then
-                                                        ValueDATA(Row) = "-" & (MosMaxValHexa + 1& - Convert.ToInt32(ValueDATA(Row), 16)).ToString.PadLeft(x, "0"c)
+                                                        ValueDATA(Row) = "-" & (MosMaxValHexa + 1& - Convert.ToInt32(ValueDATA(Row), 16)).ToString.PadLeft(MaxDigits, "0"c)
                                                     Else
-                                                        ValueDATA(Row) = "+" & Convert.ToInt32(ValueDATA(Row), 16).ToString.PadLeft(x, "0"c)
+                                                        ValueDATA(Row) = "+" & Convert.ToInt32(ValueDATA(Row), 16).ToString.PadLeft(MaxDigits, "0"c)
                                                     End If
                                                 Else
-                                                    ValueDATA(Row) = Convert.ToInt32(ValueDATA(Row), 16).ToString.PadLeft(x, "0"c)
+                                                    ValueDATA(Row) = Convert.ToInt32(ValueDATA(Row), 16).ToString.PadLeft(MaxDigits, "0"c)
                                                     If ValueDATA(Row).StartsWith("-") = False Then ValueDATA(Row) = "+" & ValueDATA(Row)
                                                 End If
                                             Case "HEXA"
