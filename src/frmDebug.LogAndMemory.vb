@@ -153,8 +153,8 @@ Partial Public Class frmDebug
                 End Select
 
                 ComRS232.Open()
-                ' The descriptors are read through ReadAddress on this serial port, whatever link an
-                ' earlier job left in FlgDebugRemoto.
+                ' The descriptors are read through ReadAddress on this serial port, whatever link
+                ' FlgDebugRemoto held before.
                 FlgDebugRemoto = False
 
                 CorrectRead = True
