@@ -107,40 +107,40 @@ Partial Public Class frmMain
         '-----------------------------------------------
         'Selezione del Tema da Applicare
         Select Case My.Settings.Tema
-            ' The Case value must match the last argument of UpdateCollapsedSizing, because that
+            ' The Case value must match the last argument of AggiornaTema, because that
             ' argument is saved back as Tema.
             Case 0   'Office 2010 Blue
                 DLC_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Blue
-                UpdateCollapsedSizing(True, False, False, False, False, False, False, False, 0)
+                AggiornaTema(True, False, False, False, False, False, False, False, 0)
 
             Case 2   'Office 2010 Black
                 DLC_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Black
-                UpdateCollapsedSizing(False, False, True, False, False, False, False, False, 2)
+                AggiornaTema(False, False, True, False, False, False, False, False, 2)
 
             Case 3  'SparkleOrange
                 DLC_Manager.GlobalPaletteMode = PaletteModeManager.SparkleOrange
-                UpdateCollapsedSizing(False, False, False, True, False, False, False, False, 3)
+                AggiornaTema(False, False, False, True, False, False, False, False, 3)
 
             Case 4  'SparklePurple
                 DLC_Manager.GlobalPaletteMode = PaletteModeManager.SparklePurple
-                UpdateCollapsedSizing(False, False, False, False, True, False, False, False, 4)
+                AggiornaTema(False, False, False, False, True, False, False, False, 4)
 
             Case 5  'SparkleBlue
                 DLC_Manager.GlobalPaletteMode = PaletteModeManager.SparkleBlue
-                UpdateCollapsedSizing(False, False, False, False, False, True, False, False, 5)
+                AggiornaTema(False, False, False, False, False, True, False, False, 5)
 
             Case 6  'ProfessionalSystem
                 DLC_Manager.GlobalPaletteMode = PaletteModeManager.ProfessionalSystem
-                UpdateCollapsedSizing(False, False, False, False, False, False, True, False, 6)
+                AggiornaTema(False, False, False, False, False, False, True, False, 6)
 
             Case 7  'Custom
                 DLC_Manager.GlobalPaletteMode = PaletteModeManager.ProfessionalOffice2003
-                UpdateCollapsedSizing(False, False, False, False, False, False, False, True, 7)
+                AggiornaTema(False, False, False, False, False, False, False, True, 7)
 
             Case Else  'Office 2010 Silver
                 ' Any unknown Tema value falls back to Silver and is saved as 1.
                 DLC_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Silver
-                UpdateCollapsedSizing(False, True, False, False, False, False, False, False, 1)
+                AggiornaTema(False, True, False, False, False, False, False, False, 1)
         End Select
 
         AggiornaLingua()
@@ -148,7 +148,7 @@ Partial Public Class frmMain
         '----------------------------------------------------------------
         'Resetto le Impostazioni Inziali della Comunicazione e dell'Indirizzo PLC
         My.Settings.Reload()    'Impostazione delle precedenti scelte Seriale e PLC
-        ' Reload rereads the saved settings. Tema was already saved by UpdateCollapsedSizing
+        ' Reload rereads the saved settings. Tema was already saved by AggiornaTema
         ' above, so the theme choice is not lost.
         tscPortaComPc.SelectedIndex = My.Settings.PortaComPC
         tscBaudRate.SelectedIndex = My.Settings.BaudRate
@@ -239,13 +239,13 @@ Partial Public Class frmMain
     ''' Exactly one flag is expected to be True. The chosen theme id is written to the settings
     ''' immediately.
     ''' </summary>
-    Private Sub UpdateCollapsedSizing(FlgOffice2010Blue As Boolean, FlgOffice2010Silver As Boolean, FlgOffice2010Black As Boolean, FlgpSarkleOrange As Boolean, FlgpSarklePurple As Boolean, FlgpSarkleBlue As Boolean, FlgProfessionalSystem As Boolean, FlgCustom As Boolean, IdTema As Integer)
+    Private Sub AggiornaTema(FlgOffice2010Blue As Boolean, FlgOffice2010Silver As Boolean, FlgOffice2010Black As Boolean, FlgSparkleOrange As Boolean, FlgSparklePurple As Boolean, FlgSparkleBlue As Boolean, FlgProfessionalSystem As Boolean, FlgCustom As Boolean, IdTema As Integer)
         tsmTemaOffice2010Blue.Checked = FlgOffice2010Blue
         tsmTemaOffice2010Silver.Checked = FlgOffice2010Silver
         tsmTemaOffice2010Black.Checked = FlgOffice2010Black
-        tsmTemaSparkleOrange.Checked = FlgpSarkleOrange
-        tsmTemaSparklePurple.Checked = FlgpSarklePurple
-        tsmTemaSparkleBlue.Checked = FlgpSarkleBlue
+        tsmTemaSparkleOrange.Checked = FlgSparkleOrange
+        tsmTemaSparklePurple.Checked = FlgSparklePurple
+        tsmTemaSparkleBlue.Checked = FlgSparkleBlue
         tsmTemaProfessionalSystem.Checked = FlgProfessionalSystem
         tsmTemaProfessionalOffice2003.Checked = FlgCustom
 
@@ -261,56 +261,56 @@ Partial Public Class frmMain
         ' and settings are not saved again.
         If tsmTemaOffice2010Blue.Checked Then Exit Sub
         DLC_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Blue
-        UpdateCollapsedSizing(True, False, False, False, False, False, False, False, 0)
+        AggiornaTema(True, False, False, False, False, False, False, False, 0)
         AggiornaStatusStripMain()
     End Sub
 
     Private Sub tsmTemaOffice2010Silver_Click(sender As Object, e As EventArgs) Handles tsmTemaOffice2010Silver.Click
         If tsmTemaOffice2010Silver.Checked Then Exit Sub
         DLC_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Silver
-        UpdateCollapsedSizing(False, True, False, False, False, False, False, False, 1)
+        AggiornaTema(False, True, False, False, False, False, False, False, 1)
         AggiornaStatusStripMain()
     End Sub
 
     Private Sub tsmTemaOffice2010Black_Click(sender As Object, e As EventArgs) Handles tsmTemaOffice2010Black.Click
         If tsmTemaOffice2010Black.Checked Then Exit Sub
         DLC_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Black
-        UpdateCollapsedSizing(False, False, True, False, False, False, False, False, 2)
+        AggiornaTema(False, False, True, False, False, False, False, False, 2)
         AggiornaStatusStripMain()
     End Sub
 
     Private Sub tsmTemaSparkleOrange_Click(sender As Object, e As EventArgs) Handles tsmTemaSparkleOrange.Click
         If tsmTemaSparkleOrange.Checked Then Exit Sub
         DLC_Manager.GlobalPaletteMode = PaletteModeManager.SparkleOrange
-        UpdateCollapsedSizing(False, False, False, True, False, False, False, False, 3)
+        AggiornaTema(False, False, False, True, False, False, False, False, 3)
         AggiornaStatusStripMain()
     End Sub
 
     Private Sub tsmTemaSparklePurple_Click(sender As Object, e As EventArgs) Handles tsmTemaSparklePurple.Click
         If tsmTemaSparklePurple.Checked Then Exit Sub
         DLC_Manager.GlobalPaletteMode = PaletteModeManager.SparklePurple
-        UpdateCollapsedSizing(False, False, False, False, True, False, False, False, 4)
+        AggiornaTema(False, False, False, False, True, False, False, False, 4)
         AggiornaStatusStripMain()
     End Sub
 
     Private Sub tsmTemaSparkleBlue_Click(sender As Object, e As EventArgs) Handles tsmTemaSparkleBlue.Click
         If tsmTemaSparkleBlue.Checked Then Exit Sub
         DLC_Manager.GlobalPaletteMode = PaletteModeManager.SparkleBlue
-        UpdateCollapsedSizing(False, False, False, False, False, True, False, False, 5)
+        AggiornaTema(False, False, False, False, False, True, False, False, 5)
         AggiornaStatusStripMain()
     End Sub
 
     Private Sub tsmTemaProfessionalSystem_Click(sender As Object, e As EventArgs) Handles tsmTemaProfessionalSystem.Click
         If tsmTemaProfessionalSystem.Checked Then Exit Sub
         DLC_Manager.GlobalPaletteMode = PaletteModeManager.ProfessionalSystem
-        UpdateCollapsedSizing(False, False, False, False, False, False, True, False, 6)
+        AggiornaTema(False, False, False, False, False, False, True, False, 6)
         AggiornaStatusStripMain()
     End Sub
 
     Private Sub tsmTemaProfessionalOffice2003_Click(sender As Object, e As EventArgs) Handles tsmTemaProfessionalOffice2003.Click
         If tsmTemaProfessionalOffice2003.Checked Then Exit Sub
         DLC_Manager.GlobalPaletteMode = PaletteModeManager.ProfessionalOffice2003
-        UpdateCollapsedSizing(False, False, False, False, False, False, False, True, 7)
+        AggiornaTema(False, False, False, False, False, False, False, True, 7)
         AggiornaStatusStripMain()
     End Sub
 
