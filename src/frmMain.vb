@@ -10,7 +10,7 @@ Partial Public Class frmMain
 
         ' Ctrl+Shift+D toggles the debugger. If it is not OFF it is switched off, otherwise it is
         ' switched on.
-        If CBool(e.Control And e.Shift) Then
+        If e.Control And e.Shift Then
             If e.KeyCode = Keys.D Then
                 If rbDebugOFF.Checked = False Then
                     rbDebugOFF.Checked = True
@@ -22,7 +22,7 @@ Partial Public Class frmMain
             End If
         End If
 
-        If CBool(e.Control) Then 'if CTRL key is pressed 
+        If e.Control Then 'if CTRL key is pressed 
             Select Case e.KeyCode
                 Case Keys.A
                     chkDATA.Checked = True
@@ -37,13 +37,13 @@ Partial Public Class frmMain
             End Select
         End If
 
-        If Not CBool(e.Control) Then 'if CTRL key is not pressed  
+        If Not e.Control Then 'if CTRL key is not pressed  
             ' Keys without Ctrl are acted on only when neither Shift nor Alt is held, so Shift+F10
             ' or Alt+PageUp do nothing.
-            If CBool(e.Shift) Then 'if SHIFT key is pressed 
+            If e.Shift Then 'if SHIFT key is pressed 
                 Exit Sub
             End If
-            If CBool(e.Alt) Then 'if ALT key is pressed 
+            If e.Alt Then 'if ALT key is pressed 
                 Exit Sub
             End If
 
@@ -425,8 +425,6 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub dgvDebugger_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDebugger.CellDoubleClick
-        Dim dgv As DataGridView = CType(sender, DataGridView)
-
         If e.RowIndex < 0 Then Exit Sub 'Se viene selezionata una cella della intestazione esci
         If ElencoDebug.Count <= 0 Then Exit Sub
 
@@ -589,11 +587,11 @@ Partial Public Class frmMain
         If e.Alt Or e.Control Then e.SuppressKeyPress = True  '*** Nasconde il Tasto Premuto (Blinking Command)
 
         'Accetta solo numeri
-        If (e.KeyCode < 48 OrElse e.KeyCode > 57 OrElse e.Shift) Then
-            ' Allowed keys are 48-57 (top-row digits, without Shift), 96-105 (keypad digits), 8
-            ' (Backspace), and the editing and arrow keys listed here. Everything else is suppressed.
-            If (e.KeyCode < 96 OrElse e.KeyCode > 105) Then 'Se premuto numero tastierino numerico
-                If (e.KeyCode <> 8 AndAlso e.KeyCode <> Keys.Delete _
+        If (e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9 OrElse e.Shift) Then
+            ' Allowed keys are the top-row digits (without Shift), the keypad digits, Backspace,
+            ' and the editing and arrow keys listed here. Everything else is suppressed.
+            If (e.KeyCode < Keys.NumPad0 OrElse e.KeyCode > Keys.NumPad9) Then 'Se premuto numero tastierino numerico
+                If (e.KeyCode <> Keys.Back AndAlso e.KeyCode <> Keys.Delete _
                 AndAlso e.KeyCode <> Keys.Home AndAlso e.KeyCode <> Keys.End _
                 AndAlso e.KeyCode <> Keys.Insert AndAlso e.KeyCode <> Keys.Left _
                 AndAlso e.KeyCode <> Keys.Right) Then
