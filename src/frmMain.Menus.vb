@@ -3,8 +3,6 @@ Partial Public Class frmMain
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
     Private Sub Esci_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEsci.Click
-        Dim flg As Boolean = FlgStartDebug
-
         If FlgStartDebug = True Then
             SpegniDebugger()
             Thread.Sleep(500)
@@ -26,7 +24,7 @@ Partial Public Class frmMain
     Private Sub LeggiMemoria_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmLeggiMemoria.Click
         ' The running state is captured before stopping, so the debugger is restarted after the
         ' dialog only if it was on when the dialog opened.
-        Dim flg As Boolean = FlgStartDebug
+        Dim WasStarted As Boolean = FlgStartDebug
 
         If FlgStartDebug = True Then
             SpegniDebugger()
@@ -40,14 +38,14 @@ Partial Public Class frmMain
         FlgDebugRemoto = rbRemoto.Checked
         frmMemory.ShowDialog()
 
-        If flg = True Then
+        If WasStarted = True Then
             frmDebug.AccendiDebugger()
         End If
 
     End Sub
 
     Private Sub ScriviMemoria_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmScriviMemoria.Click
-        Dim flg As Boolean = FlgStartDebug
+        Dim WasStarted As Boolean = FlgStartDebug
 
         If FlgStartDebug = True Then
             SpegniDebugger()
@@ -58,7 +56,7 @@ Partial Public Class frmMain
         FlgDebugRemoto = rbRemoto.Checked
         frmMemory.ShowDialog()
 
-        If flg = True Then
+        If WasStarted = True Then
             frmDebug.AccendiDebugger()
         End If
     End Sub
@@ -68,7 +66,7 @@ Partial Public Class frmMain
         ' The HEX/DEC switch does nothing while floating point is selected.
         If rbFloatingPoint.Checked = False Then
 
-            Dim flg As Boolean = FlgStartDebug
+            Dim WasStarted As Boolean = FlgStartDebug
             SpegniDebugger()
 
             ' Every entry is set to HEXA, so the whole list shares one format; FlgOnLoad stays
@@ -81,7 +79,7 @@ Partial Public Class frmMain
             AggiornaElencoDebug(dgvDebugger, 0)
             FlgOnLoad = False
 
-            If flg = True Then
+            If WasStarted = True Then
                 ' Joins the previous transmit thread before restarting, so two transmit threads
                 ' never run at the same time.
                 ThreadTx.Join()
@@ -95,7 +93,7 @@ Partial Public Class frmMain
 
         If rbFloatingPoint.Checked = False Then
 
-            Dim flg As Boolean = FlgStartDebug
+            Dim WasStarted As Boolean = FlgStartDebug
             SpegniDebugger()
 
             FlgOnLoad = True
@@ -106,7 +104,7 @@ Partial Public Class frmMain
             AggiornaElencoDebug(dgvDebugger, 0)
             FlgOnLoad = False
 
-            If flg = True Then
+            If WasStarted = True Then
                 ThreadTx.Join()
                 frmDebug.AccendiDebugger()
             End If
@@ -218,16 +216,16 @@ Partial Public Class frmMain
 
     Private Sub tsmHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmHelp.Click
 
-        Dim filed2h As String = WorkDirectory
+        Dim FileHelp As String = WorkDirectory
 
         ' Language 0 opens the Italian help; every other language gets the English file.
         If My.Settings.LinguaPC = 0 Then
-            filed2h += "\Help_Ita.chm"
+            FileHelp += "\Help_Ita.chm"
         Else
-            filed2h += "\Help_Eng.chm"
+            FileHelp += "\Help_Eng.chm"
         End If
 
-        Help.ShowHelp(Me, filed2h, HelpNavigator.AssociateIndex)
+        Help.ShowHelp(Me, FileHelp, HelpNavigator.AssociateIndex)
 
     End Sub
 

@@ -326,11 +326,11 @@ Partial Public Class frmMain
     Private Sub btnCancellaDebug_Click(sender As Object, e As EventArgs) Handles btnCancellaDebug.Click
         ' Remember whether the debugger was running. It is stopped while variables are deleted and
         ' restarted afterwards only if it had been on.
-        Dim TmpFgStartDegug As Boolean = FlgStartDebug
+        Dim WasStarted As Boolean = FlgStartDebug
 
         SpegniDebugger()
         frmDebug.CancellaVarDebug(dgvDebugger)
-        If TmpFgStartDegug Then frmDebug.AccendiDebugger()
+        If WasStarted Then frmDebug.AccendiDebugger()
     End Sub
 
     Private Sub btnExpand_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExpand.Click
