@@ -107,11 +107,11 @@ Partial Public Class frmMain
                 ' one left checked. Flg_Dimension is set first, so the width handler keeps every
                 ' entry's own Tipo and width.
                 If ElencoDebug(j).Dimensione = "WORD_WIDE" Then
-                    Flg_Dimension = 0 : rbWord.Checked = True
+                    Flg_Dimension = WordType.Word : rbWord.Checked = True
                 ElseIf ElencoDebug(j).Dimensione = "LONG_WIDE" Then
-                    Flg_Dimension = 1 : rbLong.Checked = True
+                    Flg_Dimension = WordType.Long : rbLong.Checked = True
                 Else
-                    Flg_Dimension = 2 : rbFloatingPoint.Checked = True
+                    Flg_Dimension = WordType.FloatingPoint : rbFloatingPoint.Checked = True
 
                 End If
             Next
@@ -225,7 +225,7 @@ Partial Public Class frmMain
         FlgOnLoad = True
         ' Flg_Dimension holds 0 word, 1 long, 2 float. The inequality test makes re-selecting the
         ' current width a no-op.
-        If rbWord.Checked AndAlso Variabili_Costanti.Flg_Dimension <> 0 Then
+        If rbWord.Checked AndAlso Variabili_Costanti.Flg_Dimension <> WordType.Word Then
             For j As Integer = 0 To ElencoDebug.Count - 1
                 ' DATA entries keep their fixed addresses; only type and width change.
                 If rbDATA.Checked Then
@@ -241,8 +241,8 @@ Partial Public Class frmMain
                 ElencoDebug(j).Tipo = "WORD"
                 ElencoDebug(j).Dimensione = "WORD_WIDE"
             Next
-            Flg_Dimension = 0
-        ElseIf rbLong.Checked AndAlso Variabili_Costanti.Flg_Dimension <> 1 Then
+            Flg_Dimension = WordType.Word
+        ElseIf rbLong.Checked AndAlso Variabili_Costanti.Flg_Dimension <> WordType.Long Then
             For j As Integer = 0 To ElencoDebug.Count - 1
                 If rbDATA.Checked Then
                 ElseIf rbEEprom.Checked Then
@@ -253,8 +253,8 @@ Partial Public Class frmMain
                 ElencoDebug(j).Tipo = "WORD"
                 ElencoDebug(j).Dimensione = "LONG_WIDE"
             Next
-            Flg_Dimension = 1
-        ElseIf rbFloatingPoint.Checked AndAlso Variabili_Costanti.Flg_Dimension <> 2 Then
+            Flg_Dimension = WordType.Long
+        ElseIf rbFloatingPoint.Checked AndAlso Variabili_Costanti.Flg_Dimension <> WordType.FloatingPoint Then
             For j As Integer = 0 To ElencoDebug.Count - 1
                 If rbDATA.Checked Then
                 ElseIf rbEEprom.Checked Then
@@ -266,7 +266,7 @@ Partial Public Class frmMain
                 ElencoDebug(j).Tipo = "STRING"
                 ElencoDebug(j).Dimensione = "FLOAT_WIDE"
             Next
-            Flg_Dimension = 2
+            Flg_Dimension = WordType.FloatingPoint
         End If
         AggiornaElencoDebug(dgvDebugger, 0)
         FlgOnLoad = False
@@ -343,16 +343,16 @@ Partial Public Class frmMain
             Dim NumTry As Integer = 0
             For IndexDebug As Integer = 0 To 15
                 Try
-                    Dim AddressHex As String = Hex(My.Settings.AddrPLC).PadLeft(2, CChar("0")) : Dim Conta As String
+                    Dim AddressHex As String = Hex(My.Settings.AddrPLC).PadLeft(2, CChar("0")) : Dim RispostaPLC As String
                     ' Frame sent for each block: STX, two hex digits of PLC address, "E", four hex
                     ' digits of the block index, "FFFF", EOT, check, ETX. Example: address 1,
                     ' block 10 gives "01E000AFFFF" plus EOT before the check is added.
                     Dim Cmd_PLC As String = AddressHex & "E" & Hex(IndexDebug).PadLeft(4, CChar("0")) & "FFFF" & Convert.ToChar(4) : Dim Check As String : Dim Cmd_CheckBlock As String
                     Check = CalcolaCheck(Cmd_PLC) : Cmd_CheckBlock = Convert.ToChar(2) & Cmd_PLC & Check & Convert.ToChar(3)
                     ComRS232.DiscardInBuffer() : ComRS232.ReadTimeout = 3000
-                    ComRS232.Write(Cmd_CheckBlock) : Conta = String.Empty
-                    Conta = AttesaRS232Stringa(CStr(Convert.ToChar(3)), False, 2000)
-                    If Conta.Contains(CStr(Convert.ToChar(6))) Then
+                    ComRS232.Write(Cmd_CheckBlock)
+                    RispostaPLC = AttesaRS232Stringa(CStr(Convert.ToChar(3)), False, 2000)
+                    If RispostaPLC.Contains(CStr(Convert.ToChar(6))) Then
                         frmWait.lblInfo.Text = "Addr. " & IndexDebug.ToString & " - OK "
                         RisDefault += 1 : NumTry = 0 : Thread.Sleep(100)
                     Else
@@ -407,8 +407,7 @@ Partial Public Class frmMain
         SaveFileElenco.FilterIndex = 1
         SaveFileElenco.RestoreDirectory = False
         SaveFileElenco.OverwritePrompt = True
-        ' 1 is DialogResult.OK; any other result cancels.
-        Dim RisSaveElenco As Integer = CInt(SaveFileElenco.ShowDialog()) : If RisSaveElenco <> 1 Then Exit Sub
+        If SaveFileElenco.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         SalvaElencoVarDebug(True, SaveFileElenco.FileName)
     End Sub
     Private Sub tsmCaricaElencoVarDebug_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
