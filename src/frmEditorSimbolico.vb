@@ -283,7 +283,6 @@ Public Class frmEditorSimbolico
             Dim Indice As Integer                       ' numero di riga aggiunta
 
             ' visualizza/nasconde la tipologia variabili
-            Dim TmpCheckedButton = CheckSetSimbolici.CheckedButton.Tag.ToString
             Select Case CheckSetSimbolici.CheckedButton.Tag.ToString
                 Case "DATA" : dgvEditorSimbolico.Rows.Add(NumDATA)
                 Case "FLAG" : dgvEditorSimbolico.Rows.Add(NumFLAG)
