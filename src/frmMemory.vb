@@ -431,17 +431,17 @@ Public Class frmMemory
                             ' Addr_RecNow is the file address where the next block starts.
                             ' StartAddr counts 16-byte blocks, so block 2 starts at byte 32, word
                             ' 16 or long 8.
-                            Addr_RecNow = Convert.ToInt32(StartAddr * 16)
+                            Addr_RecNow = StartAddr * 16
                         ElseIf (FileName.Substring(0, 4).ToUpper = "WORD") Then
                             If (rbWORD.Checked = False) Then
                                 Throw New ArgumentNullException(ResourcesLang(185))
                             End If
-                            Addr_RecNow = Convert.ToInt32(StartAddr * 8)
+                            Addr_RecNow = StartAddr * 8
                         Else
                             If (rbLONG.Checked = False) Then
                                 Throw New ArgumentNullException(ResourcesLang(185))
                             End If
-                            Addr_RecNow = Convert.ToInt32(StartAddr * 4)
+                            Addr_RecNow = StartAddr * 4
                         End If
 
                         ' Characters 5 to 9 are the five-digit decimal address LeggiMemoria
@@ -480,9 +480,9 @@ Public Class frmMemory
                                     ' as 4 hex digits, the concatenated hex values, then character
                                     ' 4. In WORD mode with StartAddr = 2 this is "0010" followed
                                     ' by 32 hex digits.
-                                    StringToSend = SerialMemoryAddr & "D" & Hex((StartAddr * 8)).PadLeft(4, "0"c) & sTmp & Convert.ToChar(CByte(4))
+                                    StringToSend = SerialMemoryAddr & "D" & Hex((StartAddr * MEMORY_WORD_WR)).PadLeft(4, "0"c) & sTmp & Convert.ToChar(CByte(4))
                                 ElseIf (rbEEprom.Checked) Then
-                                    StringToSend = SerialMemoryAddr & "E" & Hex((StartAddr * 8)).PadLeft(4, "0"c) & sTmp & Convert.ToChar(CByte(4))
+                                    StringToSend = SerialMemoryAddr & "E" & Hex((StartAddr * MEMORY_WORD_WR)).PadLeft(4, "0"c) & sTmp & Convert.ToChar(CByte(4))
                                 End If
 
                                 'Scrivo la word in memoria nella eeprom
@@ -513,7 +513,7 @@ Public Class frmMemory
                                 ' Stops after the block holding address WordFinale - 1 has been
                                 ' sent. With BYTE 32 to 96 that is the block ending at 95, after 4
                                 ' frames.
-                                If Convert.ToInt32(FileName.Substring(5, 5)) >= (Convert.ToInt32(WordFinale) - 1) Then
+                                If Convert.ToInt32(FileName.Substring(5, 5)) >= (WordFinale - 1) Then
                                     Exit While
                                 End If
                             End If
@@ -587,7 +587,7 @@ Public Class frmMemory
                 lblPercentuale.Text = "0 %"
             Else
                 ' Integer division rounds the percentage down; a zero total is handled above.
-                lblPercentuale.Text = ((100 * ValByteTX) \ (ValByteTotali - 0)).ToString + " %"
+                lblPercentuale.Text = ((100 * ValByteTX) \ ValByteTotali).ToString + " %"
             End If
             ProgressBar.Refresh()
             ProgressBar.PerformStep()
@@ -698,11 +698,7 @@ Public Class frmMemory
         ' AggiornaTestiMemoria sets generic progress captions, which AggiornaElenchiIniFin then
         ' replaces with mode-specific ones, so it must run first.
         AggiornaTestiMemoria()
-        Dim btRS232Line As String
-
-        btRS232Line = SelectBaudRate()
-
-        SettingPort(Convert.ToInt32(btRS232Line))
+        SettingPort(Convert.ToInt32(SelectBaudRate()))
 
         AggiornaElenchiIniFin()
 
@@ -864,8 +860,6 @@ Public Class frmMemory
     End Sub
 
     Private Sub AggiungiEventiTextBox(ByVal Ctrl As Control)
-        Dim textCtrl As ComponentFactory.Krypton.Toolkit.KryptonTextBox = DirectCast(Ctrl, ComponentFactory.Krypton.Toolkit.KryptonTextBox)
-
         AddHandler Ctrl.GotFocus, New System.EventHandler(AddressOf Controls_GotFocus_Click)
         AddHandler Ctrl.LostFocus, New System.EventHandler(AddressOf Controls_LostFocus)
         AddHandler Ctrl.MouseClick, New System.Windows.Forms.MouseEventHandler(AddressOf Controls_GotFocus_Click)
