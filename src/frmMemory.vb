@@ -373,12 +373,12 @@ Public Class frmMemory
             Dim Addr_RecNow As Integer
             Dim NumWordXriga As Integer
             Dim EchoMCU As String
-            Dim FileName As String
+            Dim Riga As String
 
             Dim bytesToSend() As Byte
 
             Try
-                FileName = String.Empty
+                Riga = String.Empty
 
                 'Chiudo gestione COM
                 If Not FlgDebugRemoto Then
@@ -413,18 +413,18 @@ Public Class frmMemory
                 End If
 
                 While (Reader.EndOfStream = False)
-                    FileName = Reader.ReadLine
-                    If (FileName = "END") Then
+                    Riga = Reader.ReadLine
+                    If (Riga = "END") Then
                         Exit While
                     End If
                     ' Only lines longer than four characters that start with ADDR, BYTE, WORD or
                     ' LONG are data; the date, memory-type and blank header lines written by
                     ' LeggiMemoria fall through. An ADDR line takes the LONG branch.
-                    If (FileName.Length > 0) AndAlso (FileName.Length > 4) AndAlso _
-                       ((FileName.Substring(0, 4).ToUpper = "ADDR") Or (FileName.Substring(0, 4).ToUpper = "BYTE") Or (FileName.Substring(0, 4).ToUpper = "WORD") Or (FileName.Substring(0, 4).ToUpper = "LONG")) Then
+                    If (Riga.Length > 0) AndAlso (Riga.Length > 4) AndAlso _
+                       ((Riga.Substring(0, 4).ToUpper = "ADDR") Or (Riga.Substring(0, 4).ToUpper = "BYTE") Or (Riga.Substring(0, 4).ToUpper = "WORD") Or (Riga.Substring(0, 4).ToUpper = "LONG")) Then
                         ' The unit named in the file must match the selected radio button; a
                         ' mismatch aborts the whole write with ResourcesLang(185).
-                        If (FileName.Substring(0, 4).ToUpper = "BYTE") Then
+                        If (Riga.Substring(0, 4).ToUpper = "BYTE") Then
                             If (rbBYTE.Checked = False) Then
                                 Throw New ArgumentNullException(ResourcesLang(185))
                             End If
@@ -432,7 +432,7 @@ Public Class frmMemory
                             ' StartAddr counts 16-byte blocks, so block 2 starts at byte 32, word
                             ' 16 or long 8.
                             Addr_RecNow = StartAddr * 16
-                        ElseIf (FileName.Substring(0, 4).ToUpper = "WORD") Then
+                        ElseIf (Riga.Substring(0, 4).ToUpper = "WORD") Then
                             If (rbWORD.Checked = False) Then
                                 Throw New ArgumentNullException(ResourcesLang(185))
                             End If
@@ -449,19 +449,19 @@ Public Class frmMemory
                         ' current block start are skipped. Quad flash lines carry eight hex digits
                         ' at this position; rbQuadFlash is enabled only in read mode, and only
                         ' DATA and EEPROM frames are built below.
-                        If (Convert.ToInt32(FileName.Substring(5, 5)) >= Addr_RecNow) Then
+                        If (Convert.ToInt32(Riga.Substring(5, 5)) >= Addr_RecNow) Then
                             FlgRangeFound = True
-                            If (FileName.Substring(0, 4).ToUpper = "BYTE") Then
+                            If (Riga.Substring(0, 4).ToUpper = "BYTE") Then
 
-                                sTmp = sTmp + FileName.Substring(17, 2)
+                                sTmp = sTmp + Riga.Substring(17, 2)
                                 NumWordXriga = 16
 
-                            ElseIf (FileName.Substring(0, 4).ToUpper = "WORD") Then
+                            ElseIf (Riga.Substring(0, 4).ToUpper = "WORD") Then
 
-                                sTmp = sTmp + FileName.Substring(17, 4)
+                                sTmp = sTmp + Riga.Substring(17, 4)
                                 NumWordXriga = 8
                             Else
-                                sTmp = sTmp + FileName.Substring(17, 8)
+                                sTmp = sTmp + Riga.Substring(17, 8)
                                 NumWordXriga = 4
 
                             End If
@@ -513,7 +513,7 @@ Public Class frmMemory
                                 ' Stops after the block holding address WordFinale - 1 has been
                                 ' sent. With BYTE 32 to 96 that is the block ending at 95, after 4
                                 ' frames.
-                                If Convert.ToInt32(FileName.Substring(5, 5)) >= (WordFinale - 1) Then
+                                If Convert.ToInt32(Riga.Substring(5, 5)) >= (WordFinale - 1) Then
                                     Exit While
                                 End If
                             End If
