@@ -22,7 +22,7 @@ Public Class frmVarDebug
         Me.Close()
     End Sub
 
-    Private Sub frmVariabile_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmVarDebug_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Windows.Forms.Keys.Escape  ' indica il tasto ESC
                 btnAnnulla_Click(sender, e)
@@ -262,8 +262,6 @@ Public Class frmVarDebug
         End If
 
         Dim Risp As String
-        Dim FlgOk As Boolean
-        FlgOk = False
         ImgBackRichiesta = 1
         frmRichiesta.Text = ResourcesLang(31)
         frmRichiesta.lblRichiesta.Text = ResourcesLang(38) & " [ " & IdInd & " ] "
@@ -309,7 +307,7 @@ Public Class frmVarDebug
         End If
     End Sub
 
-    Private Sub CheckDataWrEnable(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIndirizzoVar.LostFocus
+    Private Sub txtIndirizzoVar_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIndirizzoVar.LostFocus
         Dim MyObj As ComponentFactory.Krypton.Toolkit.KryptonTextBox = CType(sender, ComponentFactory.Krypton.Toolkit.KryptonTextBox)
         ' Turns one digit into two, for example "7" into "07". An empty box stays empty.
         If MyObj.Text.Length = 1 Then
@@ -325,7 +323,6 @@ Public Class frmVarDebug
     ' Funzione per assegnare gli eventi fissi ai controlli class TEXTBOX
     ' ***********************************************************************
     Private Sub AggiungiEventiTextBox(ByVal Ctrl As Control)
-        Dim ObjTXT As ComponentFactory.Krypton.Toolkit.KryptonTextBox = CType(Ctrl, ComponentFactory.Krypton.Toolkit.KryptonTextBox)
         AddHandler Ctrl.GotFocus, New EventHandler(AddressOf Controls_GotFocus_Click)
         AddHandler Ctrl.Click, New EventHandler(AddressOf Controls_GotFocus_Click)
         AddHandler Ctrl.TextChanged, New EventHandler(AddressOf Controls_TextChanged)
@@ -339,7 +336,6 @@ Public Class frmVarDebug
     End Sub
 
     Private Sub Controls_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
-        Dim MyControl As ComponentFactory.Krypton.Toolkit.KryptonTextBox = CType(sender, ComponentFactory.Krypton.Toolkit.KryptonTextBox)
         ' Ctrl+C and Ctrl+V pass before the digit filter. Pasted text is clamped by
         ' Controls_TextChanged only when it is a whole number.
         If (e.Control And (e.KeyCode = Keys.C Or e.KeyCode = Keys.V)) Then
