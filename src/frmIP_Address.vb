@@ -38,11 +38,6 @@ Public Class frmIP_Address
 #Region "Controls Management"
     Private Sub AggiungiEventiTextBox(ByVal Ctrl As Control)
 
-        Dim txtCtrl As ComponentFactory.Krypton.Toolkit.KryptonTextBox
-
-        ' Only KryptonTextBox controls are accepted; any other control throws here.
-        txtCtrl = CType(Ctrl, ComponentFactory.Krypton.Toolkit.KryptonTextBox)
-
         ' Selecting all on focus and on click means typing replaces the whole value, within
         ' MaxLength 3.
         AddHandler Ctrl.GotFocus, AddressOf Controls_GotFocus_Click
@@ -100,7 +95,7 @@ Public Class frmIP_Address
 
         Dim cTextBox As ComponentFactory.Krypton.Toolkit.KryptonTextBox = CType(sender, ComponentFactory.Krypton.Toolkit.KryptonTextBox)
 
-        Dim vat As String = cTextBox.Text
+        Dim MyText As String = cTextBox.Text
 
         ' While FlgOnLoad is set, edits are neither padded nor clamped.
         If FlgOnLoad = True Then Exit Sub
@@ -121,14 +116,14 @@ Public Class frmIP_Address
 
         Finally
 
-            ' Clamping runs in Finally so it still happens after the Exit Sub above. It tests vat,
+            ' Clamping runs in Finally so it still happens after the Exit Sub above. It tests MyText,
             ' the text from before "0" was put in, so an emptied box is not clamped on this pass.
             ' Writing Text raises TextChanged again; "300" becomes "255", which is in range and
             ' ends the cycle. Pasted text that is not a whole number, such as "ab" or "1.5",
             ' becomes "0".
-            If Long.TryParse(vat, Nothing) Then ' Garantisce che se la variabile è numerica la trasformi prima del controllo
-                If Convert.ToInt64(vat) < MinV Then cTextBox.Text = MinV.ToString.PadLeft(2, "0"c)
-                If Convert.ToInt64(vat) > MaxV Then cTextBox.Text = MaxV.ToString
+            If Long.TryParse(MyText, Nothing) Then ' Garantisce che se la variabile è numerica la trasformi prima del controllo
+                If Convert.ToInt64(MyText) < MinV Then cTextBox.Text = MinV.ToString.PadLeft(2, "0"c)
+                If Convert.ToInt64(MyText) > MaxV Then cTextBox.Text = MaxV.ToString
             Else
                 cTextBox.Text = "0"
             End If
