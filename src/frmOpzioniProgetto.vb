@@ -122,8 +122,6 @@ Public Class frmOpzioniProgetto
     ' Funzione che aggiunge gli handler ai controlli TextBox
     Private Sub AggiungiEventiTextBox(Ctrl As Control)
 
-        Dim textBox As ComponentFactory.Krypton.Toolkit.KryptonTextBox = DirectCast(Ctrl, ComponentFactory.Krypton.Toolkit.KryptonTextBox)
-
         ' Selecting the whole text on focus and click makes a typed digit replace the field.
         AddHandler Ctrl.GotFocus, AddressOf Controls_GotFocus_Click     'quando textbox riceve il focus
         AddHandler Ctrl.MouseClick, AddressOf Controls_GotFocus_Click   'quando si fa click col mouse sul textbox
@@ -172,7 +170,7 @@ Public Class frmOpzioniProgetto
 
     'Sub che gestisce la modifca del testo sui controlli textbox
     Private Sub Controls_TextChanged(sender As Object, e As EventArgs)
-        Dim maxTensione As Long
+        Dim MaxValore As Long
 
         Dim CtrlText As ComponentFactory.Krypton.Toolkit.KryptonTextBox = DirectCast(sender, ComponentFactory.Krypton.Toolkit.KryptonTextBox)
 
@@ -185,22 +183,22 @@ Public Class frmOpzioniProgetto
             ' The caps follow the digit count set by MaxLength (3 and 5), not address or port
             ' ranges.
             If CtrlText.Name = "txtPorta" Then
-                maxTensione = 99999
+                MaxValore = 99999
             Else
-                maxTensione = 999
+                MaxValore = 999
             End If
 
             If CtrlText.Text <> String.Empty Then
                 'controllo numero massimo
-                If (Convert.ToInt32(CtrlText.Text)) > maxTensione Then
+                If (Convert.ToInt32(CtrlText.Text)) > MaxValore Then
                     ' Setting Text raises TextChanged again. The capped value passes, so it stops
                     ' there.
-                    CtrlText.Text = maxTensione.ToString
+                    CtrlText.Text = MaxValore.ToString
                 End If
             End If
 
         Catch ex As Exception
-            maxTensione = 0
+            MaxValore = 0
 
             MessageBox.Show(ex.Message, ResourcesLang(22), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
