@@ -124,7 +124,7 @@ Public Class frmRichiesta
             If FlgConvert Then txtRisposta.Text = Hex(txtRisposta.Text)
             lblRichiesta.Text &= vbCrLf _
                                 & Variabili_Costanti.ResourcesLang(157) & " " _
-                                & (If(MinValue < 0, If(Variabili_Costanti.FlgOK = False, "-8000", "-80000000"), Hex(MinValue))).ToString _
+                                & If(MinValue < 0, If(Variabili_Costanti.FlgOK = False, "-8000", "-80000000"), Hex(MinValue)) _
                                 & " " & Variabili_Costanti.ResourcesLang(158) & " " & Hex(MaxValue).ToUpper _
                                 & " : "
         End If
