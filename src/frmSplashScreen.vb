@@ -3,7 +3,7 @@ Public NotInheritable Class frmSplashScreen
     ''' <summary>
     ''' Runs on Shown, so the splash is painted before frmMain appears.
     ''' </summary>
-    Private Sub frmSplashScreen_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmSplashScreen_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         Me.Refresh()
         frmMain.Show()
     End Sub
