@@ -31,8 +31,8 @@ Partial Class frmShowConfEth
         Me.lblHTTPDPort = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.btnAnnulla = New ComponentFactory.Krypton.Toolkit.KryptonButton()
         Me.lblValMACAddress = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
-        Me.lblValSTMPPort = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
-        Me.lblValSTMPServer = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
+        Me.lblValSMTPPort = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
+        Me.lblValSMTPServer = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.lblSMTPPort = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.lblValGateway = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.lblValSubnetMask = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
@@ -70,8 +70,8 @@ Partial Class frmShowConfEth
         Me.PanelShowConfEth.Controls.Add(Me.lblHTTPDPort)
         Me.PanelShowConfEth.Controls.Add(Me.btnAnnulla)
         Me.PanelShowConfEth.Controls.Add(Me.lblValMACAddress)
-        Me.PanelShowConfEth.Controls.Add(Me.lblValSTMPPort)
-        Me.PanelShowConfEth.Controls.Add(Me.lblValSTMPServer)
+        Me.PanelShowConfEth.Controls.Add(Me.lblValSMTPPort)
+        Me.PanelShowConfEth.Controls.Add(Me.lblValSMTPServer)
         Me.PanelShowConfEth.Controls.Add(Me.lblSMTPPort)
         Me.PanelShowConfEth.Controls.Add(Me.lblValGateway)
         Me.PanelShowConfEth.Controls.Add(Me.lblValSubnetMask)
@@ -215,31 +215,31 @@ Partial Class frmShowConfEth
         Me.lblValMACAddress.TabIndex = 16
         Me.lblValMACAddress.Values.Text = "= xxx.xxx.xxx.xxx.xxx.xxx"
         '
-        'lblValSTMPPort
+        'lblValSMTPPort
         '
-        Me.lblValSTMPPort.AutoSize = False
-        Me.lblValSTMPPort.LabelStyle = CType(4, ComponentFactory.Krypton.Toolkit.LabelStyle)
-        Me.lblValSTMPPort.Location = New System.Drawing.Point(173, 124)
-        Me.lblValSTMPPort.Name = "lblValSTMPPort"
-        Me.lblValSTMPPort.Size = New System.Drawing.Size(155, 24)
-        Me.lblValSTMPPort.StateCommon.ShortText.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblValSTMPPort.StateCommon.ShortText.TextH = ComponentFactory.Krypton.Toolkit.PaletteRelativeAlign.Near
-        Me.lblValSTMPPort.StateCommon.ShortText.TextV = ComponentFactory.Krypton.Toolkit.PaletteRelativeAlign.Center
-        Me.lblValSTMPPort.TabIndex = 15
-        Me.lblValSTMPPort.Values.Text = "= 25"
+        Me.lblValSMTPPort.AutoSize = False
+        Me.lblValSMTPPort.LabelStyle = CType(4, ComponentFactory.Krypton.Toolkit.LabelStyle)
+        Me.lblValSMTPPort.Location = New System.Drawing.Point(173, 124)
+        Me.lblValSMTPPort.Name = "lblValSMTPPort"
+        Me.lblValSMTPPort.Size = New System.Drawing.Size(155, 24)
+        Me.lblValSMTPPort.StateCommon.ShortText.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblValSMTPPort.StateCommon.ShortText.TextH = ComponentFactory.Krypton.Toolkit.PaletteRelativeAlign.Near
+        Me.lblValSMTPPort.StateCommon.ShortText.TextV = ComponentFactory.Krypton.Toolkit.PaletteRelativeAlign.Center
+        Me.lblValSMTPPort.TabIndex = 15
+        Me.lblValSMTPPort.Values.Text = "= 25"
         '
-        'lblValSTMPServer
+        'lblValSMTPServer
         '
-        Me.lblValSTMPServer.AutoSize = False
-        Me.lblValSTMPServer.LabelStyle = CType(4, ComponentFactory.Krypton.Toolkit.LabelStyle)
-        Me.lblValSTMPServer.Location = New System.Drawing.Point(173, 96)
-        Me.lblValSTMPServer.Name = "lblValSTMPServer"
-        Me.lblValSTMPServer.Size = New System.Drawing.Size(155, 24)
-        Me.lblValSTMPServer.StateCommon.ShortText.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblValSTMPServer.StateCommon.ShortText.TextH = ComponentFactory.Krypton.Toolkit.PaletteRelativeAlign.Near
-        Me.lblValSTMPServer.StateCommon.ShortText.TextV = ComponentFactory.Krypton.Toolkit.PaletteRelativeAlign.Center
-        Me.lblValSTMPServer.TabIndex = 14
-        Me.lblValSTMPServer.Values.Text = "= 192.168.1.120"
+        Me.lblValSMTPServer.AutoSize = False
+        Me.lblValSMTPServer.LabelStyle = CType(4, ComponentFactory.Krypton.Toolkit.LabelStyle)
+        Me.lblValSMTPServer.Location = New System.Drawing.Point(173, 96)
+        Me.lblValSMTPServer.Name = "lblValSMTPServer"
+        Me.lblValSMTPServer.Size = New System.Drawing.Size(155, 24)
+        Me.lblValSMTPServer.StateCommon.ShortText.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblValSMTPServer.StateCommon.ShortText.TextH = ComponentFactory.Krypton.Toolkit.PaletteRelativeAlign.Near
+        Me.lblValSMTPServer.StateCommon.ShortText.TextV = ComponentFactory.Krypton.Toolkit.PaletteRelativeAlign.Center
+        Me.lblValSMTPServer.TabIndex = 14
+        Me.lblValSMTPServer.Values.Text = "= 192.168.1.120"
         '
         'lblSMTPPort
         '
@@ -463,8 +463,8 @@ Partial Class frmShowConfEth
     Friend WithEvents lblSubnetMask As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Friend WithEvents lblValSubnetMask As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Friend WithEvents lblValMACAddress As ComponentFactory.Krypton.Toolkit.KryptonLabel
-    Friend WithEvents lblValSTMPPort As ComponentFactory.Krypton.Toolkit.KryptonLabel
-    Friend WithEvents lblValSTMPServer As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents lblValSMTPPort As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents lblValSMTPServer As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Friend WithEvents lblSMTPPort As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Friend WithEvents lblValGateway As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Friend WithEvents btnAnnulla As ComponentFactory.Krypton.Toolkit.KryptonButton

@@ -213,13 +213,13 @@ Public Class frmShowConfEth
                                 ValConfEth(TmpCntrVal) = ValConf(rx).Trim
                                 TmpCntrVal += 1
                             Next
-                            lblValSTMPServer.Text = "= " & ValConf(0) & "." & ValConf(1) & "." & ValConf(2) & "." & ValConf(3)
+                            lblValSMTPServer.Text = "= " & ValConf(0) & "." & ValConf(1) & "." & ValConf(2) & "." & ValConf(3)
                         Case 4
                             '# SMTP Port
                             ValConf(0) = Convert.ToInt32(RxString.Substring(1, 4), 16).ToString
                             ValConfEth(TmpCntrVal) = ValConf(0).Trim
                             TmpCntrVal += 1
-                            lblValSTMPPort.Text = "= " & ValConf(0)
+                            lblValSMTPPort.Text = "= " & ValConf(0)
                         Case 5
                             '# HTTPD Port
                             ValConf(0) = Convert.ToInt32(RxString.Substring(1, 4), 16).ToString

@@ -228,7 +228,7 @@ Public Class DeviceJobsTests
                                                                     End Sub)
         Dim Msgs = Job(Sub() Ui.Forms.frmMain.tsmShowConfEth.PerformClick(),
                        Upon(Of frmShowConfEth)(Sub(f)
-                                                   Seen.AddRange({f.lblValIPAddress.Text, f.lblValSubnetMask.Text, f.lblValGateway.Text, f.lblValSTMPServer.Text, f.lblValSTMPPort.Text, f.lblValHTTPDPort.Text, f.lblValMACAddress.Text})
+                                                   Seen.AddRange({f.lblValIPAddress.Text, f.lblValSubnetMask.Text, f.lblValGateway.Text, f.lblValSMTPServer.Text, f.lblValSMTPPort.Text, f.lblValHTTPDPort.Text, f.lblValMACAddress.Text})
                                                    f.btnModifica_IP.PerformClick()
                                                End Sub),
                        Upon(Of frmIP_Address)(Sub(f)
@@ -251,7 +251,7 @@ Public Class DeviceJobsTests
                                                End Sub),
                        Port("587"),
                        Upon(Of frmShowConfEth)(Sub(f)
-                                                   Seen.Add(f.lblValSTMPPort.Text)
+                                                   Seen.Add(f.lblValSMTPPort.Text)
                                                    f.btnAnnulla.PerformClick()
                                                End Sub))
         Assert.Empty(Msgs)
