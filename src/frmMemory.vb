@@ -169,7 +169,7 @@ Public Class frmMemory
     Private Sub LeggiMemoria()
         FileWriter = Nothing
         Try
-            Dim btRS232Line As String
+            Dim ValBaudRate As String
             Dim SerialMemoryAddr As String
             Dim sTipoMemoria As String
             Dim sAnswerMCU As String
@@ -218,13 +218,13 @@ Public Class frmMemory
                 FileWriter.WriteLine(sTipoMemoria)
                 FileWriter.WriteLine(String.Empty)
 
-                btRS232Line = SelectBaudRate()
+                ValBaudRate = SelectBaudRate()
                 ValByteTX = 0
                 ValByteTotali = RealEnd - StartAddr * StepBWL
 
                 If Not FlgDebugRemoto Then
                     If (ComRS232 Is Nothing) Then
-                        SettingPort(Convert.ToInt32(btRS232Line))
+                        SettingPort(Convert.ToInt32(ValBaudRate))
                     End If
 
                     If Not ComRS232.IsOpen Then
@@ -369,7 +369,7 @@ Public Class frmMemory
     Private Sub ScriviMemoria()
         Dim Reader As StreamReader = Nothing
         Try
-            Dim btRS232Line As String
+            Dim ValBaudRate As String
             Dim Addr_RecNow As Integer
             Dim NumWordXriga As Integer
             Dim EchoMCU As String
@@ -390,7 +390,7 @@ Public Class frmMemory
                 'Leggo %MEMORY file
                 Reader = New StreamReader(FileMemory, System.Text.Encoding.UTF8)
                 'Stringa di comunicazione
-                btRS232Line = SelectBaudRate()
+                ValBaudRate = SelectBaudRate()
 
                 ValByteTX = 0
                 ValByteTotali = RealEnd
@@ -403,7 +403,7 @@ Public Class frmMemory
                 If Not FlgDebugRemoto Then
                     'Apro la comunicazione
                     If (ComRS232 Is Nothing) Then
-                        SettingPort(Convert.ToInt32(btRS232Line))
+                        SettingPort(Convert.ToInt32(ValBaudRate))
                     End If
                     If Not ComRS232.IsOpen Then
                         ComRS232.Open()
@@ -820,12 +820,12 @@ Public Class frmMemory
         lblTrasmessi.Text = ResourcesLang(175) 'Bytes Trasmessi
         lblStato.Text = ResourcesLang(179) 'Stato
 
-        Dim btRS232Line As String
-        btRS232Line = SelectBaudRate()
+        Dim ValBaudRate As String
+        ValBaudRate = SelectBaudRate()
 
         If Not FlgDebugRemoto Then
             ' The setting is shown plus one, so a stored 0 appears as COM 1.
-            lblCOM.Text = "COM " + (My.Settings.PortaComPC + 1).ToString + " : " + btRS232Line
+            lblCOM.Text = "COM " + (My.Settings.PortaComPC + 1).ToString + " : " + ValBaudRate
             lblCOM.Image = My.Resources.Porta_COM
         Else
             lblCOM.Text = ResourcesLang(104) + " : " + My.Settings.IP_Addr_0 + "." + My.Settings.IP_Addr_1 + "." + My.Settings.IP_Addr_2 + "." + My.Settings.IP_Addr_3 + " : " + My.Settings.IP_Port
