@@ -87,7 +87,7 @@ Partial Public Class frmMain
                 ElencoDebug.Add(New StrutturaVarDebug)
                 ' Fixed entries are named with a two-digit index, for example 7 becomes "DATA" &
                 ' Separatore & "07".
-                ElencoDebug(j).Indirizzo = "DATA" & Separatore & j.ToString.PadLeft(2, CChar("0"))
+                ElencoDebug(j).Indirizzo = "DATA" & Separatore & j.ToString.PadLeft(2, "0"c)
             Next
             rbWord.Checked = True
         Else
@@ -168,7 +168,7 @@ Partial Public Class frmMain
                 ElencoDebug.Clear()
                 For j As Integer = 0 To NumDATA - 1
                     ElencoDebug.Add(New StrutturaVarDebug)
-                    ElencoDebug(j).Indirizzo = "DATA" & Separatore & j.ToString.PadLeft(2, CChar("0"))
+                    ElencoDebug(j).Indirizzo = "DATA" & Separatore & j.ToString.PadLeft(2, "0"c)
                 Next
             End If
         ElseIf rbEEprom.Checked AndAlso Variabili_Costanti.Flg_Memory <> 1 Then
@@ -232,11 +232,11 @@ Partial Public Class frmMain
                 ElseIf rbEEprom.Checked Then
                     ' EEPROM addresses step by 1 per word and by 2 for long and float. Example:
                     ' Ini_Addr 10, j = 3 gives "13" for word and "16" for long.
-                    ElencoDebug(j).Indirizzo = "EEPROM" & Separatore & (Ini_Addr + j * 1).ToString.PadLeft(2, CChar("0"))
+                    ElencoDebug(j).Indirizzo = "EEPROM" & Separatore & (Ini_Addr + j * 1).ToString.PadLeft(2, "0"c)
                 Else
                     ' Flash addresses start at &H2000000 and step by 2 bytes per word and 4 per
                     ' long or float. Example: Ini_Addr 0, j = 3, long gives "0200000C".
-                    ElencoDebug(j).Indirizzo = "FLASH" & Separatore & Hex(&H2000000 + Ini_Addr + j * 2).PadLeft(8, CChar("0"))
+                    ElencoDebug(j).Indirizzo = "FLASH" & Separatore & Hex(&H2000000 + Ini_Addr + j * 2).PadLeft(8, "0"c)
                 End If
                 ElencoDebug(j).Tipo = "WORD"
                 ElencoDebug(j).Dimensione = "WORD_WIDE"
@@ -246,9 +246,9 @@ Partial Public Class frmMain
             For j As Integer = 0 To ElencoDebug.Count - 1
                 If rbDATA.Checked Then
                 ElseIf rbEEprom.Checked Then
-                    ElencoDebug(j).Indirizzo = "EEPROM" & Separatore & (Ini_Addr + j * 2).ToString.PadLeft(2, CChar("0"))
+                    ElencoDebug(j).Indirizzo = "EEPROM" & Separatore & (Ini_Addr + j * 2).ToString.PadLeft(2, "0"c)
                 Else
-                    ElencoDebug(j).Indirizzo = "FLASH" & Separatore & Hex(&H2000000 + Ini_Addr + j * 4).PadLeft(8, CChar("0"))
+                    ElencoDebug(j).Indirizzo = "FLASH" & Separatore & Hex(&H2000000 + Ini_Addr + j * 4).PadLeft(8, "0"c)
                 End If
                 ElencoDebug(j).Tipo = "WORD"
                 ElencoDebug(j).Dimensione = "LONG_WIDE"
@@ -258,9 +258,9 @@ Partial Public Class frmMain
             For j As Integer = 0 To ElencoDebug.Count - 1
                 If rbDATA.Checked Then
                 ElseIf rbEEprom.Checked Then
-                    ElencoDebug(j).Indirizzo = "EEPROM" & Separatore & (Ini_Addr + j * 2).ToString.PadLeft(2, CChar("0"))
+                    ElencoDebug(j).Indirizzo = "EEPROM" & Separatore & (Ini_Addr + j * 2).ToString.PadLeft(2, "0"c)
                 Else
-                    ElencoDebug(j).Indirizzo = "FLASH" & Separatore & Hex(&H2000000 + Ini_Addr + j * 4).PadLeft(8, CChar("0"))
+                    ElencoDebug(j).Indirizzo = "FLASH" & Separatore & Hex(&H2000000 + Ini_Addr + j * 4).PadLeft(8, "0"c)
                 End If
                 ' Float entries are typed "STRING", unlike word and long.
                 ElencoDebug(j).Tipo = "STRING"
@@ -343,11 +343,11 @@ Partial Public Class frmMain
             Dim NumTry As Integer = 0
             For IndexDebug As Integer = 0 To 15
                 Try
-                    Dim AddressHex As String = Hex(My.Settings.AddrPLC).PadLeft(2, CChar("0")) : Dim RispostaPLC As String
+                    Dim AddressHex As String = Hex(My.Settings.AddrPLC).PadLeft(2, "0"c) : Dim RispostaPLC As String
                     ' Frame sent for each block: STX, two hex digits of PLC address, "E", four hex
                     ' digits of the block index, "FFFF", EOT, check, ETX. Example: address 1,
                     ' block 10 gives "01E000AFFFF" plus EOT before the check is added.
-                    Dim Cmd_PLC As String = AddressHex & "E" & Hex(IndexDebug).PadLeft(4, CChar("0")) & "FFFF" & Convert.ToChar(4) : Dim Check As String : Dim Cmd_CheckBlock As String
+                    Dim Cmd_PLC As String = AddressHex & "E" & Hex(IndexDebug).PadLeft(4, "0"c) & "FFFF" & Convert.ToChar(4) : Dim Check As String : Dim Cmd_CheckBlock As String
                     Check = CalcolaCheck(Cmd_PLC) : Cmd_CheckBlock = Convert.ToChar(2) & Cmd_PLC & Check & Convert.ToChar(3)
                     ComRS232.DiscardInBuffer() : ComRS232.ReadTimeout = 3000
                     ComRS232.Write(Cmd_CheckBlock)
